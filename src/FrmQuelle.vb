@@ -258,10 +258,10 @@ weiter:
         ' Searching "*" backwards from the start wraps round to the last non-empty row; searching
         ' by columns gives the last non-empty column. This point is reached only after the scan
         ' above found a non-empty cell, so Find has a match to return.
-        ltztZeil = xlWorkSheet.Cells.Find("*", SearchOrder:=Excel.XlSearchOrder.xlByRows,
-      SearchDirection:=Excel.XlSearchDirection.xlPrevious, MatchCase:=False).Row
-        ltztSpalt = xlWorkSheet.Cells.Find("*", SearchOrder:=Excel.XlSearchOrder.xlByColumns,
-      SearchDirection:=Excel.XlSearchDirection.xlPrevious, MatchCase:=False).Column
+        ltztZeil = xlWorkSheet.Cells.Find("*", SearchOrder:=Global.Microsoft.Office.Interop.Excel.XlSearchOrder.xlByRows,
+      SearchDirection:=Global.Microsoft.Office.Interop.Excel.XlSearchDirection.xlPrevious, MatchCase:=False).Row
+        ltztSpalt = xlWorkSheet.Cells.Find("*", SearchOrder:=Global.Microsoft.Office.Interop.Excel.XlSearchOrder.xlByColumns,
+      SearchDirection:=Global.Microsoft.Office.Interop.Excel.XlSearchDirection.xlPrevious, MatchCase:=False).Column
 
         ProgressBar1.Maximum = ltztZeil
         ' Column 0 is the mark column, and columns 1 to ltztSpalt hold sheet columns of the same

@@ -1,0 +1,2 @@
+Public Class FrmJournal
+End Class

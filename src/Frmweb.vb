@@ -1,0 +1,8 @@
+Public Class Frmweb
+
+    Private Sub Frmweb_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' The address of the chosen entry, as the button checked it is not empty.
+        Me.Text = "Homepage " & Frmdeck.tbWeb.Text
+        WebBrowser1.Navigate(Frmdeck.tbWeb.Text)
+    End Sub
+End Class
