@@ -3,7 +3,7 @@ Imports System.IO.Ports
 Partial Public Class Frmdeck
     Inherits System.Windows.Forms.Form
 
-    Private Sub Frmdeck_Load(sender As Object, e As EventArgs)
+    Private Sub Frmdeck_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Installed data folder; it is replaced below only when the program runs from a path
         ' containing "Debug".
         Anwendungspfad = "C:\zendedor - Adressbuch\"

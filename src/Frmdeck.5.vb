@@ -3,63 +3,63 @@ Imports System.IO
 Partial Public Class Frmdeck
     Inherits Form
 
-    Private Sub TbName_Click(sender As Object, e As EventArgs)
+    Private Sub TbName_Click(sender As Object, e As EventArgs) Handles tbName.Click
         Clpbtext = tbName.Text
     End Sub
 
-    Private Sub Tbstr_Click(sender As Object, e As EventArgs)
+    Private Sub Tbstr_Click(sender As Object, e As EventArgs) Handles tbStr.Click
         Clpbtext = tbStr.Text
     End Sub
 
-    Private Sub Tbzusatz_Click(sender As Object, e As EventArgs)
+    Private Sub Tbzusatz_Click(sender As Object, e As EventArgs) Handles tbZusatz.Click
         Clpbtext = tbZusatz.Text
     End Sub
 
-    Private Sub Tbort_Click(sender As Object, e As EventArgs)
+    Private Sub Tbort_Click(sender As Object, e As EventArgs) Handles tbOrt.Click
         Clpbtext = tbOrt.Text
     End Sub
 
-    Private Sub Tbtel1_Click(sender As Object, e As EventArgs)
+    Private Sub Tbtel1_Click(sender As Object, e As EventArgs) Handles tbTel1.Click
         Clpbtext = tbTel1.Text
     End Sub
 
-    Private Sub Tbtel2_Click(sender As Object, e As EventArgs)
+    Private Sub Tbtel2_Click(sender As Object, e As EventArgs) Handles tbTel2.Click
         Clpbtext = tbTel2.Text
     End Sub
 
-    Private Sub Tbtel3_Click(sender As Object, e As EventArgs)
+    Private Sub Tbtel3_Click(sender As Object, e As EventArgs) Handles tbTel3.Click
         Clpbtext = tbTel3.Text
     End Sub
 
-    Private Sub Tbfax_Click(sender As Object, e As EventArgs)
+    Private Sub Tbfax_Click(sender As Object, e As EventArgs) Handles tbFax.Click
         Clpbtext = tbFax.Text
     End Sub
 
-    Private Sub Tbanspr_Click(sender As Object, e As EventArgs)
+    Private Sub Tbanspr_Click(sender As Object, e As EventArgs) Handles tbAnspr.Click
         Clpbtext = tbAnspr.Text
     End Sub
 
-    Private Sub Tbbank_Click(sender As Object, e As EventArgs)
+    Private Sub Tbbank_Click(sender As Object, e As EventArgs) Handles tbBank.Click
         Clpbtext = tbBank.Text
     End Sub
 
-    Private Sub Tbblz_Click(sender As Object, e As EventArgs)
+    Private Sub Tbblz_Click(sender As Object, e As EventArgs) Handles tbBLZ.Click
         Clpbtext = tbBLZ.Text
     End Sub
 
-    Private Sub Tbkto_Click(sender As Object, e As EventArgs)
+    Private Sub Tbkto_Click(sender As Object, e As EventArgs) Handles tbKto.Click
         Clpbtext = tbKto.Text
     End Sub
 
-    Private Sub Tbemail_Click(sender As Object, e As EventArgs)
+    Private Sub Tbemail_Click(sender As Object, e As EventArgs) Handles tbEmail.Click
         Clpbtext = tbEmail.Text
     End Sub
 
-    Private Sub Tbweb_Click(sender As Object, e As EventArgs)
+    Private Sub Tbweb_Click(sender As Object, e As EventArgs) Handles tbWeb.Click
         Clpbtext = tbWeb.Text
     End Sub
 
-    Private Sub Tbgeb_Click(sender As Object, e As EventArgs)
+    Private Sub Tbgeb_Click(sender As Object, e As EventArgs) Handles tbGeb.Click
         Clpbtext = tbGeb.Text
     End Sub
 
@@ -67,7 +67,7 @@ Partial Public Class Frmdeck
         Clpbtext = RTBSonst.Text
     End Sub
 
-    Private Sub TbSonst1_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TbSonst1_TextChanged(sender As Object, e As EventArgs) Handles RTBSonst.TextChanged
         If RTBSonst.Text.Length > 255 Then
             MessageBox.Show("Der Text ist zu lang (max. 255 Zeichen)!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             RTBSonst.Text = RTBSonst.Text.Substring(0, 255)
@@ -247,7 +247,7 @@ Partial Public Class Frmdeck
 
     End Sub
 
-    Private Sub Frmdeck_Closing(sender As Object, e As ComponentModel.CancelEventArgs)  'programm beenden
+    Private Sub Frmdeck_Closing(sender As Object, e As ComponentModel.CancelEventArgs) Handles Me.Closing  'programm beenden
 
         If File.Exists(Anwendungspfad & "Temp\AdrStart.exe") Then 'Update starten
             If File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.Desktop) & "\" & "zendedor-Adressbuch.lnk") Then

@@ -1,0 +1,121 @@
+Imports System.Threading
+Imports Mono.Data.Sqlite
+Imports Adressenverwaltung.My
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program as its start does, on one UI thread (the default form instances belong to the
+''' thread that made them): a fresh run folder with the shipped databases, then Frmdeck. Message
+''' boxes are answered from the queue Antworten (Yes or OK when it is empty); their texts are kept
+''' in Meldungen. File dialogs take the next name of Dateien.
+''' </summary>
+Public Module Programm
+    Public ReadOnly Meldungen As New List(Of String)
+    Public ReadOnly Antworten As New Queue(Of DialogResult)
+    Public ReadOnly Dateien As New Queue(Of String)
+    Public Const Pfad As String = "C:\zendedor - Adressbuch\"
+    Public Ordner As String
+    Private Oberfläche As Control
+    Private ReadOnly Bereit As New ManualResetEvent(False)
+
+    Private Sub UIThread()
+        Oberfläche = New Control()
+        Oberfläche.CreateControl()
+        Dim Uhr As New System.Windows.Forms.Timer With {.Interval = 40}
+        AddHandler Uhr.Tick, AddressOf Antworten_geben
+        Uhr.Start()
+        Bereit.Set()
+        System.Windows.Forms.Application.Run()
+    End Sub
+
+    ''' <summary>Runs the action on the UI thread and passes on what it throws.</summary>
+    Public Sub Auf(ByVal Aktion As Action)
+        If Oberfläche Is Nothing Then
+            Dim t As New Thread(AddressOf UIThread) With {.IsBackground = True}
+            t.SetApartmentState(ApartmentState.STA)
+            t.Start()
+            Bereit.WaitOne()
+        End If
+        Dim Fehler As Exception = Nothing
+        Oberfläche.Invoke(New MethodInvoker(Sub()
+                                                Try
+                                                    Aktion()
+                                                Catch ex As Exception
+                                                    Fehler = ex
+                                                End Try
+                                            End Sub))
+        If Fehler IsNot Nothing Then Throw New Exception(Fehler.Message, Fehler)
+    End Sub
+
+    Private Sub Antworten_geben(sender As Object, e As EventArgs)
+        For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.Tag Is Nothing Then
+                f.Tag = "beantwortet"
+                Meldungen.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                Dim Knöpfe = f.Controls.OfType(Of Button)().ToList()
+                Dim Antwort As DialogResult = If(Antworten.Count > 0, Antworten.Dequeue(), DialogResult.None)
+                If Antwort = DialogResult.None Then Antwort = If(Knöpfe.Any(Function(b) b.DialogResult = DialogResult.Yes), DialogResult.Yes, DialogResult.OK)
+                f.DialogResult = Antwort
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Lays out a new run folder and starts the main window on it.</summary>
+    Public Sub Starten(Optional ByVal Vorbereiten As Action = Nothing)
+        Auf(Sub()
+                For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
+                    f.Dispose()
+                Next
+                Module1.con.Close()
+                MyProject.Forms.Frmdeck = Nothing
+                Ordner = Path.Combine(Path.GetTempPath(), "adr" & Guid.NewGuid().ToString("N"))
+                Directory.CreateDirectory(Ordner)
+                Environment.CurrentDirectory = Ordner
+                Dim Quelle As String = Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "..", "src", "Daten")
+                For Each db In {"adrnutz", "adrlist"}
+                    Sql(Pfad & "Daten\" & db & ".mdb", File.ReadAllText(Path.Combine(Quelle, db & ".sql")))
+                Next
+                File.Copy(GetType(Frmdeck).Assembly.Location, Pfad & "Adressenverwaltung.exe")
+                Meldungen.Clear()
+                Antworten.Clear()
+                If Vorbereiten IsNot Nothing Then Vorbereiten()
+                MyProject.Forms.Frmdeck.Show()
+            End Sub)
+    End Sub
+
+    ''' <summary>Runs SQL on a database file of the run folder; returns the rows of a query.</summary>
+    Public Function Sql(ByVal Datei As String, ByVal Text As String, ParamArray Werte() As Object) As List(Of Object())
+        Dim Zeilen As New List(Of Object())
+        Using c As New SqliteConnection("Data Source=" & Datei)
+            c.Open()
+            Using cmd As New SqliteCommand(Text, c)
+                For n = 0 To Werte.Length - 1
+                    cmd.Parameters.AddWithValue("@" & n, Werte(n))
+                Next
+                Using r = cmd.ExecuteReader()
+                    While r.Read()
+                        Dim z(r.FieldCount - 1) As Object
+                        r.GetValues(z)
+                        Zeilen.Add(z)
+                    End While
+                End Using
+            End Using
+        End Using
+        Return Zeilen
+    End Function
+
+    Public Function Daten(ByVal Text As String, ParamArray Werte() As Object) As List(Of Object())
+        Return Sql(Pfad & "Daten\adrlist.mdb", Text, Werte)
+    End Function
+
+    Public Function Nutzer(ByVal Text As String, ParamArray Werte() As Object) As List(Of Object())
+        Return Sql(Pfad & "Daten\adrnutz.mdb", Text, Werte)
+    End Function
+
+    Public ReadOnly Property Deck As Frmdeck
+        Get
+            Return MyProject.Forms.Frmdeck
+        End Get
+    End Property
+End Module
