@@ -13,5 +13,6 @@ for db in adrnutz adrlist; do
 done
 cp -p src/bin/Debug/net48/Adressenverwaltung.exe "run/${A}Adressenverwaltung.exe"
 cd run
+export LANG=de_DE.UTF-8
 if [ -n "$DISPLAY" ]; then exec mono ../src/bin/Debug/net48/Adressenverwaltung.exe
 else exec xvfb-run -a -s "-screen 0 1280x1024x24" mono ../src/bin/Debug/net48/Adressenverwaltung.exe; fi

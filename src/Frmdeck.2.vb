@@ -151,6 +151,7 @@ Partial Public Class Frmdeck
             Do While reader.Read
                 Listenindex(i) = reader("listenindex").ToString
                 Listenname(i) = reader("name").ToString
+                Terminart(i) = reader("termin").ToString
                 ' The "Termine" row stays in the arrays but is shown only as "Termine" plus the
                 ' year, added after the loop.
                 If Listenname(i) <> "Termine" Then
@@ -183,6 +184,7 @@ Partial Public Class Frmdeck
         For i As Integer = 0 To 100 'Index der ausgewählten Liste in Listentabelle 'Listverz' ermitteln
             If Listenname(i) = aktListenname Then
                 aktListindex = Listenindex(i)
+                aktTerminart = Terminart(i)
                 Exit For
             End If
         Next

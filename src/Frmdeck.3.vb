@@ -47,6 +47,7 @@ Partial Public Class Frmdeck
         con.Open()
         reader = cmd.ExecuteReader()
         Zähler = 0
+        AktListendatenzahl = 0
         Dim Bool As Boolean
         ' This first pass reads only the column names. Spaltenbez and Spaltentext must hold at
         ' least FieldCount entries. A name that matches no case leaves Spaltentext(i) unchanged.
@@ -131,11 +132,11 @@ Partial Public Class Frmdeck
                     Bool = True
                 End If
 
-                ' In the "Termine" list, Bool is set only when the interval equals the current
-                ' year as text. Rows with any other interval are not added.
+                ' In the "Termine" list, one-time appointments (interval = their year) are added
+                ' for the shown year only; monthly, quarterly and yearly ones for every year.
                 If aktListenname = "Termine" Then
 
-                    If IsZiffer(Interv) Then
+                    If IsZiffer(Interv) Or Interv = "jährlich" Or Interv = "monatlich" Or Interv = "vierteljährlich" Then
                         If Geb = "" Then
                             sortDatum = "01.01." & aktJahr
                         End If
@@ -146,7 +147,7 @@ Partial Public Class Frmdeck
                             sortDatum = "01.01." & aktJahr
                         End Try
 
-                        If Interv = CStr(aktJahr) Then Bool = True
+                        If Interv = CStr(aktJahr) Or Not IsZiffer(Interv) Then Bool = True
                     End If
 
                     If Interv = "vierteljährlich" Then
@@ -175,8 +176,7 @@ Partial Public Class Frmdeck
                               Geb, "", ltztAkt, Interv, Lisind, uhrzeit, IBAN, Endtag,
                               sortDatum)
 
-                    ' This method never resets Gesamtdatenzahl.
-                    Gesamtdatenzahl = Gesamtdatenzahl + 1
+                    AktListendatenzahl = AktListendatenzahl + 1
                     Bool = False
                 End If
 
@@ -238,9 +238,9 @@ Partial Public Class Frmdeck
             ' same place.
             GBAdresse.Left = tbBank.Left + tbBank.Width - GBAdresse.Width
             GBTermin.Visible = False
-            ' Column 19 holds the interval code; only its header text changes between the two
+            ' Column 16 holds the date; only its header text changes between the two
             ' views.
-            Dgv1.Columns(19).HeaderText = "Geburtstag"
+            Dgv1.Columns(16).HeaderText = "Geburtstag"
             Dgv1.BackgroundColor = Drawing.Color.FloralWhite
         End If
         If aktListenname = "Termine" Then
@@ -248,7 +248,7 @@ Partial Public Class Frmdeck
             GBTermin.Top = GBAdresse.Top
             GBTermin.Left = tbBank.Left + tbBank.Width - GBTermin.Width
             GBTermin.Visible = True
-            Dgv1.Columns(19).HeaderText = "Termin"
+            Dgv1.Columns(16).HeaderText = "Termin"
             ' Appointments are ordered by sortDatum, which holds a Date and therefore sorts
             ' chronologically rather than as text.
             Dgv1.Sort(Dgv1.Columns(24), System.ComponentModel _

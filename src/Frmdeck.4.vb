@@ -8,6 +8,7 @@ Partial Public Class Frmdeck
 #Region "Datenpflege"
     Private Sub Cmdspeich_Click(sender As Object, e As EventArgs) Handles cmdspeich.Click
         Dim gesIndex As Integer = Dgv1.Rows.Count       'Zählerkontrolle
+        Dim weiterNeu As Boolean = mehrNeu
         GebAktualisiert = False
         Dim tempGebDat As String
 
@@ -21,8 +22,8 @@ Partial Public Class Frmdeck
 
             Dim ergTermin As String = TBTermin.Text
             ' A six-character day-and-month entry gets a year appended so CDate accepts it, e.g.
-            ' "28.02." becomes "28.02.1900". The text stored in geb stays as typed.
-            If ergTermin.Length = 6 Then ergTermin = ergTermin & "1900"
+            ' "29.02." becomes "29.02.2000", a leap year. The text stored in geb stays as typed.
+            If ergTermin.Length = 6 Then ergTermin = ergTermin & "2000"
             Try
                 sortDatum = CDate(ergTermin)
             Catch ex As Exception
@@ -42,6 +43,8 @@ Partial Public Class Frmdeck
             ' Later checks override earlier ones, so Dauertermin wins over monthly or quarterly.
             ' If none is checked, Interv keeps the value from the previous save.
             If CHKDauertermin.Checked Then Interv = "jährlich"
+            ' A one-time appointment is kept under its year, the shown year for a day and month.
+            If CHKeinmalig.Checked Then Interv = If(TBTermin.Text.Length = 6, CStr(aktJahr), CStr(sortDatum.Year))
 
         Else
 
@@ -64,7 +67,7 @@ Partial Public Class Frmdeck
                 Dim ergDatum As String = tbGeb.Text
                 ' Same completion as for appointments, so a day-and-month entry parses as a full
                 ' date.
-                If ergDatum.Length = 6 Then ergDatum = ergDatum & "1900"
+                If ergDatum.Length = 6 Then ergDatum = ergDatum & "2000"
                 Try
                     sortDatum = CDate(ergDatum)
                 Catch ex As Exception
@@ -136,10 +139,6 @@ Partial Public Class Frmdeck
                 End If
 
                 cmdlösch.Enabled = True
-                If mehrNeu Then
-                    ' In multi-entry mode the mask is cleared again right after each insert.
-                    Call Cmdneu_Click(sender, e)
-                End If
             Else
                 con.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & DatenDB          'zieht die Datenbnka adrlist.mdb'
                 cmd.Connection = con
@@ -158,7 +157,7 @@ Partial Public Class Frmdeck
 
                 con.Close()
 
-                Dgv1.Item(1, Dgv1.CurrentRow.Index).Value = tbName.Text
+                Dgv1.Item(1, Dgv1.CurrentRow.Index).Value = Bezeichnung
                 Dgv1.Item(2, Dgv1.CurrentRow.Index).Value = tbZusatz.Text
                 Dgv1.Item(3, Dgv1.CurrentRow.Index).Value = tbStr.Text
                 Dgv1.Item(4, Dgv1.CurrentRow.Index).Value = tbOrt.Text
@@ -173,9 +172,13 @@ Partial Public Class Frmdeck
                 Dgv1.Item(13, Dgv1.CurrentRow.Index).Value = tbEmail.Text
                 Dgv1.Item(14, Dgv1.CurrentRow.Index).Value = tbWeb.Text
                 Dgv1.Item(15, Dgv1.CurrentRow.Index).Value = RTBSonst.Text
-                Dgv1.Item(16, Dgv1.CurrentRow.Index).Value = tbGeb.Text
+                Dgv1.Item(16, Dgv1.CurrentRow.Index).Value = tempGebDat
                 Dgv1.Item(18, Dgv1.CurrentRow.Index).Value = Format(Now, "dd.MM.yyyy")
+                Dgv1.Item(19, Dgv1.CurrentRow.Index).Value = Interv
+                Dgv1.Item(21, Dgv1.CurrentRow.Index).Value = tbuhrz.Text
                 Dgv1.Item(22, Dgv1.CurrentRow.Index).Value = TbIBAN.Text
+                Dgv1.Item(23, Dgv1.CurrentRow.Index).Value = Endtag
+                Dgv1.Item(24, Dgv1.CurrentRow.Index).Value = sortDatum
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message & Environment.NewLine & "Fehler beim Speichern! Das Programm muss neu gestartet werden.")
@@ -237,6 +240,12 @@ Partial Public Class Frmdeck
         cmdMehrneu.Enabled = True
         cmdspeich.Image = PBOK.Image
         TimerOK.Start()
+        If weiterNeu Then
+            ' In multi-entry mode the mask is cleared again after each insert; showing the saved
+            ' row above has ended the mode, so it is set again.
+            mehrNeu = True
+            Call Cmdneu_Click(sender, e)
+        End If
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -577,8 +586,7 @@ Fehler:     'Partnerdatenbank aktualisieren
         If DialogResult = Windows.Forms.DialogResult.No Then Exit Sub
 
         Me.Cursor = Cursors.WaitCursor
-        ' Connects through aktDB, which Cmdlösch_Click sets to DatenDB.
-        con.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & aktDB          'zieht die Datenbnka adrlist.mdb'
+        con.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DatenDB          'zieht die Datenbnka adrlist.mdb'
         cmd.Connection = con
         con.Open()
 

@@ -5,14 +5,14 @@ Partial Public Class Frmdeck
         ' While Start is True, changing the year does nothing at all, not even the header text.
         If Start = False Then
             ' daten aus Exceldatei holen
+            aktJahr = CInt(CBJahrausw.Text)
             Flexeinlesen()
             ' With zero records there is no sort and no row selection, and the list menu items
             ' keep their current state. The header below is still updated.
             If AktListendatenzahl > 0 Then
-                ' "Term" lists sort by column 27, so the grid needs at least 28 columns. Every
-                ' other list sorts by column 1.
+                ' "Term" lists sort by column 24 (sortDatum). Every other list sorts by column 1.
                 If aktTerminart = "Term" Then
-                    Dgv1.Sort(Dgv1.Columns(27), System.ComponentModel.ListSortDirection.Ascending)
+                    Dgv1.Sort(Dgv1.Columns(24), System.ComponentModel.ListSortDirection.Ascending)
                 Else
                     Dgv1.Sort(Dgv1.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
                 End If

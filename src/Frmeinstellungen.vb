@@ -206,6 +206,7 @@ Public Class FrmEinstellungen
             optEins.Checked = False
         End If
         UPDSek.Text = CStr(Timer)
+        If updatesuche = "1" Then optEin.Checked = True Else optAus.Checked = True
         ' The size before compacting is taken here; Cmdkomp_Click fills in the size afterwards.
         Dim fi As FileInfo = New FileInfo(DatenDB)
         lblbisher.Text = "bisherige Größe: " & fi.Length & " bytes"

@@ -14,12 +14,16 @@ Public Module Programm
     Public ReadOnly Meldungen As New List(Of String)
     Public ReadOnly Antworten As New Queue(Of DialogResult)
     Public ReadOnly Dateien As New Queue(Of String)
+    Public ReadOnly Eingaben As New Queue(Of String)
     Public Const Pfad As String = "C:\zendedor - Adressbuch\"
     Public Ordner As String
     Private Oberfläche As Control
     Private ReadOnly Bereit As New ManualResetEvent(False)
 
     Private Sub UIThread()
+        ' The program is German: dates such as "24.12.2026" are read and written as on a German system.
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("de-DE")
+        Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.DefaultThreadCurrentCulture
         Oberfläche = New Control()
         Oberfläche.CreateControl()
         Dim Uhr As New System.Windows.Forms.Timer With {.Interval = 40}
@@ -53,12 +57,55 @@ Public Module Programm
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.Tag Is Nothing Then
                 f.Tag = "beantwortet"
                 Meldungen.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-                Dim Knöpfe = f.Controls.OfType(Of Button)().ToList()
+                Dim Knöpfe = f.GetType().GetField("msgbox_buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f).ToString()
                 Dim Antwort As DialogResult = If(Antworten.Count > 0, Antworten.Dequeue(), DialogResult.None)
-                If Antwort = DialogResult.None Then Antwort = If(Knöpfe.Any(Function(b) b.DialogResult = DialogResult.Yes), DialogResult.Yes, DialogResult.OK)
+                If Antwort = DialogResult.None Then Antwort = If(Knöpfe.StartsWith("YesNo"), DialogResult.Yes, DialogResult.OK)
                 f.DialogResult = Antwort
+            ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible AndAlso f.Tag Is Nothing AndAlso Steuerelemente(f).Any(Function(c) c.GetType().Name = "MWFFileView") Then
+                ' A file dialog: its name box gets the next file, then Open or Save is pressed.
+                f.Tag = "beantwortet"
+                If Dateien.Count = 0 Then f.DialogResult = DialogResult.Cancel : Continue For
+                Dim Alle = Steuerelemente(f)
+                Alle.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = Dateien.Dequeue()
+                Alle.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+            ElseIf f Is Module1.Inputbox AndAlso f.Visible AndAlso f.Tag Is Nothing Then
+                f.Tag = "beantwortet"
+                Meldungen.Add(Module1.Label.Text)
+                Module1.Textbox.Text = If(Eingaben.Count > 0, Eingaben.Dequeue(), "")
+                f.DialogResult = DialogResult.OK
             End If
         Next
+    End Sub
+
+    Public Function Steuerelemente(ByVal f As Control) As List(Of Control)
+        Dim Alle As New List(Of Control)
+        Dim Stapel As New Stack(Of Control)(New Control() {f})
+        While Stapel.Count > 0
+            Dim c = Stapel.Pop() : Alle.Add(c)
+            For Each k As Control In c.Controls : Stapel.Push(k) : Next
+        End While
+        Return Alle
+    End Function
+
+    ''' <summary>Lets the UI thread work (closing is posted under Mono) until the condition holds.</summary>
+    Public Sub Warten(ByVal Bedingung As Func(Of Boolean))
+        Dim Ende = Now.AddSeconds(20)
+        While Not Bedingung() AndAlso Now < Ende
+            System.Windows.Forms.Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+        Assert.True(Bedingung())
+    End Sub
+
+    ''' <summary>Clicks a button, menu item or any control as the user does.</summary>
+    Public Sub Klicken(ByVal c As Object)
+        If TypeOf c Is ToolStripItem Then
+            CType(c, ToolStripItem).PerformClick()
+        ElseIf TypeOf c Is Button Then
+            CType(c, Button).PerformClick()
+        Else
+            c.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        End If
     End Sub
 
     ''' <summary>Lays out a new run folder and starts the main window on it.</summary>
@@ -78,7 +125,7 @@ Public Module Programm
                 Next
                 File.Copy(GetType(Frmdeck).Assembly.Location, Pfad & "Adressenverwaltung.exe")
                 Meldungen.Clear()
-                Antworten.Clear()
+                Antworten.Clear() : Dateien.Clear() : Eingaben.Clear()
                 If Vorbereiten IsNot Nothing Then Vorbereiten()
                 MyProject.Forms.Frmdeck.Show()
             End Sub)
@@ -112,6 +159,12 @@ Public Module Programm
     Public Function Nutzer(ByVal Text As String, ParamArray Werte() As Object) As List(Of Object())
         Return Sql(Pfad & "Daten\adrnutz.mdb", Text, Werte)
     End Function
+
+    Friend ReadOnly Property Formulare As MyProject.MyForms
+        Get
+            Return MyProject.Forms
+        End Get
+    End Property
 
     Public ReadOnly Property Deck As Frmdeck
         Get
