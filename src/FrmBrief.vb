@@ -117,6 +117,8 @@ ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginP
 
         ' PrintableArea is in hundredths of an inch, the same unit as the drawing coordinates.
         maxHeight = PrintDocument1.DefaultPageSettings.PrintableArea.Height
+        ' Mono reports no printable area; the page's own size stands in for it.
+        If maxHeight = 0 Then maxHeight = PrintDocument1.DefaultPageSettings.Bounds.Height
         Startzeile = 0
         Zähler = 1
 
@@ -132,6 +134,9 @@ ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.Pr
 
 
                             SF.Alignment = StringAlignment.Near
+                            ' Mono's printing keeps the clip of every DrawString with a layout rectangle, so only the first
+                            ' text would reach the page; drawing without clipping prints them all.
+                            SF.FormatFlags = StringFormatFlags.NoClip
                             If Startzeile = 0 Then
                                 If Formular = 1 Then
                                     If Not nutzLogo.Length = 0 Then
@@ -141,7 +146,7 @@ ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.Pr
                                     End If
                                     ' This right-aligns the sender block. It sits 60 units in from
                                     ' the printable width, using the label's size on screen.
-                                    Dim xposAbsender As Integer = PrintDocument1.DefaultPageSettings.PrintableArea.Width - LBLAbsender.Width - 60
+                                    Dim xposAbsender As Integer = If(PrintDocument1.DefaultPageSettings.PrintableArea.Width > 0, PrintDocument1.DefaultPageSettings.PrintableArea.Width, PrintDocument1.DefaultPageSettings.Bounds.Width) - LBLAbsender.Width - 60
                                     rect = New Rectangle(xposAbsender, StartY + 20, LBLAbsender.Width + 10, LBLAbsender.Height + 10)
                                     Dim StrText = nutzNam & Environment.NewLine & nutzStr & Environment.NewLine & nutzOrt & Environment.NewLine & "Tel.: " & nutzTel & Environment.NewLine & Environment.NewLine &
                                 Format(Now, "dd.MM.yyyy")

@@ -63,7 +63,7 @@ Public Class FrmEmail
             .Port = CType(lblPort.Text, Integer),
             .UseDefaultCredentials = False,
             .Credentials = credentials,
-            .EnableSsl = True
+            .EnableSsl = (nutzSSL = "1")
         }
 
         Try

@@ -298,6 +298,7 @@ Partial Class FrmTermin
         Me.Column5.Name = "Column5"
         Me.Column5.ReadOnly = True
         Me.Column5.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        Me.Column5.CellTemplate.ValueType = GetType(Date)
         Me.Column5.Visible = False
         Me.Column5.Width = 120
         '

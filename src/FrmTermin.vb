@@ -164,6 +164,8 @@ Public Class FrmTermin
         End With
         maxWidth = CInt(PrintDocument1.DefaultPageSettings.PrintableArea.Width)
         maxHeight = CInt(PrintDocument1.DefaultPageSettings.PrintableArea.Height) - 250
+        ' Mono reports no printable area; the page's own size stands in for it.
+        If maxWidth = 0 Then maxWidth = PrintDocument1.DefaultPageSettings.Bounds.Width : maxHeight = PrintDocument1.DefaultPageSettings.Bounds.Height - 250
 
         'Ein Dictionary erstellen, um die Seiten zu speichern
         pages = New Dictionary(Of Integer, PageDetails)
@@ -239,6 +241,9 @@ Public Class FrmTermin
                         rect = New Rectangle(0, yOffset, 200, 20) '1. Zeile, D.h. linker Abstand, obererRand für String,breite, Höhe
                         Dim formatstring As New StringFormat
                         formatstring.Alignment = StringAlignment.Near
+                        ' Mono's printing keeps the clip of every DrawString with a layout rectangle, so only the first
+                        ' text would reach the page; drawing without clipping prints them all.
+                        formatstring.FormatFlags = StringFormatFlags.NoClip
                         e.Graphics.DrawString(nutzNam, nutzNamFont, Brushes.Black, rect, formatstring)
                         yOffset += 20 'zur nächsten Zeile
                         rect = New Rectangle(100, yOffset, 400, 40) '2. Zeile, D.h. linker Abstand, obererRand für die Überschrift
@@ -332,7 +337,7 @@ Public Class FrmTermin
 
                             ' The footer sits 15 units above the bottom of the printable area,
                             ' however many rows were drawn.
-                            yOffset = CInt(PrintDocument1.DefaultPageSettings.PrintableArea.Height) - 15
+                            yOffset = maxHeight + 250 - 15
                             rect = New Rectangle(0, yOffset, 180, 15)
                             formatstring.Alignment = StringAlignment.Near
                             e.Graphics.DrawString("zendedor-Adressbuch", Fontseite, Brushes.Black, rect, formatstring)

@@ -31,6 +31,8 @@ Partial Public Class Frmdeck
                 TBTermin.Select()
                 Exit Sub
             End Try
+            ' A day and month sorts in the shown year, as Flexeinlesen sorts it after a reload.
+            If TBTermin.Text.Length = 6 Then sortDatum = DateSerial(aktJahr, sortDatum.Month, sortDatum.Day)
 
             Bezeichnung = TBTerminname.Text
             ' Day as two digits, e.g. 5 becomes "05".

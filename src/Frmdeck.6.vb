@@ -68,6 +68,9 @@ Partial Public Class Frmdeck
                 Static lineNum As Int32 = 0
 
                 sf.Alignment = StringAlignment.Near
+                ' Mono's printing keeps the clip of every DrawString with a layout rectangle, so only the first
+                ' text would reach the page; drawing without clipping prints them all.
+                sf.FormatFlags = StringFormatFlags.NoClip
 
                 Drect = New System.Drawing.Rectangle(startX, startY, 150, 25)
                 e.Graphics.DrawString("Name:", font, Brushes.Black, Drect, sf)

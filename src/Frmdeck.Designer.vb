@@ -640,6 +640,7 @@ Partial Class Frmdeck
         Me.Column3.HeaderText = "sortDatum"
         Me.Column3.Name = "Column3"
         Me.Column3.ReadOnly = True
+        Me.Column3.CellTemplate.ValueType = GetType(Date)
         Me.Column3.Visible = False
         '
         'GB1

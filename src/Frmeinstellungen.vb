@@ -808,10 +808,10 @@ Public Class FrmEinstellungen
 
     Private Sub Cmdkomp_Click(sender As Object, e As EventArgs) Handles cmdkomp.Click
         Dim fi As FileInfo
-        SourceFilename = aktDB
+        SourceFilename = DatenDB
         ' The database is compacted in place: source and target are the same file, so
         ' bDeleteSource has to be True for the final move to succeed.
-        NewFilename = aktDB
+        NewFilename = DatenDB
         bDeleteSource = True
         CompressAccessDataBase(SourceFilename, NewFilename, bDeleteSource)
         fi = New FileInfo(DatenDB)
@@ -832,7 +832,7 @@ Public Class FrmEinstellungen
 
             ' JRO is late-bound through its ProgID, so no interop reference is needed, but the
             ' method has to be called by name through InvokeMember.
-            objJetEngine = Activator.CreateInstance(Type.GetTypeFromProgID("JRO.JetEngine"))
+            objJetEngine = CreateObject("JRO.JetEngine")
 
             objArguments = New Object() {sSource, sDestination}
 
@@ -847,7 +847,7 @@ Public Class FrmEinstellungen
 
             IO.File.Move(SourceFilename & ".tmp", NewFilename)
 
-            Runtime.InteropServices.Marshal.ReleaseComObject(objJetEngine)
+            If Runtime.InteropServices.Marshal.IsComObject(objJetEngine) Then Runtime.InteropServices.Marshal.ReleaseComObject(objJetEngine)
             objJetEngine = Nothing
 
             Return IO.File.Exists(NewFilename)

@@ -16,6 +16,10 @@ Public Module Programm
     Public ReadOnly Dateien As New Queue(Of String)
     Public ReadOnly Eingaben As New Queue(Of String)
     Public Const Pfad As String = "C:\zendedor - Adressbuch\"
+    ''' <summary>Folders of the stand-in servers that test.sh starts (FTP on 2122, SMTP on 2526).</summary>
+    Public ReadOnly FtpOrdner As String = If(Environment.GetEnvironmentVariable("ADR_FTP"), "/tmp/adr-test-ftp")
+    Public ReadOnly Postfach As String = If(Environment.GetEnvironmentVariable("ADR_MAIL"), "/tmp/adr-test-mail")
+    Public ReadOnly PdfOrdner As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF")
     Public Ordner As String
     Private Oberfläche As Control
     Private ReadOnly Bereit As New ManualResetEvent(False)
@@ -68,6 +72,19 @@ Public Module Programm
                 Dim Alle = Steuerelemente(f)
                 Alle.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = Dateien.Dequeue()
                 Alle.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+            ElseIf f.GetType().Name = "DialogForm" AndAlso f.Text = "Print" AndAlso f.Visible AndAlso f.Tag Is Nothing Then
+                ' The print dialog starts on the printer the program asks for, as on Windows (Mono's
+                ' dialog always shows the default printer); that printer is noted, then OK.
+                f.Tag = "beantwortet"
+                Dim Dialog = CType(f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), PrintDialog)
+                Dim Liste = Steuerelemente(f).OfType(Of ComboBox).First()
+                If Liste.Items.Contains(Dialog.PrinterSettings.PrinterName) Then Liste.SelectedItem = Dialog.PrinterSettings.PrinterName
+                Meldungen.Add("Drucker: " & Liste.Text)
+                Steuerelemente(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+            ElseIf TypeOf f Is PrintPreviewDialog AndAlso f.Visible AndAlso f.Tag Is Nothing Then
+                f.Tag = "beantwortet"
+                Meldungen.Add("Vorschau: " & CType(f, PrintPreviewDialog).Document.DocumentName)
+                f.DialogResult = DialogResult.OK
             ElseIf f Is Module1.Inputbox AndAlso f.Visible AndAlso f.Tag Is Nothing Then
                 f.Tag = "beantwortet"
                 Meldungen.Add(Module1.Label.Text)
@@ -108,6 +125,29 @@ Public Module Programm
         End If
     End Sub
 
+    ''' <summary>Runs the action and gives the text of the PDF file that it makes the printer write.</summary>
+    Public Function Gedruckt(ByVal Aktion As Action) As String
+        Dim Vorher = Directory.GetFiles(PdfOrdner, "*.pdf").ToList()
+        Aktion()
+        ' The printer writes its files a little later; all new files count once no size changes.
+        Dim Ende = Now.AddSeconds(30)
+        Dim Stand = ""
+        Do
+            Thread.Sleep(1500)
+            Dim Jetzt = String.Join("|", Directory.GetFiles(PdfOrdner, "*.pdf").Except(Vorher).Select(Function(f) f & New FileInfo(f).Length))
+            If Jetzt.Length > 0 AndAlso Jetzt = Stand Then Exit Do
+            Stand = Jetzt
+        Loop While Now < Ende
+        Dim Text = ""
+        For Each PdfDatei As String In Directory.GetFiles(PdfOrdner, "*.pdf").Except(Vorher)
+            Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & PdfDatei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Text &= p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+        Next
+        Assert.False(String.IsNullOrWhiteSpace(Text))
+        Return Text
+    End Function
+
     ''' <summary>Lays out a new run folder and starts the main window on it.</summary>
     Public Sub Starten(Optional ByVal Vorbereiten As Action = Nothing)
         Auf(Sub()
@@ -115,6 +155,8 @@ Public Module Programm
                     f.Dispose()
                 Next
                 Module1.con.Close()
+                Neu_wie_beim_Start(GetType(Module1))
+                Neu_wie_beim_Start(GetType(modDB))
                 MyProject.Forms.Frmdeck = Nothing
                 Ordner = Path.Combine(Path.GetTempPath(), "adr" & Guid.NewGuid().ToString("N"))
                 Directory.CreateDirectory(Ordner)
@@ -129,6 +171,21 @@ Public Module Programm
                 If Vorbereiten IsNot Nothing Then Vorbereiten()
                 MyProject.Forms.Frmdeck.Show()
             End Sub)
+    End Sub
+
+    ''' <summary>The module's globals as a new start of the program has them.</summary>
+    Private Sub Neu_wie_beim_Start(ByVal Modul As Type)
+        For Each f In Modul.GetFields(Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
+            If f.IsLiteral OrElse f.IsInitOnly Then Continue For
+            Dim Wert = f.GetValue(Nothing)
+            If f.FieldType.IsArray AndAlso Wert IsNot Nothing Then
+                f.SetValue(Nothing, Array.CreateInstance(f.FieldType.GetElementType(), CType(Wert, Array).Length))
+            ElseIf Wert IsNot Nothing AndAlso Not f.FieldType.IsValueType AndAlso f.FieldType IsNot GetType(String) AndAlso f.FieldType.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso Not GetType(Control).IsAssignableFrom(f.FieldType) Then
+                f.SetValue(Nothing, Activator.CreateInstance(f.FieldType))
+            Else
+                f.SetValue(Nothing, If(f.FieldType.IsValueType, Activator.CreateInstance(f.FieldType), Nothing))
+            End If
+        Next
     End Sub
 
     ''' <summary>Runs SQL on a database file of the run folder; returns the rows of a query.</summary>

@@ -1,0 +1,91 @@
+''' <summary>Printing through the stand-in printer: the chosen entry, letters, the printer setting, the year list.</summary>
+Public Class DruckTests
+
+    Private Shared Sub MitAbel()
+        Nutzer("update benutzer set name = 'Tester', str = 'Hauptstr. 1', ort = '12345 Musterstadt', erste_liste = 'privat'")
+        Daten("insert into Daten (name, zusatz, str, ort, geb, intervall, listenindex, ltztaktu) values ('Abel', 'Frau', 'Weg 1', 'Bonn', '17.03.1985', 'Geb', 1, '01.01.2026')")
+    End Sub
+
+    <Fact>
+    Public Sub Gewählten_Datensatz_drucken()
+        Starten(AddressOf MitAbel)
+        Dim Text = Gedruckt(Sub() Auf(Sub() Klicken(Deck.GewähltenDatensatzDruckenToolStripMenuItem)))
+        Assert.Contains("Abel", Text)
+        Assert.Contains("17.03.1985", Text)
+    End Sub
+
+    <Fact>
+    Public Sub Brief_umbrochen_mehrseitig_gedruckt_und_als_Kopie_gespeichert()
+        Starten(AddressOf MitAbel)
+        Dim Lang = String.Join(" ", Enumerable.Repeat("Wort", 40))
+        Dim Text = Gedruckt(Sub() Auf(Sub()
+                                           Klicken(Deck.StandardformularToolStripMenuItem)
+                                           Dim Brief = Formulare.FrmBrief
+                                           Brief.RTBText.Text = Lang & vbLf & String.Join(vbLf, Enumerable.Range(1, 60).Select(Function(n) "Zeile " & n))
+                                           Brief.RBMitfrdlGrüßen.Checked = True
+                                           Assert.True(Brief.RTBText.Lines.All(Function(l) l.Length <= 75))
+                                           Assert.Equal("Mit freundlichen Grüßen", Brief.RTBText.Lines.Last())
+                                           Klicken(Brief.CMDAnsehen)
+                                           Klicken(Brief.CMDDruck)
+                                       End Sub))
+        Assert.Contains(Meldungen, Function(m) m.StartsWith("Vorschau"))
+        Assert.Contains("Hauptstr. 1", Text)
+        ' The short recipient header opens each following page.
+        Assert.Contains("Abel Weg 1 Bonn   " & Format(Now, "dd.MM.yyyy"), Text)
+        Assert.Contains("Mit freundlichen Grüßen", Text)
+        Assert.True(File.Exists(Pfad & "docs\Brief an Frau Abel (" & Format(Now, "dd.MM.yyyy") & ").pdf"))
+    End Sub
+
+    <Fact>
+    Public Sub Gewählter_Drucker_bleibt_und_der_Brief_beginnt_auf_ihm()
+        Starten(AddressOf MitAbel)
+        Auf(Sub()
+                Klicken(Deck.cmdNutzer)
+                Dim Einst = Formulare.FrmEinstellungen
+                Assert.Contains("PDF", Einst.lstDrucker.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+                Einst.lstDrucker.SelectedItem = "Microsoft Print to PDF"
+                Klicken(Einst.cmdNutzok)
+            End Sub)
+        Assert.Equal("Microsoft Print to PDF", Nutzer("select drucker from benutzer").Single()(0))
+        Gedruckt(Sub() Auf(Sub()
+                               Klicken(Deck.VorgedrucktesFormularToolStripMenuItem)
+                               Formulare.FrmBrief.RTBText.Text = "Kurz"
+                               Klicken(Formulare.FrmBrief.CMDDruck)
+                           End Sub))
+        Assert.Contains("Drucker: Microsoft Print to PDF", Meldungen)
+    End Sub
+
+    <Fact>
+    Public Sub Jahresliste_Ansichten_Sortierung_Jahr_Herausnehmen_und_Druck()
+        Starten(Sub()
+                    MitAbel()
+                    Daten("insert into Daten (name, geb, intervall, listenindex) values ('Zorn', '02.01.1970', 'Geb', 1), ('Nur so', '05.05.1990', '0', 1)")
+                    Daten("insert into Daten (name, geb, intervall, listenindex) values ('Arzt', '10.02." & Now.Year & "', @0, 11), ('Miete', '01.01.', 'monatlich', 11), ('Später', '01.06.', @1, 11)", CStr(Now.Year), CStr(Now.Year - 1))
+                End Sub)
+        Auf(Sub()
+                Klicken(Deck.GeburtstageTermineJahreslisteSortiertToolStripMenuItem)
+                Dim T = Formulare.FrmTermin
+                Dim Namen = Function() T.Dgv1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value.ToString()).ToArray()
+                T.optGeb.Checked = True
+                Assert.Equal({"Abel", "Zorn"}, Namen())
+                Klicken(T.NachTermindatumToolStripMenuItem)
+                Assert.Equal({"Zorn", "Abel"}, Namen())
+                T.optTerm.Checked = True
+                Assert.Equal({"Miete", "Arzt"}, Namen())
+                T.UPDJahr.Value = Now.Year - 1
+                Assert.Equal({"Miete", "Später"}, Namen())
+                T.optBeides.Checked = True
+                Assert.Equal({"Miete", "Zorn", "Abel", "Später"}, Namen())
+                T.optAlle.Checked = True
+                Assert.Equal({"Abel", "Nur so", "Zorn"}, Namen())
+                T.optGeb.Checked = True
+                Klicken(T.AusDerAutomatischenAnzeigeNehmenToolStripMenuItem)
+                Assert.Equal({"Zorn"}, Namen())
+                Klicken(T.DruckansichtToolStripMenuItem)
+            End Sub)
+        Assert.Equal("0", Daten("select intervall from Daten where name = 'Abel'").Single()(0))
+        Assert.Contains(Meldungen, Function(m) m.StartsWith("Vorschau"))
+        Dim Text = Gedruckt(Sub() Auf(Sub() Klicken(Formulare.FrmTermin.DruckenToolStripMenuItem1)))
+        Assert.Contains("Zorn", Text)
+    End Sub
+End Class
