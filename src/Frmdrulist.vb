@@ -11,6 +11,8 @@ Public Class FrmDruList
         ' fields mean ChkList positions stop matching i.
         For i As Integer = 0 To 30
             If Spaltenbez(i) = "" Then Exit For
+            ' Columns without a caption (son2 to son4, autogeb) get no checkbox, as in FRMDruckauswahl.
+            If Spaltentext(i) = "" Then Continue For
             ' For any type other than "Term", these five fields get no checkbox.
             If aktTerminart <> "Term" Then
                 If Spaltenbez(i) = "intervall" Or Spaltenbez(i) = "uhrzeit" Or Spaltenbez(i) = "listenindex" Or Spaltenbez(i) = "ltztaktu" Or Spaltenbez(i) = "endtag" Then
