@@ -55,14 +55,14 @@ Public Class FRMGoogleKalender
         'lesen
         GoogleGesText = File.ReadAllText("C:\Users\benutzer\Downloads\basic.ics")
         ProgressBar1.Minimum = 0
-        ' The 250-character margin keeps Substring(geno, 12) inside the text, and the same bound
+        ' The 12-character margin keeps Substring(geno, 12) inside the text, and the same bound
         ' as the loop keeps Value = geno within Maximum.
-        ProgressBar1.Maximum = GoogleGesText.Length - 250
+        ProgressBar1.Maximum = GoogleGesText.Length - 12
         ProgressBar1.Value = 0
 
         LBLMeldung.Text = "Google-Kalenderdatei einlesen ..."
         LBLMeldung.Refresh()
-        For geno = 0 To GoogleGesText.Length - 250
+        For geno = 0 To GoogleGesText.Length - 12
             If GoogleGesText.Substring(geno, 12) = "BEGIN:VEVENT" Then
                 datumindex = geno
                 SumTrue = True

@@ -4,7 +4,7 @@ Imports Excel = Microsoft.Office.Interop.Excel
 
 Public Class FrmQuelle
     Dim Namspalte, Zusspalte, Strspalte, Ortspalte, Tel1spalte, Tel2spalte, Tel3spalte, Faxspalte, Emailspalte, Gebspalte As Integer
-    ReadOnly Webspalte As Integer
+    Dim Webspalte As Integer
     Dim Bankspalte, Blzspalte, Ktospalte, Anspspalte, Son1spalte, Son2spalte, Son3spalte, Son4spalte, Listindexspalte As Integer
     ''' <summary>
     ''' Wert(0) to Wert(18) carry one row's field values into the insert.
@@ -48,7 +48,7 @@ Public Class FrmQuelle
             xlWorkBook.Close()
             xlWorkBooks.Close()
             xlApp.Quit()
-            Marshal.ReleaseComObject(xlApp)
+            If Marshal.IsComObject(xlApp) Then Marshal.ReleaseComObject(xlApp)
 
             xlWorkBooks = Nothing
             xlApp = Nothing
@@ -246,7 +246,7 @@ ohneAdd:
         xlWorkBook.Close()
         xlWorkBooks.Close()
         xlApp.Quit()
-        Marshal.ReleaseComObject(xlApp)
+        If Marshal.IsComObject(xlApp) Then Marshal.ReleaseComObject(xlApp)
 
         xlApp = Nothing
         'Process abbrechen
@@ -319,7 +319,7 @@ weiter:
         ' Only xlApp is released. The workbook, workbook collection and sheet references still
         ' hold COM objects, which can keep Excel running after Quit; the loop below ends the
         ' process.
-        Marshal.ReleaseComObject(xlApp)
+        If Marshal.IsComObject(xlApp) Then Marshal.ReleaseComObject(xlApp)
 
         xlApp = Nothing
         'Process abbrechen
@@ -640,6 +640,24 @@ weiter:
         End If
     End Sub
 
+    Private Sub ChkWeb_Click(sender As Object, e As EventArgs) Handles chkWeb.Click
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.RowCount > 0 Then
+
+            If chkWeb.Checked = True Then
+                Webspalte = dgv1.CurrentCell.ColumnIndex
+                dgv1.Item(Webspalte, 0).Value = "Homepage"
+                dgv1.Rows(0).Cells(Webspalte).Style.BackColor = Color.Silver
+                chkWeb.Text = "Homepage (Sp " & Webspalte & ")"
+                cmdOK.Enabled = True
+            Else
+                dgv1.Item(Webspalte, 0).Value = ""
+                dgv1.Rows(0).Cells(Webspalte).Style.BackColor = Color.LightSlateGray
+                chkWeb.Text = "Homepage"
+            End If
+        End If
+    End Sub
+
     Private Sub Chkbank_Click(sender As Object, e As EventArgs) Handles chkBank.Click
         If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
         If dgv1.RowCount > 0 Then
@@ -848,6 +866,7 @@ weiter:
             MessageBox.Show("Namensfeld wurde nicht ausgewählt!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
+        gefunden = False
         For i = 1 To dgv1.RowCount - 1
             If dgv1.Item(0, i).Value IsNot Nothing Then
                 If CStr(dgv1.Item(0, i).Value.ToString) = "X" Then

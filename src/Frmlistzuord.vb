@@ -29,6 +29,8 @@ Public Class FrmListzuord
 
     Private Sub CmdOK_Click(sender As Object, e As EventArgs) Handles cmdOK.Click
         Dim listindex As String = ""
+        Anzahl = 0
+        Anzahl2 = 0
         Cursor = Cursors.WaitCursor
         con.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & DatenDB
         cmd.Connection = con
@@ -89,10 +91,10 @@ Public Class FrmListzuord
         con.Close()
         If Anzahl > 0 Then
             i = Frmdeck.Dgv1.CurrentRow.Index
-            ' Column 23 holds the list index and column 21 the last-update date, the same
+            ' Column 20 holds the list index and column 18 the last-update date, the same
             ' dd.MM.yyyy text written to the database.
-            Frmdeck.Dgv1.Item(23, i).Value = listindex
-            Frmdeck.Dgv1.Item(21, i).Value = Format(Now, "dd.MM.yyyy")
+            Frmdeck.Dgv1.Item(20, i).Value = listindex
+            Frmdeck.Dgv1.Item(18, i).Value = Format(Now, "dd.MM.yyyy")
             ' The moved row no longer belongs to the shown list, so it is hidden and the next
             ' visible row at or after the same position is selected and loaded.
             Frmdeck.Dgv1.CurrentRow.Visible = False

@@ -56,10 +56,17 @@ Public Module Programm
         If Fehler IsNot Nothing Then Throw New Exception(Fehler.Message, Fehler)
     End Sub
 
+    Private ReadOnly Beantwortet As New List(Of Form)
+
     Private Sub Antworten_geben(sender As Object, e As EventArgs)
+        ' A dialog that was closed may be shown again (the same file dialog): it is answered anew.
+        For Each f In Beantwortet.Where(Function(b) Not b.Visible).ToList()
+            f.Tag = Nothing
+            Beantwortet.Remove(f)
+        Next
         For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.Tag Is Nothing Then
-                f.Tag = "beantwortet"
+                f.Tag = "beantwortet" : Beantwortet.Add(f)
                 Meldungen.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                 Dim Knöpfe = f.GetType().GetField("msgbox_buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f).ToString()
                 Dim Antwort As DialogResult = If(Antworten.Count > 0, Antworten.Dequeue(), DialogResult.None)
@@ -67,7 +74,7 @@ Public Module Programm
                 f.DialogResult = Antwort
             ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible AndAlso f.Tag Is Nothing AndAlso Steuerelemente(f).Any(Function(c) c.GetType().Name = "MWFFileView") Then
                 ' A file dialog: its name box gets the next file, then Open or Save is pressed.
-                f.Tag = "beantwortet"
+                f.Tag = "beantwortet" : Beantwortet.Add(f)
                 If Dateien.Count = 0 Then f.DialogResult = DialogResult.Cancel : Continue For
                 Dim Alle = Steuerelemente(f)
                 Alle.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = Dateien.Dequeue()
@@ -75,18 +82,18 @@ Public Module Programm
             ElseIf f.GetType().Name = "DialogForm" AndAlso f.Text = "Print" AndAlso f.Visible AndAlso f.Tag Is Nothing Then
                 ' The print dialog starts on the printer the program asks for, as on Windows (Mono's
                 ' dialog always shows the default printer); that printer is noted, then OK.
-                f.Tag = "beantwortet"
+                f.Tag = "beantwortet" : Beantwortet.Add(f)
                 Dim Dialog = CType(f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), PrintDialog)
                 Dim Liste = Steuerelemente(f).OfType(Of ComboBox).First()
                 If Liste.Items.Contains(Dialog.PrinterSettings.PrinterName) Then Liste.SelectedItem = Dialog.PrinterSettings.PrinterName
                 Meldungen.Add("Drucker: " & Liste.Text)
                 Steuerelemente(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
             ElseIf TypeOf f Is PrintPreviewDialog AndAlso f.Visible AndAlso f.Tag Is Nothing Then
-                f.Tag = "beantwortet"
+                f.Tag = "beantwortet" : Beantwortet.Add(f)
                 Meldungen.Add("Vorschau: " & CType(f, PrintPreviewDialog).Document.DocumentName)
                 f.DialogResult = DialogResult.OK
             ElseIf f Is Module1.Inputbox AndAlso f.Visible AndAlso f.Tag Is Nothing Then
-                f.Tag = "beantwortet"
+                f.Tag = "beantwortet" : Beantwortet.Add(f)
                 Meldungen.Add(Module1.Label.Text)
                 Module1.Textbox.Text = If(Eingaben.Count > 0, Eingaben.Dequeue(), "")
                 f.DialogResult = DialogResult.OK

@@ -62,7 +62,9 @@ Namespace Global.Microsoft.Office.Interop.Excel
                                 t.Columns.Add()
                             End While
                             Dim Werte(Leser.FieldCount - 1) As Object
-                            Leser.GetValues(Werte)
+                            For n As Integer = 0 To Leser.FieldCount - 1
+                                Werte(n) = Leser.GetValue(n)
+                            Next
                             t.Rows.Add(Werte)
                         End While
                         Sheets.Liste.Add(New Worksheet(t))
