@@ -146,52 +146,52 @@ Partial Class FrmJournal
         '
         'Label7
         '
-        Me.Label7.AutoSize = True
         Me.Label7.Location = New System.Drawing.Point(12, 78)
+        Me.Label7.Size = New System.Drawing.Size(60, 24)
         Me.Label7.Name = "Label7"
         Me.Label7.Text = "Format"
         '
         'opthoch
         '
-        Me.opthoch.AutoSize = True
         Me.opthoch.Checked = True
         Me.opthoch.Location = New System.Drawing.Point(80, 76)
+        Me.opthoch.Size = New System.Drawing.Size(70, 24)
         Me.opthoch.Name = "opthoch"
         Me.opthoch.Text = "hoch"
         '
         'optquer
         '
-        Me.optquer.AutoSize = True
-        Me.optquer.Location = New System.Drawing.Point(145, 76)
+        Me.optquer.Location = New System.Drawing.Point(155, 76)
+        Me.optquer.Size = New System.Drawing.Size(70, 24)
         Me.optquer.Name = "optquer"
         Me.optquer.Text = "quer"
         '
         'Label8
         '
-        Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(215, 78)
+        Me.Label8.Location = New System.Drawing.Point(235, 78)
+        Me.Label8.Size = New System.Drawing.Size(70, 24)
         Me.Label8.Name = "Label8"
         Me.Label8.Text = "Ausgabe"
         '
         'chkGitter
         '
-        Me.chkGitter.AutoSize = True
-        Me.chkGitter.Location = New System.Drawing.Point(290, 76)
+        Me.chkGitter.Location = New System.Drawing.Point(310, 76)
+        Me.chkGitter.Size = New System.Drawing.Size(100, 24)
         Me.chkGitter.Name = "chkGitter"
         Me.chkGitter.Text = "Gitternetz"
         '
         'CHKDruck
         '
-        Me.CHKDruck.AutoSize = True
         Me.CHKDruck.Checked = True
-        Me.CHKDruck.Location = New System.Drawing.Point(390, 76)
+        Me.CHKDruck.Location = New System.Drawing.Point(415, 76)
+        Me.CHKDruck.Size = New System.Drawing.Size(90, 24)
         Me.CHKDruck.Name = "CHKDruck"
         Me.CHKDruck.Text = "drucken"
         '
         'chkExport
         '
-        Me.chkExport.AutoSize = True
-        Me.chkExport.Location = New System.Drawing.Point(480, 76)
+        Me.chkExport.Location = New System.Drawing.Point(510, 76)
+        Me.chkExport.Size = New System.Drawing.Size(110, 24)
         Me.chkExport.Name = "chkExport"
         Me.chkExport.Text = "exportieren"
         '
@@ -199,13 +199,13 @@ Partial Class FrmJournal
         '
         Me.PBDruck.BackColor = System.Drawing.Color.LightSteelBlue
         Me.PBDruck.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.PBDruck.Location = New System.Drawing.Point(600, 70)
+        Me.PBDruck.Location = New System.Drawing.Point(630, 70)
         Me.PBDruck.Name = "PBDruck"
         Me.PBDruck.Size = New System.Drawing.Size(32, 32)
         '
         'CMDAnsehen
         '
-        Me.CMDAnsehen.Location = New System.Drawing.Point(645, 72)
+        Me.CMDAnsehen.Location = New System.Drawing.Point(672, 72)
         Me.CMDAnsehen.Name = "CMDAnsehen"
         Me.CMDAnsehen.Size = New System.Drawing.Size(100, 28)
         Me.CMDAnsehen.Text = "Vorschau"
@@ -233,15 +233,15 @@ Partial Class FrmJournal
         '
         'LBLAusw
         '
-        Me.LBLAusw.AutoSize = True
         Me.LBLAusw.Location = New System.Drawing.Point(760, 78)
+        Me.LBLAusw.Size = New System.Drawing.Size(100, 24)
         Me.LBLAusw.Name = "LBLAusw"
         Me.LBLAusw.Text = "ausgewählt:"
         '
         'LBLAuswAnz
         '
-        Me.LBLAuswAnz.AutoSize = True
-        Me.LBLAuswAnz.Location = New System.Drawing.Point(860, 78)
+        Me.LBLAuswAnz.Location = New System.Drawing.Point(865, 78)
+        Me.LBLAuswAnz.Size = New System.Drawing.Size(60, 24)
         Me.LBLAuswAnz.Name = "LBLAuswAnz"
         Me.LBLAuswAnz.Text = "0"
         '
