@@ -233,14 +233,14 @@ Partial Class FrmJournal
         '
         'LBLAusw
         '
-        Me.LBLAusw.Location = New System.Drawing.Point(760, 78)
+        Me.LBLAusw.Location = New System.Drawing.Point(800, 78)
         Me.LBLAusw.Size = New System.Drawing.Size(100, 24)
         Me.LBLAusw.Name = "LBLAusw"
         Me.LBLAusw.Text = "ausgewählt:"
         '
         'LBLAuswAnz
         '
-        Me.LBLAuswAnz.Location = New System.Drawing.Point(865, 78)
+        Me.LBLAuswAnz.Location = New System.Drawing.Point(905, 78)
         Me.LBLAuswAnz.Size = New System.Drawing.Size(60, 24)
         Me.LBLAuswAnz.Name = "LBLAuswAnz"
         Me.LBLAuswAnz.Text = "0"
