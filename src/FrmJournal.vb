@@ -72,7 +72,7 @@ Public Class FrmJournal
         con.Close()
 
         ' FrmDruList shows the progress of the rows taken over.
-        FrmDruList.ProgressBar1.Maximum = Math.Max(1, Zeilen.Count)
+        If Not JournalEinlesen Then FrmDruList.ProgressBar1.Maximum = Math.Max(1, Zeilen.Count)
         For Each Werte In Zeilen
             Dgv1.Rows.Add(Werte)
             If Not JournalEinlesen Then
@@ -165,7 +165,7 @@ Public Class FrmJournal
     ''' <summary>Phone list: a click in column X marks or unmarks the row.</summary>
     Private Sub Dgv1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles Dgv1.CellClick
         If Not HandyListeErstellen OrElse e.ColumnIndex <> 0 OrElse e.RowIndex < 0 Then Exit Sub
-        Dgv1.Item(0, e.RowIndex).Value = If(If(Dgv1.Item(0, e.RowIndex).Value, "").ToString = "X", "", "X")
+        Dgv1.Item(0, e.RowIndex).Value = If(Markiert(Dgv1.Rows(e.RowIndex)), "", "X")
         FrmJournal_Auswahl()
     End Sub
 
@@ -185,15 +185,18 @@ Public Class FrmJournal
         FrmJournal_Auswahl()
     End Sub
 
+    Private Shared Function Markiert(ByVal Zeile As DataGridViewRow) As Boolean
+        Return If(Zeile.Cells(0).Value, "").ToString = "X"
+    End Function
+
     ''' <summary>Counts the marked rows into LBLAusw and LBLAuswAnz.</summary>
-    Private Function FrmJournal_Auswahl() As Integer
-        Dim Anzahl As Integer = Dgv1.Rows.Cast(Of DataGridViewRow).Count(Function(z) If(z.Cells(0).Value, "").ToString = "X")
+    Private Sub FrmJournal_Auswahl()
+        Dim Anzahl As Integer = Dgv1.Rows.Cast(Of DataGridViewRow).Count(AddressOf Markiert)
         LBLAusw.Text = Anzahl & " ausgewählt"
         LBLAuswAnz.Text = CStr(Anzahl)
         BTNAlle.Enabled = Anzahl < Dgv1.Rows.Count
         BTNKeine.Enabled = Anzahl > 0
-        Return Anzahl
-    End Function
+    End Sub
 
     ''' <summary>
     ''' Closing a phone list asks whether to write it: the marked rows become the content of
@@ -212,7 +215,7 @@ Public Class FrmJournal
     End Sub
 
     Private Sub Handyliste_schreiben()
-        Dim Auswahl = Dgv1.Rows.Cast(Of DataGridViewRow).Where(Function(z) If(z.Cells(0).Value, "").ToString = "X").ToList()
+        Dim Auswahl = Dgv1.Rows.Cast(Of DataGridViewRow).Where(AddressOf Markiert).ToList()
         If Auswahl.Count = 0 Then
             MessageBox.Show("Keine Einträge ausgewählt! Die Kontaktliste wird nicht geschrieben.", "Handyliste", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub

@@ -31,20 +31,16 @@ Namespace Global.Microsoft.Office.Interop.Excel
 
     Public Class Workbooks
         Public ReadOnly Property Application As Application
-        Private ReadOnly Offen As New List(Of Workbook)
 
         Friend Sub New(ByVal app As Application)
             Application = app
         End Sub
 
         Public Function Open(ByVal Filename As String) As Workbook
-            Dim Mappe As New Workbook(Filename)
-            Offen.Add(Mappe)
-            Return Mappe
+            Return New Workbook(Filename)
         End Function
 
         Public Sub Close()
-            Offen.Clear()
         End Sub
     End Class
 
