@@ -12,14 +12,14 @@ if [ -z "${DISPLAY:-}" ]; then
   Xvfb :77 -screen 0 1280x1024x24 >/dev/null 2>&1 &
   XVFB=$!; export DISPLAY=:77; sleep 1
 fi
+# What this script starts is ended by its process id when it ends.
+trap 'kill ${XVFB:-} ${FTP:-} ${SMTP:-} 2>/dev/null' EXIT
 bash stubs/printer/drucker.sh || exit 1
-pkill -f "pyftpdlib -i 127.0.0.1 -p 2122" ; pkill -f "smtp.py 2526" ; sleep 0.5
 export ADR_FTP=/tmp/adr-test-ftp ADR_MAIL=/tmp/adr-test-mail
 rm -rf $ADR_FTP $ADR_MAIL
-bash stubs/ftp/ftp.sh $ADR_FTP 2122 adr geheim && bash stubs/mail/smtp.sh $ADR_MAIL 2526 adr geheim || exit 1
+FTP=$(bash stubs/ftp/ftp.sh $ADR_FTP 2122 adr geheim) && SMTP=$(bash stubs/mail/smtp.sh $ADR_MAIL 2526 adr geheim) || exit 1
 dotnet test tests 2>&1 | tee /tmp/adr-test.log
 ergebnis=${PIPESTATUS[0]}
-pkill -f "pyftpdlib -i 127.0.0.1 -p 2122" ; pkill -f "smtp.py 2526" ; [ -n "${XVFB:-}" ] && kill $XVFB
 zeile=$(grep -E "^(Passed|Failed)! " /tmp/adr-test.log | tail -1)
 bestanden=$(echo "$zeile" | sed -n 's/.*Passed: *\([0-9]*\).*/\1/p')
 fehler=$(echo "$zeile" | sed -n 's/.*Failed: *\([0-9]*\),.*/\1/p')

@@ -46,13 +46,19 @@ Public Module Programm
             Bereit.WaitOne()
         End If
         Dim Fehler As Exception = Nothing
-        Oberfläche.Invoke(New MethodInvoker(Sub()
-                                                Try
-                                                    Aktion()
-                                                Catch ex As Exception
-                                                    Fehler = ex
-                                                End Try
-                                            End Sub))
+        Dim Lauf = Oberfläche.BeginInvoke(New MethodInvoker(Sub()
+                                                                Try
+                                                                    Aktion()
+                                                                Catch ex As Exception
+                                                                    Fehler = ex
+                                                                End Try
+                                                            End Sub))
+        If Not Lauf.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(2)) Then
+            ' The UI thread hangs (a dialog nobody answers): the next test starts a new one.
+            Dim Offen = String.Join(", ", System.Windows.Forms.Application.OpenForms.Cast(Of Form).Select(Function(f) f.Text))
+            Oberfläche = Nothing : Bereit.Reset()
+            Throw New TimeoutException("Keine Antwort der Oberfläche nach 2 Minuten; offen: " & Offen)
+        End If
         If Fehler IsNot Nothing Then Throw New Exception(Fehler.Message, Fehler)
     End Sub
 
@@ -64,26 +70,36 @@ Public Module Programm
             f.Tag = Nothing
             Beantwortet.Remove(f)
         Next
-        For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
+        For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).Where(Function(o) Not o.InvokeRequired).ToList()
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.Tag Is Nothing Then
                 f.Tag = "beantwortet" : Beantwortet.Add(f)
-                Meldungen.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-                Dim Knöpfe = f.GetType().GetField("msgbox_buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f).ToString()
+                Meldungen.Add(CStr(Feld(f, "msgbox_text")))
+                Dim Knöpfe = Feld(f, "msgbox_buttons").ToString()
                 Dim Antwort As DialogResult = If(Antworten.Count > 0, Antworten.Dequeue(), DialogResult.None)
                 If Antwort = DialogResult.None Then Antwort = If(Knöpfe.StartsWith("YesNo"), DialogResult.Yes, DialogResult.OK)
                 f.DialogResult = Antwort
             ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible AndAlso f.Tag Is Nothing AndAlso Steuerelemente(f).Any(Function(c) c.GetType().Name = "MWFFileView") Then
-                ' A file dialog: its name box gets the next file, then Open or Save is pressed.
-                f.Tag = "beantwortet" : Beantwortet.Add(f)
-                If Dateien.Count = 0 Then f.DialogResult = DialogResult.Cancel : Continue For
+                ' A file dialog: its name box gets the next file, then Open or Save is pressed. Mono's
+                ' file view makes thumbnails of pictures on a thread that holds a lock while it waits
+                ' for this thread, and closing the dialog takes that lock: the dialog is answered
+                ' holding the lock, or at a later tick while the thread waits.
                 Dim Alle = Steuerelemente(f)
-                Alle.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = Dateien.Dequeue()
-                Alle.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                Dim Vorschau = Feld(Alle.First(Function(c) c.GetType().Name = "MWFFileView"), "thumbCreator")
+                Dim Sperre = If(Vorschau Is Nothing, New Object(), Feld(Vorschau, "lockobject"))
+                If Not Monitor.TryEnter(Sperre) Then Continue For
+                Try
+                    f.Tag = "beantwortet" : Beantwortet.Add(f)
+                    If Dateien.Count = 0 Then f.DialogResult = DialogResult.Cancel : Continue For
+                    Alle.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = Dateien.Dequeue()
+                    Alle.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                Finally
+                    Monitor.Exit(Sperre)
+                End Try
             ElseIf f.GetType().Name = "DialogForm" AndAlso f.Text = "Print" AndAlso f.Visible AndAlso f.Tag Is Nothing Then
                 ' The print dialog starts on the printer the program asks for, as on Windows (Mono's
                 ' dialog always shows the default printer); that printer is noted, then OK.
                 f.Tag = "beantwortet" : Beantwortet.Add(f)
-                Dim Dialog = CType(f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), PrintDialog)
+                Dim Dialog = CType(Feld(f, "owner"), PrintDialog)
                 Dim Liste = Steuerelemente(f).OfType(Of ComboBox).First()
                 If Liste.Items.Contains(Dialog.PrinterSettings.PrinterName) Then Liste.SelectedItem = Dialog.PrinterSettings.PrinterName
                 Meldungen.Add("Drucker: " & Liste.Text)
@@ -100,6 +116,11 @@ Public Module Programm
             End If
         Next
     End Sub
+
+    ''' <summary>A private field of a Mono WinForms object.</summary>
+    Private Function Feld(ByVal o As Object, ByVal Name As String) As Object
+        Return o.GetType().GetField(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(o)
+    End Function
 
     Public Function Steuerelemente(ByVal f As Control) As List(Of Control)
         Dim Alle As New List(Of Control)
@@ -158,7 +179,7 @@ Public Module Programm
     ''' <summary>Lays out a new run folder and starts the main window on it.</summary>
     Public Sub Starten(Optional ByVal Vorbereiten As Action = Nothing)
         Auf(Sub()
-                For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
+                For Each f As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).Where(Function(o) Not o.InvokeRequired).ToList()
                     f.Dispose()
                 Next
                 Module1.con.Close()

@@ -1,7 +1,8 @@
 #!/usr/bin/env bash
 # Stand-in for the user's mail server (see smtp.py): makes a local CA and a certificate for
 # localhost once, makes the CA trusted for Mono, and starts the server in the background.
-# Usage: smtp.sh MAILDIR [PORT [USER [PASSWORD]]]
+# Usage: smtp.sh MAILDIR [PORT [USER [PASSWORD]]]; prints the server's process id (nothing when one
+# already listens on PORT).
 set -e
 dpkg -s python3-aiosmtpd >/dev/null 2>&1 || DEBIAN_FRONTEND=noninteractive apt-get install -y -qq python3-aiosmtpd >/dev/null
 MAILDIR=$1; PORT=${2:-2525}; NUTZER=${3:-adr}; KW=${4:-geheim}
@@ -20,5 +21,5 @@ if [ ! -f $Z/server.crt ]; then
 fi
 mkdir -p "$MAILDIR"/new "$MAILDIR"/cur "$MAILDIR"/tmp
 /usr/bin/python3 "$(dirname "$0")/smtp.py" "$PORT" $Z/server.crt $Z/server.key "$MAILDIR" "$NUTZER" "$KW" >/dev/null 2>&1 &
-for i in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null && exit 0; sleep 0.1; done
+for i in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null && { echo $!; exit 0; }; sleep 0.1; done
 echo "SMTP-Server startet nicht" >&2; exit 1
