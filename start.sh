@@ -7,15 +7,15 @@ set -e
 cd "$(dirname "$0")"
 dotnet build src -nologo -v q >/dev/null
 A='C:\zendedor - Adressbuch\'
-mkdir -p run
+mkdir -p run run/ftp/db run/ftp/web
 for db in adrnutz adrlist; do
   [ -f "run/${A}Daten\\$db.mdb" ] || sqlite3 "run/${A}Daten\\$db.mdb" < src/Daten/$db.sql
 done
 cp -p src/bin/Debug/net48/Adressenverwaltung.exe "run/${A}Adressenverwaltung.exe"
 # The stand-ins of stubs/: printer (PDF files in ~/PDF), FTP server (run/ftp), mail server (run/mail).
 bash stubs/printer/drucker.sh
-bash stubs/ftp/ftp.sh "$PWD/run/ftp" 2121 adr geheim
-bash stubs/mail/smtp.sh "$PWD/run/mail" 2525 adr geheim
+bash stubs/ftp/ftp.sh "$PWD/run/ftp" 2121 adr geheim >/dev/null
+bash stubs/mail/smtp.sh "$PWD/run/mail" 2525 adr geheim >/dev/null
 cd run
 export LANG=de_DE.UTF-8
 if [ -n "$DISPLAY" ]; then exec mono ../src/bin/Debug/net48/Adressenverwaltung.exe
