@@ -64,6 +64,7 @@ Public Class FrmBrief
     Private Sub Cmdansehen_Click(sender As Object, e As EventArgs) Handles CMDAnsehen.Click
         With New System.Windows.Forms.PrintPreviewDialog()
             .Document = PrintDocument1
+            Drucksteuerung_zurücksetzen(PrintDocument1)
             .WindowState = FormWindowState.Maximized
             .ShowDialog()
             .Dispose()
@@ -84,6 +85,7 @@ Public Class FrmBrief
             Startzeile = 0
             PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
 
+            Drucksteuerung_zurücksetzen(PrintDocument1)
             PrintDocument1.Print()
             PrintDocument1.Dispose()
             If speichern = True Then
@@ -126,6 +128,7 @@ ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginP
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object,
 ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Druckeinheit_Mono(e)
         Using SF As New StringFormat
             Using Pen1 As New Pen(Color.Black, 0.3)
                 Using Font1 As New Font("Arial", 11, FontStyle.Regular)

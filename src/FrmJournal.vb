@@ -88,6 +88,7 @@ Public Class FrmJournal
 
     Private Sub PBDruck_Click(sender As Object, e As EventArgs) Handles PBDruck.Click
         If CHKDruck.Checked Then
+            Drucksteuerung_zurücksetzen(PrintDocument1)
             If PrintDialog1.ShowDialog() = DialogResult.OK Then PrintDocument1.Print()
         End If
         If chkExport.Checked Then
@@ -106,6 +107,7 @@ Public Class FrmJournal
 
     Private Sub CMDAnsehen_Click(sender As Object, e As EventArgs) Handles CMDAnsehen.Click
         PrintPreviewDialog1.WindowState = FormWindowState.Maximized
+        Drucksteuerung_zurücksetzen(PrintDocument1)
         PrintPreviewDialog1.ShowDialog()
     End Sub
 

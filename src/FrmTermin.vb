@@ -144,6 +144,7 @@ Public Class FrmTermin
             ' The chosen printer settings are passed on; BeginPrint still forces portrait and its
             ' own margins.
             PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
+            Drucksteuerung_zurücksetzen(PrintDocument1)
             PrintDocument1.Print()
         End If
     End Sub
@@ -222,6 +223,7 @@ Public Class FrmTermin
         Next
     End Sub
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Druckeinheit_Mono(e)
 
         Using Überschriftfont As Font = New Font("Arial", 12, FontStyle.Bold)
             Using nutzNamFont As Font = New Font("Arial", 9, FontStyle.Regular)
@@ -470,6 +472,7 @@ Public Class FrmTermin
             .Document = PrintDocument1
             .WindowState = FormWindowState.Maximized
         End With
+        Drucksteuerung_zurücksetzen(PrintDocument1)
         printDialog.ShowDialog()
         printDialog.Dispose()
 
@@ -498,6 +501,9 @@ Public Class FrmTermin
         ' The option texts show the chosen year.
         optTerm.Text = "Termine (" & UPDJahr.Value.ToString & ")"
         optBeides.Text = "Geburtstage und Termine (" & UPDJahr.Value.ToString & ")"
+        ' The printed heading names the chosen year, as the option handlers set it.
+        If optTerm.Checked Then Überschrift = "Adressbuch - Termine " & UPDJahr.Value.ToString
+        If optBeides.Checked Then Überschrift = "Adressbuch - Geburtstage (autom. Anzeige) und Termine " & UPDJahr.Value.ToString
     End Sub
 
 

@@ -424,6 +424,30 @@ Module Module1
         Next Drucker
     End Sub
 
+    ''' <summary>
+    ''' Mono's print preview and print dialog leave their print controller on the document, a
+    ''' PrintControllerWithStatusDialog around the preview or around the earlier controller, where
+    ''' .NET puts the earlier one back: a print after a preview would go into the preview again, and
+    ''' a preview after a print to the printer. Before each print and preview the standard one is
+    ''' put back.
+    ''' </summary>
+    Sub Drucksteuerung_zurücksetzen(ByVal Dokument As PrintDocument)
+        If TypeOf Dokument.PrintController Is PrintControllerWithStatusDialog Then Dokument.PrintController = New StandardPrintController()
+    End Sub
+
+    ''' <summary>
+    ''' Mono reports no printable area and places printed text in points whatever the page unit,
+    ''' lines in hundredths of an inch. In points, scaled to hundredths, both sit where the code
+    ''' computes them in hundredths (the type at 0.72 of its size). Each page starts anew, as Mono
+    ''' keeps the transform from page to page.
+    ''' </summary>
+    Sub Druckeinheit_Mono(ByVal e As PrintPageEventArgs)
+        If e.PageSettings.PrintableArea.Height = 0 Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        End If
+    End Sub
+
     Public Function IsLetter(ByVal Text As String) As Boolean
         ' An empty string returns True because the loop never runs.
         For Each Character As Char In Text

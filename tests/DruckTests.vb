@@ -29,7 +29,11 @@ Public Class DruckTests
                                            Klicken(Brief.CMDDruck)
                                        End Sub))
         Assert.Contains(Meldungen, Function(m) m.StartsWith("Vorschau"))
-        Assert.Contains("Hauptstr. 1", Text)
+        ' Printed after the preview: every line, the whole sender block, footer and page numbers.
+        Assert.Contains("12345 Musterstadt", Text)
+        Assert.All(Enumerable.Range(1, 60), Sub(n) Assert.Matches("Zeile " & n & "\b", Text))
+        Assert.Contains("Seite 2", Text)
+        Assert.Equal(3, Text.Split({"zendedor-Adressbuch"}, StringSplitOptions.None).Length)
         ' The short recipient header opens each following page.
         Assert.Contains("Abel Weg 1 Bonn   " & Format(Now, "dd.MM.yyyy"), Text)
         Assert.Contains("Mit freundlichen Grüßen", Text)
@@ -61,6 +65,9 @@ Public Class DruckTests
                     MitAbel()
                     Daten("insert into Daten (name, geb, intervall, listenindex) values ('Zorn', '02.01.1970', 'Geb', 1), ('Nur so', '05.05.1990', '0', 1)")
                     Daten("insert into Daten (name, geb, intervall, listenindex) values ('Arzt', '10.02." & Now.Year & "', @0, 11), ('Miete', '01.01.', 'monatlich', 11), ('Später', '01.06.', @1, 11)", CStr(Now.Year), CStr(Now.Year - 1))
+                    For n = 1 To 45
+                        Daten("insert into Daten (name, geb, intervall, listenindex) values (@0, '02.02.', @1, 11)", "Termin " & n, CStr(Now.Year + 1))
+                    Next
                 End Sub)
         Auf(Sub()
                 Klicken(Deck.GeburtstageTermineJahreslisteSortiertToolStripMenuItem)
@@ -81,11 +88,17 @@ Public Class DruckTests
                 T.optGeb.Checked = True
                 Klicken(T.AusDerAutomatischenAnzeigeNehmenToolStripMenuItem)
                 Assert.Equal({"Zorn"}, Namen())
+                T.optTerm.Checked = True
+                T.UPDJahr.Value = Now.Year + 1
                 Klicken(T.DruckansichtToolStripMenuItem)
             End Sub)
         Assert.Equal("0", Daten("select intervall from Daten where name = 'Abel'").Single()(0))
-        Assert.Contains(Meldungen, Function(m) m.StartsWith("Vorschau"))
+        Assert.Equal("Vorschau: Adressenliste, 2 Seiten", Meldungen.Last())
+        ' Printed after the preview, with the heading of the chosen year and every row and column.
         Dim Text = Gedruckt(Sub() Auf(Sub() Klicken(Formulare.FrmTermin.DruckenToolStripMenuItem1)))
-        Assert.Contains("Zorn", Text)
+        Assert.Contains("Adressbuch - Termine " & (Now.Year + 1), Text)
+        Assert.All(Enumerable.Range(1, 45), Sub(n) Assert.Matches("Termin " & n & "\b", Text))
+        Assert.Contains("monatlich", Text)
+        Assert.Contains("Seite 2 von 2", Text)
     End Sub
 End Class

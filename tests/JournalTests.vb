@@ -74,6 +74,9 @@ Public Class JournalTests
         Assert.Contains("Meine Liste", Text)
         Assert.Contains("Person 01", Text)
         Assert.Contains("Seite 2", Text)
+        ' A preview after the print shows the pages again.
+        Auf(Sub() Klicken(Journal.CMDAnsehen))
+        Assert.Equal("Vorschau: Meine Liste, 3 Seiten", Meldungen.Last())
         Dateien.Enqueue(Export)
         Auf(Sub()
                 Journal.CHKDruck.Checked = False : Journal.chkExport.Checked = True

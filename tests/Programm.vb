@@ -104,9 +104,10 @@ Public Module Programm
                 If Liste.Items.Contains(Dialog.PrinterSettings.PrinterName) Then Liste.SelectedItem = Dialog.PrinterSettings.PrinterName
                 Meldungen.Add("Drucker: " & Liste.Text)
                 Steuerelemente(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
-            ElseIf TypeOf f Is PrintPreviewDialog AndAlso f.Visible AndAlso f.Tag Is Nothing Then
+            ElseIf TypeOf f Is PrintPreviewDialog AndAlso f.Visible AndAlso f.Tag Is Nothing AndAlso Feld(CType(f, PrintPreviewDialog).PrintPreviewControl, "page_infos") IsNot Nothing Then
+                ' The preview is closed once it has made its pages, as the user sees them.
                 f.Tag = "beantwortet" : Beantwortet.Add(f)
-                Meldungen.Add("Vorschau: " & CType(f, PrintPreviewDialog).Document.DocumentName)
+                Meldungen.Add("Vorschau: " & CType(f, PrintPreviewDialog).Document.DocumentName & ", " & CType(Feld(CType(f, PrintPreviewDialog).PrintPreviewControl, "page_infos"), Array).Length & " Seiten")
                 f.DialogResult = DialogResult.OK
             ElseIf f Is Module1.Inputbox AndAlso f.Visible AndAlso f.Tag Is Nothing Then
                 f.Tag = "beantwortet" : Beantwortet.Add(f)
