@@ -9,8 +9,10 @@ if ! dpkg -s $PAKETE >/dev/null 2>&1; then
   apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $PAKETE >/dev/null || exit 1
 fi
 if [ -z "${DISPLAY:-}" ]; then
-  Xvfb :77 -screen 0 1280x1024x24 >/dev/null 2>&1 &
-  XVFB=$!; export DISPLAY=:77; sleep 1
+  # -noreset: the server does not restart (refusing connections) when its last client goes.
+  Xvfb :77 -screen 0 1280x1024x24 -noreset >/dev/null 2>&1 &
+  XVFB=$!; export DISPLAY=:77
+  for i in $(seq 50); do [ -S /tmp/.X11-unix/X77 ] && break; sleep 0.1; done
 fi
 # What this script starts is ended by its process id when it ends.
 trap 'kill ${XVFB:-} ${FTP:-} ${SMTP:-} 2>/dev/null' EXIT

@@ -16,6 +16,12 @@ Public Class FrmJournal
         If Not HandyListeErstellen And AdrListeErstellen Then Journal_einlesen()
     End Sub
 
+    ''' <summary>Asked for again while it is open, the journal reads what was chosen anew.</summary>
+    Public Shadows Sub Show()
+        If Visible Then FrmJournal_Load(Me, EventArgs.Empty)
+        MyBase.Show()
+    End Sub
+
     ''' <summary>
     ''' Reads the entries of the shown list, or of all lists (alle), into Dgv1: from the menu with the
     ''' address columns, from FrmDruList with the columns, heading, grid and row height chosen there.
@@ -192,7 +198,7 @@ Public Class FrmJournal
     End Function
 
     ''' <summary>Counts the marked rows into LBLAusw and LBLAuswAnz.</summary>
-    Private Sub FrmJournal_Auswahl()
+    Friend Sub FrmJournal_Auswahl()
         Dim Anzahl As Integer = Dgv1.Rows.Cast(Of DataGridViewRow).Count(AddressOf Markiert)
         LBLAusw.Text = Anzahl & " ausgewählt"
         LBLAuswAnz.Text = CStr(Anzahl)

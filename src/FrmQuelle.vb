@@ -391,16 +391,18 @@ weiter:
     End Sub
 
     Private Sub CmdVonBis_Click(sender As Object, e As EventArgs) Handles cmdVonBis.Click
+        Anzahl = 0
         For i = 1 To dgv1.RowCount - 1
             ' Spinner value n maps to grid row n - 1, so von 3 and bis 5 mark grid rows 2 to 4.
             ' Row 0 is never marked because the loop starts at 1.
             If i >= updvon.Value - 1 And i <= updbis.Value - 1 Then
                 dgv1.Item(0, i).Value = "X"
+                Anzahl += 1
             Else
                 dgv1.Item(0, i).Value = ""
             End If
         Next
-        lblAnz.Text = dgv1.RowCount & " Datensätze" & " - " & updbis.Value - updvon.Value & " ausgewählt"
+        lblAnz.Text = dgv1.RowCount & " Datensätze" & " - " & Anzahl & " ausgewählt"
     End Sub
 
     Private Sub Dgv1_Click(sender As Object, e As EventArgs) Handles dgv1.Click
@@ -880,7 +882,7 @@ weiter:
             Exit Sub
         End If
 
-        ' neuTermin goes into Listverz.termin as "0" for optAllg or "1" for optTerm.
+        ' neuTermin goes into Listverz.termin as 'Adr' for optAllg or 'Term' for optTerm.
         If optAllg.Checked = True Then neuTermin = 0
         If optTerm.Checked = True Then neuTermin = 1
         If optNeu.Checked = True Then 'neue Liste anlegen
@@ -922,10 +924,15 @@ weiter:
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("?", neuListindex)
                 cmd.Parameters.AddWithValue("?", tbName.Text)
-                cmd.Parameters.AddWithValue("?", CStr(neuTermin))
+                cmd.Parameters.AddWithValue("?", If(neuTermin = 1, "Term", "Adr"))
                 cmd.ExecuteNonQuery()
                 cmd.Parameters.Clear()
                 con.Close()
+                ' The new list is offered at once, as FrmEinstellungen registers the lists it makes.
+                Frmdeck.CBListen.Items.Add(tbName.Text)
+                Listenindex(neuListindex) = neuListindex.ToString
+                Listenname(neuListindex) = tbName.Text
+                Terminart(neuListindex) = If(neuTermin = 1, "Term", "Adr")
             Catch ex As Exception
                 MessageBox.Show(ex.Message & Environment.NewLine & _
                                 "Eintragen der neuen Tabelle in die Tabellenliste fehlgeschlagen!")

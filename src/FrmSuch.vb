@@ -7,9 +7,9 @@ Public Class FrmSuch
     End Sub
 
     ''' <summary>
-    ''' Searches the visible rows of the main list, case-insensitively, from the row after the
-    ''' current one. A hit becomes the current row and is shown as a click on it shows it, so the
-    ''' next search goes on from there.
+    ''' Searches the visible rows of the main list, case-insensitively: a new text from the first
+    ''' row, "weiter" from the row after the last hit. A hit becomes the current row and is shown as
+    ''' a click on it shows it.
     ''' </summary>
     Private Sub CmdSuch_Click(sender As Object, e As EventArgs) Handles cmdSuch.Click
         Suchtext = tbSuch.Text
@@ -19,7 +19,7 @@ Public Class FrmSuch
             Exit Sub
         End If
         Dim Start As Integer = 0
-        If Frmdeck.Dgv1.CurrentRow IsNot Nothing Then Start = Frmdeck.Dgv1.CurrentRow.Index + 1
+        If cmdSuch.Text = "weiter" AndAlso Frmdeck.Dgv1.CurrentRow IsNot Nothing Then Start = Frmdeck.Dgv1.CurrentRow.Index + 1
         For z = Start To Frmdeck.Dgv1.RowCount - 1
             If Frmdeck.Dgv1.Rows(z).Visible Then
                 For Each Zelle As DataGridViewCell In Frmdeck.Dgv1.Rows(z).Cells

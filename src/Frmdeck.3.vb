@@ -199,6 +199,8 @@ Partial Public Class Frmdeck
             GewähltenDatensatzLöschenToolStripMenuItem.Enabled = True
             EinträgeDieserListeLöschenToolStripMenuItem.Enabled = True
             DatenDieserListeToolStripMenuItem.Enabled = True
+            DatenAusAllenListenToolStripMenuItem.Enabled = True
+            GesamteDatenbankLöschenToolStripMenuItem.Enabled = True
             cmdlösch.Enabled = True
             cmdsuch.Enabled = True
             cmdspeich.Enabled = True

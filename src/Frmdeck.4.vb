@@ -127,6 +127,8 @@ Partial Public Class Frmdeck
                 ' save date, 20 the list index and 24 sortDatum, which the lookup and sorting
                 ' below rely on.
                 Dgv1.Rows.Add(CInt(errMitID), Bezeichnung, tbZusatz.Text, tbStr.Text, tbOrt.Text, tbTel1.Text, tbTel2.Text, tbTel3.Text, tbFax.Text, tbBank.Text, tbBLZ.Text, tbKto.Text, tbAnspr.Text, tbEmail.Text, tbWeb.Text, RTBSonst.Text, tempGebDat, "", Format(Now, "dd.MM.yyyy"), Interv, aktListindex, tbuhrz.Text, TbIBAN.Text, Endtag, sortDatum)
+                AktListendatenzahl = AktListendatenzahl + 1
+                GB1.Text = "Liste '" & aktListenname & "'  " & AktListendatenzahl & " Datensätze"
 
                 ' Rows of other lists are hidden rather than removed, so visibility marks
                 ' membership of the open list.
@@ -273,7 +275,7 @@ Partial Public Class Frmdeck
         tbAnspr.Text = ""
         tbuhrz.Text = ""
         TbIBAN.Text = ""
-        LBLDatIndex.Text = "" : ChkAuto.Checked = False
+        LBLDatIndex.Text = "" : ChkAuto.Checked = False : CHKab50.Checked = False
         cmdspeich.Enabled = True
 
         neu = True
@@ -328,20 +330,21 @@ Partial Public Class Frmdeck
         AktListendatenzahl = AktListendatenzahl - 1
         GB1.Text = "Liste '" & aktListenname & "'  " & AktListendatenzahl & " Datensätze"
 
+        ' Zeilmerker must point at the row of the deleted entry.
+        Dgv1.Rows.RemoveAt(Zeilmerker)              'gelöschte Zeile weg
         If Dgv1.RowCount = 0 Then               'Alle Zeilen weg: Alles löschen
             cmdlösch.Enabled = False
 
             For i = 0 To Me.Controls.Count - 1
-                ' Only direct children of the form are checked, and the match is case-sensitive,
-                ' so TbIBAN and TBTermin are not cleared here.
+                ' The text boxes sit in the group boxes, not among the form's own controls, so this
+                ' finds none; Flexeinlesen below empties them as for any empty list.
                 If Me.Controls(i).Name.Substring(0, 2) = "tb" Then Me.Controls(i).Text = ""
             Next
             ChkAuto.Checked = False
+            Flexeinlesen()
 
         Else
             gefunden = False
-            ' Zeilmerker must point at the row of the deleted entry.
-            Dgv1.Rows.RemoveAt(Zeilmerker)              'gelöschte Zeile weg
 
             Try
                 Call Dgv1_Click(sender, e)
@@ -561,6 +564,8 @@ Fehler:     'Partnerdatenbank aktualisieren
                 ' dialog was cancelled.
                 System.IO.File.Copy(OpenFileDialog1.FileName, Anwendungspfad & "Daten\adrlist.mdb", True)
                 MessageBox.Show("Datenbank wurde in '\Daten\' zurückgesichert!", "Datensicherung", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                ' The list is shown anew from the restored database.
+                Flexeinlesen()
             End If
         End With
 
@@ -593,7 +598,7 @@ Fehler:     'Partnerdatenbank aktualisieren
         con.Open()
 
         Try
-            ' Removes every row of Daten regardless of list. The grid is not changed here.
+            ' Removes every row of Daten regardless of list.
             cmd.CommandText = "delete from Daten *.* "
             cmd.ExecuteNonQuery()             'ist die Anzahl gelöschter Zeilen
             con.Close()
@@ -601,6 +606,8 @@ Fehler:     'Partnerdatenbank aktualisieren
             MessageBox.Show(ex.Message)
             con.Close()
         End Try
+        ' The list is shown anew, now empty.
+        Flexeinlesen()
 
         'Partnerdatenbank aktualisieren
         If Entwicklungsmodus = False And nutzDBteilen = "1" Then Call PartnerDB_aktualisieren()

@@ -198,7 +198,7 @@ Partial Public Class Frmdeck
 
         Catch ex As Exception
             MessageBox.Show(ex.Message & Environment.NewLine & "Aktualisierung der automatischen Anzeige fehlgeschlagen! Möglicherweise ist keine gültige FTP-Verbindung angelegt (Einstellungen/Nutzer).")
-            FtpReq.Abort()
+            If FtpReq IsNot Nothing Then FtpReq.Abort()
             Exit Sub
         End Try
 
@@ -382,6 +382,8 @@ Partial Public Class Frmdeck
         FrmJournal.Dgv1.Columns(3).Width = 200
         FrmJournal.Dgv1.Columns(4).Width = 200
         FrmJournal.Dgv1.Columns(0).HeaderText = "X"
+        ' Column X is marked and unmarked by clicks only.
+        FrmJournal.Dgv1.Columns(0).ReadOnly = True
         FrmJournal.Dgv1.Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
         FrmJournal.Dgv1.Columns(1).HeaderText = "Name"
         FrmJournal.Dgv1.Columns(1).Name = "Name"
@@ -494,7 +496,7 @@ Partial Public Class Frmdeck
         Try
             While reader.Read()
 
-                FrmJournal.Dgv1.Rows.Add("", reader.Item("name").ToString, reader.Item("geb").ToString, reader.Item("tel").ToString, reader.Item("ort").ToString)
+                FrmJournal.Dgv1.Rows.Add("X", reader.Item("name").ToString, reader.Item("geb").ToString, reader.Item("tel").ToString, reader.Item("ort").ToString)
                 For s As Integer = 1 To 4
                     Dgv1.AutoResizeColumn(s)
                 Next
@@ -505,8 +507,11 @@ Partial Public Class Frmdeck
         End Try
         reader.Close()
         con.Close()
+        ' The rows of the last list count as chosen, so that its edits are written.
+        FrmJournal.LBLAnz.Text = FrmJournal.Dgv1.Rows.Count & " Datensätze"
         FrmJournal.LBLAuswAnz.Text = CStr(FrmJournal.Dgv1.Rows.Count)
         HandyListeErstellen = True
+        FrmJournal.FrmJournal_Auswahl()
         FrmJournal.Show()
         FrmJournal.BringToFront()
         Me.Cursor = Cursors.Default

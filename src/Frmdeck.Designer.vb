@@ -826,7 +826,7 @@ Partial Class Frmdeck
         '
         Me.tbuhrz.BackColor = System.Drawing.SystemColors.Window
         Me.tbuhrz.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.tbuhrz.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.tbuhrz.ForeColor = System.Drawing.Color.Maroon
         Me.tbuhrz.Location = New System.Drawing.Point(294, 86)
         Me.tbuhrz.Name = "tbuhrz"
         Me.tbuhrz.Size = New System.Drawing.Size(44, 23)
@@ -836,7 +836,7 @@ Partial Class Frmdeck
         '
         Me.lblUhrz.AutoSize = True
         Me.lblUhrz.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblUhrz.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.lblUhrz.ForeColor = System.Drawing.Color.Maroon
         Me.lblUhrz.Location = New System.Drawing.Point(235, 89)
         Me.lblUhrz.Name = "lblUhrz"
         Me.lblUhrz.Size = New System.Drawing.Size(53, 17)

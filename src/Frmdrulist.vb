@@ -45,6 +45,10 @@ Public Class FrmDruList
         End If
     End Sub
     Private Sub CmdOK_Click(sender As Object, e As EventArgs) Handles cmdOK.Click
+        If ChkList.CheckedItems.Count = 0 And DgvSpalten.Rows.Cast(Of DataGridViewRow).All(Function(z) z.IsNewRow) Then
+            MessageBox.Show("Keine Spalte ausgewählt!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Me.Cursor = Cursors.WaitCursor
         cmdOK.Enabled = False
         lblMeldung.Visible = True

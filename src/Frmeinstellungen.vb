@@ -296,10 +296,10 @@ Public Class FrmEinstellungen
 
     Private Sub CmdLogosuch_Click(sender As Object, e As EventArgs) Handles cmdLogosuch.Click
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            ' Take the file name after the last backslash, so "C:\Bilder\logo.png" yields
-            ' "logo.png".
+            ' Take the file name after the last backslash or slash, so "C:\Bilder\logo.png" and
+            ' "/home/anna/Bilder/logo.png" yield "logo.png".
             For i = OpenFileDialog1.FileName.Length - 1 To 0 Step -1
-                If OpenFileDialog1.FileName.Substring(i, 1) = "\" Then
+                If OpenFileDialog1.FileName.Substring(i, 1) = "\" Or OpenFileDialog1.FileName.Substring(i, 1) = "/" Then
                     row = OpenFileDialog1.FileName.Substring(i + 1, OpenFileDialog1.FileName.Length - i - 1)
                     Exit For
                 End If
@@ -414,6 +414,7 @@ Public Class FrmEinstellungen
                     PartnerDB_aktualisieren()
                     If Fehler Then
                         MessageBox.Show("Partnerdatenbank konnte nicht aktualisiert werden!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        con.Close()
                         Exit Sub
                     End If
                 End If
@@ -607,7 +608,6 @@ Public Class FrmEinstellungen
 
     Private Sub CmdDBteilen_Click(sender As Object, e As EventArgs) Handles CmdDBteilen.Click
         If ChkDBteilen.Checked Then
-            nutzDBteilen = "1"
             ' A shared name must have 3 to 8 characters and must not contain '.', '/', '\' or '_',
             ' because ".mdb" is appended to form the file name.
             If TbDBNam.Text.Length < 3 Then
@@ -622,6 +622,7 @@ Public Class FrmEinstellungen
                 MessageBox.Show("Im Datenbanknamen sind die Zeichen '. / \ _ ' nicht erlaubt!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
+            nutzDBteilen = "1"
             nutzDBName = TbDBNam.Text & ".mdb"
             ' The template adrlist.mdb is copied only when no database of that name exists yet, so
             ' an existing shared database is never overwritten.
@@ -648,6 +649,10 @@ Public Class FrmEinstellungen
             Exit Sub
         End Try
         con.Close()
+        ' Switched on or off, sharing takes effect at once, as Frmdeck_Load sets it at a start: the
+        ' list is shown from the database it names, and what is saved goes there.
+        DatenDB = Anwendungspfad & "Daten\" & If(nutzDBteilen = "1", nutzDBName, "adrlist.mdb")
+        Frmdeck.Flexeinlesen()
     End Sub
 
     Private Sub ChkDBteilen_CheckedChanged(sender As Object, e As EventArgs) Handles ChkDBteilen.CheckedChanged
@@ -715,9 +720,10 @@ Public Class FrmEinstellungen
     Private Sub CMDLogoLösch_Click(sender As Object, e As EventArgs) Handles CMDLogoLösch.Click
         DialogResult = MessageBox.Show("Logo wirklich löschen?", "löschen", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If DialogResult = DialogResult.Yes Then
-            ' Only the stored path is cleared; the copied logo file stays in the application
-            ' folder.
+            ' Only the stored path is cleared, also a logo chosen but not yet saved; the copied logo
+            ' file stays in the application folder.
             nutzLogo = ""
+            NeuLogo = False : üLogo = ""
             PbLogo.Image = Nothing
             ToolTip1.SetToolTip(PbLogo, "kein Logo")
             con.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & NutzDB

@@ -12,14 +12,14 @@ Public Class FrmListzuord
         End If
         Dim z As Integer
         z = 1
-        ' List names start at index 1; the scan stops at the first empty name or after index 100,
-        ' and the current list is left out as a target.
-        Do Until Listenname(z) = ""
-            If Listenname(z) <> aktListenname Then
+        ' List names start at index 1; a list made in this session stands at its own list index,
+        ' so every slot up to 100 is scanned and empty ones are skipped. The current list is left
+        ' out as a target.
+        Do Until z > 100
+            If Listenname(z) <> "" And Listenname(z) <> aktListenname Then
                 CBList.Items.Add(Listenname(z))
             End If
             z = z + 1
-            If z > 100 Then Exit Do
         Loop
         If CBList.Items.Count > 0 Then
             CBList.Text = CBList.Items(0).ToString
@@ -52,7 +52,7 @@ Public Class FrmListzuord
                 cmd.CommandText = "update Daten set listenindex = " & CInt(listindex) & ", ltztaktu = '" & Format(Now, "dd.MM.yyyy") & "' where index = " & aktIndex
                 Anzahl = cmd.ExecuteNonQuery()
             Else
-                cmd.CommandText = "insert into Daten (name, zusatz, str, ort, geb,tel1,tel2,tel3,fax,email,web,ansp,son1,bank,blz,kto,autogeb,ltztaktu,intervall, listenindex) values (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, '0', '" & Format(Now, "dd.MM.yyyy") & "', '0', '" & listindex & "')"
+                cmd.CommandText = "insert into Daten (name, zusatz, str, ort, geb,tel1,tel2,tel3,fax,email,web,ansp,son1,bank,blz,kto,iban,autogeb,ltztaktu,intervall, listenindex) values (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, '0', '" & Format(Now, "dd.MM.yyyy") & "', '0', '" & listindex & "')"
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@name", Frmdeck.tbName.Text)
                 cmd.Parameters.AddWithValue("@zusatz", Frmdeck.tbZusatz.Text)
@@ -70,6 +70,7 @@ Public Class FrmListzuord
                 cmd.Parameters.AddWithValue("@bank", Frmdeck.tbBank.Text)
                 cmd.Parameters.AddWithValue("@blz", Frmdeck.tbBLZ.Text)
                 cmd.Parameters.AddWithValue("@kto", Frmdeck.tbKto.Text)
+                cmd.Parameters.AddWithValue("@iban", Frmdeck.TbIBAN.Text)
                 Anzahl2 = cmd.ExecuteNonQuery()
                 cmd.Parameters.Clear()
                 cmd.CommandText = "select * from Daten"

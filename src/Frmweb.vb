@@ -5,4 +5,10 @@ Public Class Frmweb
         Me.Text = "Homepage " & Frmdeck.tbWeb.Text
         WebBrowser1.Navigate(Frmdeck.tbWeb.Text)
     End Sub
+
+    ''' <summary>Asked for again while it is open, the form shows the address now chosen.</summary>
+    Public Shadows Sub Show()
+        If Visible Then Frmweb_Load(Me, EventArgs.Empty)
+        MyBase.Show()
+    End Sub
 End Class

@@ -40,6 +40,15 @@ Public Class DienstTests
                 Klicken(Formulare.FrmEmail.cmdOK)
             End Sub)
         Assert.EndsWith("Email an 'abel@localhost' fehlgeschlagen!", Meldungen.Last())
+        ' A wrong password is refused at once.
+        nutzSSL = "1" : nutzKW = "falsch"
+        Dim Uhr = Stopwatch.StartNew()
+        Auf(Sub()
+                Klicken(Deck.EmailSendenToolStripMenuItem)
+                Klicken(Formulare.FrmEmail.cmdOK)
+            End Sub)
+        Assert.True(Uhr.Elapsed.TotalSeconds < 20)
+        Assert.EndsWith("Email an 'abel@localhost' fehlgeschlagen!", Meldungen.Last())
         nutzSMTP = ""
         Auf(Sub()
                 Klicken(Deck.EmailSendenToolStripMenuItem)
@@ -104,6 +113,13 @@ Public Class DienstTests
         Assert.Contains("Die neueste Version der automatischen Anzeige wurde erfolgreich installiert!", Meldungen)
         Starten(Sub() Vorbereiten(Date.UtcNow.AddDays(1)))
         Assert.Equal("alte Anzeige", File.ReadAllText(Pfad & "geb.exe"))
+        ' An FTP setting that is no address (saved from empty fields) is reported; the start goes on.
+        Starten(Sub()
+                    Vorbereiten(New Date(2020, 1, 1))
+                    Nutzer("update benutzer set ftpserver = 'ftp:///', ftpordner = '/'")
+                End Sub)
+        Assert.Contains(Meldungen, Function(m) m.Contains("Aktualisierung der automatischen Anzeige fehlgeschlagen!"))
+        Auf(Sub() Assert.True(Deck.Visible))
     End Sub
 
     <Fact>

@@ -15,11 +15,13 @@ Public Class EinstellungenTests
     <Fact>
     Public Sub Nutzerdaten_und_Logo_speichern_und_löschen()
         Starten(AddressOf MitEintrag)
-        Dim Logo = Path.Combine(Ordner, "C:\Bilder\logo.png")
+        ' Chosen by a path as Mono's file dialog gives it.
+        Dim Logo = Path.Combine(Ordner, "Bilder", "logo.png")
+        Directory.CreateDirectory(Path.GetDirectoryName(Logo))
         Using b As New Bitmap(40, 20)
             b.Save(Logo, Imaging.ImageFormat.Png)
         End Using
-        Dateien.Enqueue(Logo)
+        Dateien.Enqueue(Logo) : Dateien.Enqueue(Logo)
         Auf(Sub()
                 Klicken(Deck.cmdNutzer)
                 Einst.tbName.Text = "Anna" : Einst.tbOrt.Text = "Bonn"
@@ -29,7 +31,15 @@ Public Class EinstellungenTests
                 Assert.Equal("Benutzeränderung gespeichert", Meldungen.Last())
             End Sub)
         Assert.Equal({"Anna", "Bonn", "privat", Pfad & "logo.png"}, Nutzer("select name, ort, erste_liste, logo from benutzer").Single())
-        Auf(Sub() Klicken(Einst.CMDLogoLösch))
+        ' The same logo again, not reused: it is copied under another name. Then it is deleted
+        ' before saving, and stays deleted.
+        Antworten.Enqueue(DialogResult.No)
+        Auf(Sub()
+                Klicken(Einst.cmdLogosuch)
+                Klicken(Einst.CMDLogoLösch)
+                Klicken(Einst.cmdNutzok)
+            End Sub)
+        Assert.True(File.Exists(Pfad & "logo1.png"))
         Assert.Equal("", Nutzer("select logo from benutzer").Single()(0))
     End Sub
 
@@ -48,6 +58,10 @@ Public Class EinstellungenTests
                 Einst.tblistNam.Text = "Verein"
                 Klicken(Einst.cmdListverwOK)
                 Assert.Contains("Verein", Deck.CBListen.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+                ' Offered at once as a target for an entry.
+                Klicken(Deck.cmdListänd)
+                Assert.Contains("Verein", Formulare.FrmListzuord.CBList.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+                Formulare.FrmListzuord.Close()
             End Sub)
         Assert.Single(Daten("select * from Listverz where name = 'Verein' and listenindex = 12 and termin = 'Adr'"))
         Daten("insert into Daten (name, intervall, listenindex) values ('Mitglied', '0', 12)")
@@ -85,13 +99,19 @@ Public Class EinstellungenTests
 
     <Fact>
     Public Sub Datenbank_teilen_mit_Namensregeln_und_wieder_aus()
-        Starten(AddressOf MitEintrag)
+        Starten(Sub()
+                    MitEintrag()
+                    Nutzer("update benutzer set ftpserver = 'ftp://127.0.0.1:2999/', ftpordner = 'db/'")
+                    File.Copy(Pfad & "Daten\adrlist.mdb", Pfad & "Daten\partner.mdb")
+                    Sql(Pfad & "Daten\partner.mdb", "insert into Daten (name, intervall, listenindex) values ('Vom Partner', '0', 1)")
+                End Sub)
         Auf(Sub()
                 Klicken(Deck.cmdPartner)
                 Einst.ChkDBteilen.Checked = True
                 Einst.TbDBNam.Text = "ab"
                 Klicken(Einst.CmdDBteilen)
                 Assert.Equal("Datenbankname muss mehr als 2 Zeichen haben!", Meldungen.Last())
+                Assert.NotEqual("1", nutzDBteilen)
                 Einst.TbDBNam.Text = "neunzeich"
                 Klicken(Einst.CmdDBteilen)
                 Assert.Equal("Datenbankname darf höchstens 8 Zeichen haben!", Meldungen.Last())
@@ -99,7 +119,24 @@ Public Class EinstellungenTests
                 Klicken(Einst.CmdDBteilen)
             End Sub)
         Assert.Equal({"1", "partner"}, Nutzer("select dbteilen, dbname from benutzer").Single())
-        Assert.True(File.Exists(Pfad & "Daten\partner.mdb"))
+        ' Shared at once: the list comes from the shared database and what is saved goes there.
+        ' With no server to take it, each new list reports the failed upload and the next can
+        ' still be made.
+        Auf(Sub()
+                Assert.Contains("Vom Partner", Deck.Dgv1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value.ToString()))
+                Klicken(Deck.cmdneu)
+                Deck.tbName.Text = "Geteilt"
+                Klicken(Deck.cmdspeich)
+                Klicken(Deck.cmdListen)
+                For Each Liste In {"Eins", "Zwei"}
+                    Klicken(Einst.cmdNeuList)
+                    Einst.tblistNam.Text = Liste
+                    Klicken(Einst.cmdListverwOK)
+                    Assert.Equal("Partnerdatenbank konnte nicht aktualisiert werden!", Meldungen.Last())
+                Next
+            End Sub)
+        Assert.Single(Sql(Pfad & "Daten\partner.mdb", "select * from Daten where name = 'Geteilt'"))
+        Assert.Equal(2, Sql(Pfad & "Daten\partner.mdb", "select * from Listverz where name in ('Eins', 'Zwei')").Count)
         Auf(Sub()
                 Klicken(Deck.cmdPartner)
                 Einst.ChkDBteilen.Checked = False

@@ -18,7 +18,10 @@ Public Class HauptfensterTests
 
     <Fact>
     Public Sub Liste_wählen_zeigt_ihre_Einträge_nach_Namen_und_ein_Eintrag_füllt_die_Felder()
-        Starten(AddressOf MitListePrivat)
+        Starten(Sub()
+                    MitListePrivat()
+                    Adresse("Ziegler", Liste:=3) : Adresse("Özdemir", Liste:=3) : Adresse("von Bergen", Liste:=3)
+                End Sub)
         Auf(Sub()
                 Assert.Equal({"Abel", "Meier", "Zeller"}, Namen())
                 Assert.Equal("Abel", Deck.tbName.Text)
@@ -26,7 +29,8 @@ Public Class HauptfensterTests
                 Klicken(Deck.Dgv1)
                 Assert.Equal("Ulm", Deck.tbOrt.Text)
                 Deck.CBListen.SelectedItem = "Geburtstage"
-                Assert.Equal({"Geburtstagskind"}, Namen())
+                ' Sorted as Jet sorts: without regard to case, in German order.
+                Assert.Equal({"Geburtstagskind", "Özdemir", "von Bergen", "Ziegler"}, Namen())
                 Assert.True(Deck.ChkAuto.Checked)
                 Assert.Equal("Geburtstag", Deck.Dgv1.Columns(16).HeaderText)
             End Sub)
@@ -39,6 +43,7 @@ Public Class HauptfensterTests
                 Klicken(Deck.cmdneu)
                 Deck.tbName.Text = "Neumann" : Deck.tbGeb.Text = "29.02."
                 Klicken(Deck.cmdspeich)
+                Assert.EndsWith("  4 Datensätze", Deck.GB1.Text)
                 Klicken(Deck.cmdMehrneu)
                 Deck.tbName.Text = "Erster" : Klicken(Deck.cmdspeich)
                 Assert.Equal("", Deck.tbName.Text)
@@ -62,7 +67,9 @@ Public Class HauptfensterTests
     Public Sub Falsches_Datum_und_Anzeige_ohne_Datum_werden_abgewiesen()
         Starten(AddressOf MitListePrivat)
         Auf(Sub()
+                Deck.CHKab50.Checked = True
                 Klicken(Deck.cmdneu)
+                Assert.False(Deck.CHKab50.Checked)
                 Deck.tbName.Text = "Falsch" : Deck.tbGeb.Text = "31.13."
                 Klicken(Deck.cmdspeich)
                 Assert.Equal("Falsches Datumsformat!", Meldungen.Last())
@@ -98,6 +105,7 @@ Public Class HauptfensterTests
                 Deck.CBListen.SelectedItem = "Termine " & Now.Year
                 Assert.Equal(Erwartet, Namen())
                 Assert.Equal("Termin", Deck.Dgv1.Columns(16).HeaderText)
+                Assert.True(Deck.tbuhrz.ForeColor.GetBrightness() < 0.5 And Deck.lblUhrz.ForeColor.GetBrightness() < 0.5)
                 Deck.TBTermin.Text = ""
                 Klicken(Deck.cmdspeich)
                 Assert.Equal("Kein Datum eingegeben!", Meldungen.Last())
@@ -131,12 +139,24 @@ Public Class HauptfensterTests
                 Klicken(Deck.cmdlösch)
                 Assert.Equal({"Meier", "Zeller"}, Namen())
                 Assert.Contains("2 Datensätze", Deck.GB1.Text)
+                ' The last entry of a list: the mask is emptied; an empty list shown leaves the
+                ' menu items for all lists usable once a list with entries is shown again.
+                Deck.CBListen.SelectedItem = "Geburtstage"
+                Klicken(Deck.cmdlösch)
+                Assert.Equal("", Deck.tbName.Text)
+                Deck.CBListen.SelectedItem = "privat"
+                Assert.True(Deck.DatenAusAllenListenToolStripMenuItem.Enabled)
             End Sub)
-        Assert.Empty(Daten("select * from Daten where name = 'Abel'"))
+        Assert.Empty(Daten("select * from Daten where name in ('Abel', 'Geburtstagskind')"))
+        Daten("insert into Daten (name, intervall, listenindex) values ('Anderswo', '0', 3)")
         Auf(Sub() Klicken(Deck.EinträgeDieserListeLöschenToolStripMenuItem))
         Assert.Contains("2 Datensätze aus privat gelöscht", Meldungen)
         Assert.Equal(1L, Daten("select count(*) from Daten").Single()(0))
-        Auf(Sub() Klicken(Deck.GesamteDatenbankLöschenToolStripMenuItem))
+        Auf(Sub()
+                Deck.CBListen.SelectedItem = "Geburtstage"
+                Klicken(Deck.GesamteDatenbankLöschenToolStripMenuItem)
+                Assert.Empty(Namen())
+            End Sub)
         Assert.Equal(0L, Daten("select count(*) from Daten").Single()(0))
     End Sub
 
@@ -164,7 +184,10 @@ Public Class HauptfensterTests
         Auf(Sub() Klicken(Deck.cmdlösch))
         Assert.Empty(Daten("select * from Daten where name = 'Abel'"))
         Dateien.Enqueue(Path.Combine(Ordner, Sicherung))
-        Auf(Sub() Klicken(Deck.SicherungZurückspielenToolStripMenuItem))
+        Auf(Sub()
+                Klicken(Deck.SicherungZurückspielenToolStripMenuItem)
+                Assert.Contains("Abel", Namen())
+            End Sub)
         Assert.Single(Daten("select * from Daten where name = 'Abel'"))
     End Sub
 
@@ -193,6 +216,12 @@ Public Class HauptfensterTests
         Auf(Sub()
                 Klicken(Deck.cmdsuch)
                 Dim Such = Formulare.FrmSuch
+                ' A new text searches from the first row, also above the current one.
+                Deck.Dgv1.CurrentCell = Deck.Dgv1.Rows(1).Cells(1)
+                Klicken(Deck.Dgv1)
+                Such.tbSuch.Text = "abel"
+                Klicken(Such.cmdSuch)
+                Assert.Equal("Abel", Deck.tbName.Text)
                 Such.tbSuch.Text = "MEI"
                 Klicken(Such.cmdSuch)
                 Assert.Equal("Meier", Deck.tbName.Text)
@@ -205,6 +234,9 @@ Public Class HauptfensterTests
                 Assert.Equal("Kein Suchtext eingegeben!", Meldungen.Last())
                 Klicken(Deck.cmdWeb)
                 Assert.Equal("Homepage http://localhost/meiers", Formulare.Frmweb.Text)
+                Deck.tbWeb.Text = "http://localhost/anders"
+                Klicken(Deck.cmdWeb)
+                Assert.Equal("Homepage http://localhost/anders", Formulare.Frmweb.Text)
                 Deck.tbWeb.Text = ""
                 Klicken(Deck.cmdWeb)
                 Assert.Equal("keine Internetadresse angegeben!", Meldungen.Last())

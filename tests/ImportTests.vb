@@ -48,6 +48,7 @@ Public Class ImportTests
                 Assert.Equal("Keine Daten markiert!", Meldungen.Last())
                 Quelle.updvon.Value = 3 : Quelle.updbis.Value = 6
                 Klicken(Quelle.cmdVonBis)
+                Assert.EndsWith(" - 4 ausgewählt", Quelle.lblAnz.Text)
                 For Each Name In {"", New String("l"c, 21), "privat"}
                     Quelle.tbName.Text = Name
                     Klicken(Quelle.cmdOK)
@@ -58,7 +59,10 @@ Public Class ImportTests
             End Sub)
         Assert.Contains("Die Zeichenlänge der Spalte 'Sonstiges 1' wird auf 255 gekürzt!", Meldungen)
         Assert.Equal("Adressliste erfolgreich importiert!", Meldungen.Last())
-        Dim Index = Daten("select listenindex from Listverz where name = 'Kunden'").Single()(0)
+        ' The new list is offered at once, under its kind, and its name is taken.
+        Auf(Sub() Assert.Contains("Kunden", Deck.CBListen.Items.Cast(Of Object).Select(Function(o) o.ToString())))
+        Assert.Contains("Kunden", Listenname)
+        Dim Index = Daten("select listenindex from Listverz where name = 'Kunden' and termin = 'Adr'").Single()(0)
         Assert.Equal({"Abel", "Berg", "Cäsar"}, Daten("select name from Daten where listenindex = @0 order by name", Index).Select(Function(z) CStr(z(0))).ToArray())
         Assert.Equal({"Köln", "http://abel.example.org"}, Daten("select ort, web from Daten where name = 'Abel'").Single())
         Assert.Equal(255L, Daten("select length(son1) from Daten where name = 'Berg'").Single()(0))
@@ -134,7 +138,7 @@ Public Class ImportTests
     Public Sub Listenzugehörigkeit_verschieben_und_kopieren()
         Starten(Sub()
                     MitListePrivat()
-                    Daten("insert into Daten (name, ort, intervall, listenindex, ltztaktu) values ('Abel', 'Bonn', '0', 1, '01.01.2026')")
+                    Daten("insert into Daten (name, ort, iban, intervall, listenindex, ltztaktu) values ('Abel', 'Bonn', 'DE02120300000000202051', '0', 1, '01.01.2026')")
                 End Sub)
         Auf(Sub()
                 Klicken(Deck.cmdListänd)
@@ -150,7 +154,7 @@ Public Class ImportTests
             End Sub)
         Assert.Contains("Ein Datensatz wurde von 'privat' nach 'Geburtstage' kopiert.", Meldungen)
         Assert.Equal("Ein Datensatz wurde von 'privat' nach 'Geburtstage' verschoben.", Meldungen.Last())
-        Assert.Equal(2L, Daten("select count(*) from Daten where name = 'Abel' and listenindex = 3").Single()(0))
+        Assert.Equal(2L, Daten("select count(*) from Daten where name = 'Abel' and listenindex = 3 and iban = 'DE02120300000000202051'").Single()(0))
         Assert.Empty(Daten("select * from Daten where name = 'Abel' and listenindex = 1"))
     End Sub
 End Class

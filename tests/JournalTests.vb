@@ -37,7 +37,7 @@ Public Class JournalTests
                 Assert.Equal("Köln", Journal.Dgv1.Rows(0).Cells("ort").Value)
                 Assert.Equal("Adressbuch - Liste 'privat'", Journal.TBÜberschrift.Text)
                 Assert.Equal("2 Datensätze", Journal.LBLAnz.Text)
-                Journal.Close()
+                ' Chosen while the journal is open, it shows the new choice.
                 Klicken(Deck.DatenAusAllenListenToolStripMenuItem)
                 Assert.Equal({"Abel", "Gast", "Zorn"}, Spalte(0))
             End Sub)
@@ -53,9 +53,12 @@ Public Class JournalTests
                 End Sub)
         Dim Export = Path.Combine(Ordner, "liste.csv")
         Auf(Sub()
+                Klicken(Deck.DatenDieserListeToolStripMenuItem)
                 Klicken(Deck.ToolStripButtonDruck)
                 Dim Wahl = Formulare.FrmDruList
                 Wahl.ChkList.SetItemChecked(0, False)
+                Klicken(Wahl.cmdOK)
+                Assert.Equal("Keine Spalte ausgewählt!", Meldungen.Last())
                 Wahl.ChkList.SetItemChecked(Wahl.ChkList.Items.IndexOf("Name"), True)
                 Wahl.ChkList.SetItemChecked(Wahl.ChkList.Items.IndexOf("Ort"), True)
                 Klicken(Wahl.cmdneuSpalt)
@@ -100,6 +103,9 @@ Public Class JournalTests
                 Assert.Equal("Weg 1" & vbCrLf & "Köln", Spalte(4)(0))
                 Zelle_klicken(0)
                 Assert.Equal("1", Journal.LBLAuswAnz.Text)
+                ' Column X is not edited, only marked and unmarked by clicks.
+                Journal.Dgv1.CurrentCell = Journal.Dgv1.Rows(0).Cells(0)
+                Assert.False(Journal.Dgv1.BeginEdit(True))
                 Klicken(Journal.BTNAlle)
                 Assert.Equal("3", Journal.LBLAuswAnz.Text)
                 Klicken(Journal.BTNKeine)
@@ -116,6 +122,7 @@ Public Class JournalTests
         Auf(Sub()
                 Klicken(Deck.BearbeitenToolStripMenuItem1)
                 Assert.Equal({"Abel"}, Spalte(1))
+                Assert.Equal({"1 Datensätze", "1 ausgewählt"}, {Journal.LBLAnz.Text, Journal.LBLAusw.Text})
                 Klicken(Journal.BTNKeine)
                 Dim Fenster = Journal
                 Fenster.Close()
@@ -139,7 +146,7 @@ Public Class JournalTests
                 Warten(Function() Fenster.IsDisposed)
                 Klicken(Deck.BearbeitenToolStripMenuItem1)
                 Assert.Equal({"Zorn"}, Spalte(1))
-                Klicken(Journal.BTNAlle)
+                ' The rows of the last list count as chosen: closing writes them.
                 Fenster = Journal
                 Fenster.Close()
                 Warten(Function() Fenster.IsDisposed)

@@ -24,17 +24,23 @@ Public Module Programm
     Private Oberfläche As Control
     Private ReadOnly Bereit As New ManualResetEvent(False)
 
+    Private Startfehler As Exception
+
     Private Sub UIThread()
-        ' The program is German: dates such as "24.12.2026" are read and written as on a German system.
-        Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("de-DE")
-        Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.DefaultThreadCurrentCulture
-        Oberfläche = New Control()
-        Oberfläche.CreateControl()
-        Dim Uhr As New System.Windows.Forms.Timer With {.Interval = 40}
-        AddHandler Uhr.Tick, AddressOf Antworten_geben
-        Uhr.Start()
+        Try
+            ' The program is German: dates such as "24.12.2026" are read and written as on a German system.
+            Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("de-DE")
+            Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.DefaultThreadCurrentCulture
+            Oberfläche = New Control()
+            Oberfläche.CreateControl()
+            Dim Uhr As New System.Windows.Forms.Timer With {.Interval = 40}
+            AddHandler Uhr.Tick, AddressOf Antworten_geben
+            Uhr.Start()
+        Catch ex As Exception
+            Startfehler = ex
+        End Try
         Bereit.Set()
-        System.Windows.Forms.Application.Run()
+        If Startfehler Is Nothing Then System.Windows.Forms.Application.Run()
     End Sub
 
     ''' <summary>Runs the action on the UI thread and passes on what it throws.</summary>
@@ -43,7 +49,12 @@ Public Module Programm
             Dim t As New Thread(AddressOf UIThread) With {.IsBackground = True}
             t.SetApartmentState(ApartmentState.STA)
             t.Start()
-            Bereit.WaitOne()
+            Dim Gestartet = Bereit.WaitOne(TimeSpan.FromMinutes(1))
+            If Not Gestartet OrElse Startfehler IsNot Nothing Then
+                Dim Grund = If(Startfehler Is Nothing, "keine Antwort", Startfehler.ToString())
+                Oberfläche = Nothing : Startfehler = Nothing : Bereit.Reset()
+                Throw New TimeoutException("Die Oberfläche startet nicht: " & Grund)
+            End If
         End If
         Dim Fehler As Exception = Nothing
         Dim Lauf = Oberfläche.BeginInvoke(New MethodInvoker(Sub()

@@ -2,9 +2,11 @@
 ' compiled into the exe (Mono's own System.Data.OleDb is not implemented). The .mdb files are
 ' SQLite files; Mono.Data.Sqlite does the real work. Only "Data Source=" of a Jet connection
 ' string is used, "?" parameters are bound by position, and the Jet SQL the program sends
-' (bare "index", "delete from X *.*", [brackets]) is passed on in SQLite's form.
+' (bare "index", "delete from X *.*", [brackets]) is passed on in SQLite's form. Text is sorted as
+' Jet sorts it: without regard to case, in the order of the language the program runs in.
 Imports System.IO
 Imports System.Text
+Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 
 Namespace Global.System.Data.OleDb
@@ -14,6 +16,10 @@ Namespace Global.System.Data.OleDb
 
         Private Verbindung As SqliteConnection
         Private Verbindungstext As String = ""
+
+        Shared Sub New()
+            SqliteFunction.RegisterFunction(GetType(JetSortierung))
+        End Sub
 
         Public Sub New()
         End Sub
@@ -178,7 +184,15 @@ Namespace Global.System.Data.OleDb
                     k += 1
                 End If
             End While
-            Return aus.ToString()
+            Return Sortiert(aus.ToString())
+        End Function
+
+        ''' <summary>Each term of an "order by" at the end of the statement sorts text by JetSortierung.</summary>
+        Private Shared Function Sortiert(ByVal sql As String) As String
+            Dim m As Match = Regex.Match(sql, "\border\s+by\s+(.+)$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            If Not m.Success Then Return sql
+            Dim Begriffe = m.Groups(1).Value.Split(","c).Select(Function(b) Regex.Replace(b.Trim(), "^(.*?)(\s+(asc|desc))?$", "$1 collate jet$2", RegexOptions.IgnoreCase))
+            Return sql.Substring(0, m.Groups(1).Index) & String.Join(", ", Begriffe)
         End Function
 
         Private Function SqliteBefehl() As SqliteCommand
@@ -202,6 +216,16 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
+    End Class
+
+    ''' <summary>Jet's order of text: without regard to case, in the current culture (de-DE).</summary>
+    <SqliteFunction(Name:="jet", FuncType:=FunctionType.Collation)>
+    Public Class JetSortierung
+        Inherits SqliteFunction
+
+        Public Overrides Function Compare(ByVal param1 As String, ByVal param2 As String) As Integer
+            Return String.Compare(param1, param2, StringComparison.CurrentCultureIgnoreCase)
+        End Function
     End Class
 
     Public Class OleDbDataReader

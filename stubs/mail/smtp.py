@@ -14,7 +14,8 @@ tls.set_ciphers('DEFAULT:@SECLEVEL=0')
 
 def pruefen(server, session, envelope, mechanism, auth_data):
     ok = auth_data.login.decode() == user and auth_data.password.decode() == password
-    return AuthResult(success=ok)
+    # handled=False: a refused login is answered with 535 at once.
+    return AuthResult(success=ok, handled=False)
 
 
 Controller(Mailbox(maildir), hostname='localhost', port=int(port), tls_context=tls, require_starttls=True,
