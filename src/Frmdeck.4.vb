@@ -334,13 +334,9 @@ Partial Public Class Frmdeck
         Dgv1.Rows.RemoveAt(Zeilmerker)              'gelöschte Zeile weg
         If Dgv1.RowCount = 0 Then               'Alle Zeilen weg: Alles löschen
             cmdlösch.Enabled = False
-
-            For i = 0 To Me.Controls.Count - 1
-                ' The text boxes sit in the group boxes, not among the form's own controls, so this
-                ' finds none; Flexeinlesen below empties them as for any empty list.
-                If Me.Controls(i).Name.Substring(0, 2) = "tb" Then Me.Controls(i).Text = ""
-            Next
             ChkAuto.Checked = False
+            ' The text boxes sit in the group boxes, not among the form's own controls: the list
+            ' is shown anew, which empties them as for any empty list.
             Flexeinlesen()
 
         Else
