@@ -85,8 +85,7 @@ Public Class FrmBrief
             Startzeile = 0
             PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
 
-            Drucksteuerung_zurücksetzen(PrintDocument1)
-            PrintDocument1.Print()
+            Drucken(PrintDocument1)
             PrintDocument1.Dispose()
             If speichern = True Then
 
@@ -128,7 +127,7 @@ ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginP
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object,
 ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        Druckeinheit_Mono(e)
+        Druckeinheit_Mono(PrintDocument1, e)
         Using SF As New StringFormat
             Using Pen1 As New Pen(Color.Black, 0.3)
                 Using Font1 As New Font("Arial", 11, FontStyle.Regular)

@@ -94,8 +94,7 @@ Public Class FrmJournal
 
     Private Sub PBDruck_Click(sender As Object, e As EventArgs) Handles PBDruck.Click
         If CHKDruck.Checked Then
-            Drucksteuerung_zurücksetzen(PrintDocument1)
-            If PrintDialog1.ShowDialog() = DialogResult.OK Then PrintDocument1.Print()
+            If PrintDialog1.ShowDialog() = DialogResult.OK Then Drucken(PrintDocument1)
         End If
         If chkExport.Checked Then
             SaveFileDialog1.FileName = TBÜberschrift.Text.Replace("'", "") & ".csv"

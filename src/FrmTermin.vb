@@ -144,8 +144,7 @@ Public Class FrmTermin
             ' The chosen printer settings are passed on; BeginPrint still forces portrait and its
             ' own margins.
             PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
-            Drucksteuerung_zurücksetzen(PrintDocument1)
-            PrintDocument1.Print()
+            Drucken(PrintDocument1)
         End If
     End Sub
 
@@ -223,7 +222,7 @@ Public Class FrmTermin
         Next
     End Sub
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        Druckeinheit_Mono(e)
+        Druckeinheit_Mono(PrintDocument1, e)
 
         Using Überschriftfont As Font = New Font("Arial", 12, FontStyle.Bold)
             Using nutzNamFont As Font = New Font("Arial", 9, FontStyle.Regular)
@@ -328,8 +327,8 @@ Public Class FrmTermin
                                                 Else
                                                     e.Graphics.DrawString(cell, nutzNamFont, Brushes.Black, rect, formatstring)
                                                 End If
-                                                total += zellenBreite
                                             End If
+                                            total += zellenBreite
                                         End If
 
                                     Next

@@ -526,7 +526,7 @@ Partial Public Class Frmdeck
 
         If (PrintDialog1.ShowDialog() = DialogResult.OK) Then
             PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
-            PrintDocument1.Print()
+            Drucken(PrintDocument1)
         End If
 
     End Sub

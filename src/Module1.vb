@@ -427,24 +427,44 @@ Module Module1
     ''' <summary>
     ''' Mono's print preview and print dialog leave their print controller on the document, a
     ''' PrintControllerWithStatusDialog around the preview or around the earlier controller, where
-    ''' .NET puts the earlier one back: a print after a preview would go into the preview again, and
-    ''' a preview after a print to the printer. Before each print and preview the standard one is
-    ''' put back.
+    ''' .NET puts the earlier one back: a preview would go into that controller again. Before each
+    ''' preview the standard one is put back.
     ''' </summary>
     Sub Drucksteuerung_zurücksetzen(ByVal Dokument As PrintDocument)
         If TypeOf Dokument.PrintController Is PrintControllerWithStatusDialog Then Dokument.PrintController = New StandardPrintController()
     End Sub
 
     ''' <summary>
-    ''' Mono reports no printable area and places printed text in points whatever the page unit,
-    ''' lines in hundredths of an inch. In points, scaled to hundredths, both sit where the code
-    ''' computes them in hundredths (the type at 0.72 of its size). Each page starts anew, as Mono
-    ''' keeps the transform from page to page.
+    ''' Prints with the standard print controller. With "Print to file" ticked in the print dialog,
+    ''' Mono's status-dialog controller asks for the file's name, as Windows does (without a name
+    ''' Mono ends the process); its Cancel ends this print only. The standard controller is put
+    ''' back afterwards, so that a print to a file name that the program sets asks nothing.
     ''' </summary>
-    Sub Druckeinheit_Mono(ByVal e As PrintPageEventArgs)
+    Sub Drucken(ByVal Dokument As PrintDocument)
+        Dokument.PrintController = New StandardPrintController()
+        If Dokument.PrinterSettings.PrintToFile Then Dokument.PrintController = New PrintControllerWithStatusDialog(Dokument.PrintController)
+        Try
+            Dokument.Print()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
+            Dokument.PrintController = New StandardPrintController()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Mono reports no printable area and ignores OriginAtMargins. On the printer's page it places
+    ''' text in points whatever the page unit, lines in hundredths of an inch: in points, scaled to
+    ''' hundredths, both sit where the code computes them in hundredths (the type at 0.72 of its
+    ''' size). The preview draws in hundredths already. Both start at the margins where the document
+    ''' asks for that. Each page starts anew, as Mono keeps the transform from page to page.
+    ''' </summary>
+    Sub Druckeinheit_Mono(ByVal Dokument As PrintDocument, ByVal e As PrintPageEventArgs)
         If e.PageSettings.PrintableArea.Height = 0 Then
-            e.Graphics.PageUnit = GraphicsUnit.Point
-            e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+            Dim Maßstab As Single = If(Dokument.PrintController.IsPreview, 1, 0.72F)
+            Dim Rand = If(Dokument.OriginAtMargins, e.PageSettings.Margins, New Margins(0, 0, 0, 0))
+            If Not Dokument.PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.Transform = New Drawing2D.Matrix(Maßstab, 0, 0, Maßstab, Rand.Left * Maßstab, Rand.Top * Maßstab)
         End If
     End Sub
 

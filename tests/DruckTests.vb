@@ -12,6 +12,16 @@ Public Class DruckTests
         Dim Text = Gedruckt(Sub() Auf(Sub() Klicken(Deck.GewähltenDatensatzDruckenToolStripMenuItem)))
         Assert.Contains("Abel", Text)
         Assert.Contains("17.03.1985", Text)
+        ' "Print to file": into the file that the user names; a Cancel there ends the print only.
+        Dim Datei = Path.Combine(Ordner, "eintrag.ps")
+        Dateien.Enqueue(Datei)
+        InDatei = True
+        Auf(Sub()
+                Klicken(Deck.GewähltenDatensatzDruckenToolStripMenuItem)
+                Klicken(Deck.GewähltenDatensatzDruckenToolStripMenuItem)
+            End Sub)
+        Assert.StartsWith("%!PS", File.ReadAllText(Datei))
+        Assert.Equal("The operation was canceled by the user", Meldungen.Last())
     End Sub
 
     <Fact>
@@ -29,6 +39,10 @@ Public Class DruckTests
                                            Klicken(Brief.CMDDruck)
                                        End Sub))
         Assert.Contains(Meldungen, Function(m) m.StartsWith("Vorschau"))
+        ' The preview shows the page as it prints: the footer at its foot.
+        Dim Seite = Vorschauseite
+        Dim Unten = Enumerable.Range(0, Seite.Height).Reverse().First(Function(y) Enumerable.Range(0, Seite.Width).Any(Function(x) Seite.GetPixel(x, y).GetBrightness() < 0.5))
+        Assert.True(Unten > 0.95 * Seite.Height, Unten & " von " & Seite.Height)
         ' Printed after the preview: every line, the whole sender block, footer and page numbers.
         Assert.Contains("12345 Musterstadt", Text)
         Assert.All(Enumerable.Range(1, 60), Sub(n) Assert.Matches("Zeile " & n & "\b", Text))
@@ -57,6 +71,8 @@ Public Class DruckTests
                                Klicken(Formulare.FrmBrief.CMDDruck)
                            End Sub))
         Assert.Contains("Drucker: Microsoft Print to PDF", Meldungen)
+        ' The body starts at the margins that the letter sets: 50 past the left margin of 50, one inch.
+        Assert.Equal(72.0, Links("Kurz").Single(), 1)
     End Sub
 
     <Fact>
@@ -68,6 +84,7 @@ Public Class DruckTests
                     For n = 1 To 45
                         Daten("insert into Daten (name, geb, intervall, listenindex) values (@0, '02.02.', @1, 11)", "Termin " & n, CStr(Now.Year + 1))
                     Next
+                    Daten("insert into Daten (name, geb, intervall, listenindex) values ('', '16.06.', @0, 11)", CStr(Now.Year + 1))
                 End Sub)
         Auf(Sub()
                 Klicken(Deck.GeburtstageTermineJahreslisteSortiertToolStripMenuItem)
@@ -100,5 +117,7 @@ Public Class DruckTests
         Assert.All(Enumerable.Range(1, 45), Sub(n) Assert.Matches("Termin " & n & "\b", Text))
         Assert.Contains("monatlich", Text)
         Assert.Contains("Seite 2 von 2", Text)
+        ' A row without Bezeichnung keeps its cells under their headers.
+        Assert.Equal(Links("02.02.").First(), Links("16.06.").Single(), 1)
     End Sub
 End Class

@@ -15,6 +15,12 @@ Public Module Programm
     Public ReadOnly Antworten As New Queue(Of DialogResult)
     Public ReadOnly Dateien As New Queue(Of String)
     Public ReadOnly Eingaben As New Queue(Of String)
+    ''' <summary>"Print to file" is ticked in the next print dialogs.</summary>
+    Public InDatei As Boolean
+    ''' <summary>The first page of the last preview, as the user sees it.</summary>
+    Public Vorschauseite As Bitmap
+    ''' <summary>The words of the last Gedruckt with their places in points (pdftotext -bbox).</summary>
+    Public Wörter As String
     Public Const Pfad As String = "C:\zendedor - Adressbuch\"
     ''' <summary>Folders of the stand-in servers that test.sh starts (FTP on 2122, SMTP on 2526).</summary>
     Public ReadOnly FtpOrdner As String = If(Environment.GetEnvironmentVariable("ADR_FTP"), "/tmp/adr-test-ftp")
@@ -113,12 +119,15 @@ Public Module Programm
                 Dim Dialog = CType(Feld(f, "owner"), PrintDialog)
                 Dim Liste = Steuerelemente(f).OfType(Of ComboBox).First()
                 If Liste.Items.Contains(Dialog.PrinterSettings.PrinterName) Then Liste.SelectedItem = Dialog.PrinterSettings.PrinterName
+                Steuerelemente(f).OfType(Of CheckBox).First(Function(c) c.Text.StartsWith("Print to fil")).Checked = InDatei
                 Meldungen.Add("Drucker: " & Liste.Text)
                 Steuerelemente(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
             ElseIf TypeOf f Is PrintPreviewDialog AndAlso f.Visible AndAlso f.Tag Is Nothing AndAlso Feld(CType(f, PrintPreviewDialog).PrintPreviewControl, "page_infos") IsNot Nothing Then
                 ' The preview is closed once it has made its pages, as the user sees them.
                 f.Tag = "beantwortet" : Beantwortet.Add(f)
-                Meldungen.Add("Vorschau: " & CType(f, PrintPreviewDialog).Document.DocumentName & ", " & CType(Feld(CType(f, PrintPreviewDialog).PrintPreviewControl, "page_infos"), Array).Length & " Seiten")
+                Dim Seiten = CType(Feld(CType(f, PrintPreviewDialog).PrintPreviewControl, "page_infos"), Printing.PreviewPageInfo())
+                Vorschauseite = New Bitmap(Seiten(0).Image)
+                Meldungen.Add("Vorschau: " & CType(f, PrintPreviewDialog).Document.DocumentName & ", " & Seiten.Length & " Seiten")
                 f.DialogResult = DialogResult.OK
             ElseIf f Is Module1.Inputbox AndAlso f.Visible AndAlso f.Tag Is Nothing Then
                 f.Tag = "beantwortet" : Beantwortet.Add(f)
@@ -179,13 +188,21 @@ Public Module Programm
             Stand = Jetzt
         Loop While Now < Ende
         Dim Text = ""
+        Wörter = ""
         For Each PdfDatei As String In Directory.GetFiles(PdfOrdner, "*.pdf").Except(Vorher)
-            Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & PdfDatei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Text &= p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
+            For Each Art In {"-layout", "-bbox"}
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", Art & " """ & PdfDatei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                If Art = "-layout" Then Text &= p.StandardOutput.ReadToEnd() Else Wörter &= p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+            Next
         Next
         Assert.False(String.IsNullOrWhiteSpace(Text))
         Return Text
+    End Function
+
+    ''' <summary>Where the printed word Wort starts, each time, in points from the paper's left edge.</summary>
+    Public Function Links(ByVal Wort As String) As Double()
+        Return Text.RegularExpressions.Regex.Matches(Wörter, "<word xMin=""([\d.]+)""[^>]*>" & Text.RegularExpressions.Regex.Escape(Wort) & "</word>").Cast(Of Text.RegularExpressions.Match).Select(Function(m) Double.Parse(m.Groups(1).Value, Globalization.CultureInfo.InvariantCulture)).ToArray()
     End Function
 
     ''' <summary>Lays out a new run folder and starts the main window on it.</summary>
@@ -207,7 +224,7 @@ Public Module Programm
                 Next
                 File.Copy(GetType(Frmdeck).Assembly.Location, Pfad & "Adressenverwaltung.exe")
                 Meldungen.Clear()
-                Antworten.Clear() : Dateien.Clear() : Eingaben.Clear()
+                Antworten.Clear() : Dateien.Clear() : Eingaben.Clear() : InDatei = False
                 If Vorbereiten IsNot Nothing Then Vorbereiten()
                 MyProject.Forms.Frmdeck.Show()
             End Sub)
