@@ -16,6 +16,11 @@ Public Class FrmQuelle
     Private xlWorkBook As Excel.Workbook = Nothing
     Private xlWorkSheet As Excel.Worksheet = Nothing
     Dim xlCells As Excel.Range = Nothing
+    ''' <summary>
+    ''' The list that the import writes into. Module1's neuListindex stays the next free index,
+    ''' with which FrmEinstellungen makes its next list.
+    ''' </summary>
+    Private neuListindex As Integer
 
 
     ''' <summary>
@@ -933,6 +938,7 @@ weiter:
                 Listenindex(neuListindex) = neuListindex.ToString
                 Listenname(neuListindex) = tbName.Text
                 Terminart(neuListindex) = If(neuTermin = 1, "Term", "Adr")
+                Module1.neuListindex = neuListindex + 1
             Catch ex As Exception
                 MessageBox.Show(ex.Message & Environment.NewLine & _
                                 "Eintragen der neuen Tabelle in die Tabellenliste fehlgeschlagen!")

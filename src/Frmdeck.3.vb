@@ -226,6 +226,11 @@ Partial Public Class Frmdeck
             tbAnspr.Text = ""
             tbuhrz.Text = ""
             TbIBAN.Text = ""
+            ' An empty list shows an empty mask and offers no entry to delete.
+            LBLDatIndex.Text = "" : ChkAuto.Checked = False : CHKab50.Checked = False
+            TBTermin.Text = "" : TBTerminname.Text = "" : UPDBis.Value = 1 : LBLbisMonat.Text = ""
+            chkIntervall.Checked = False : CHKDauertermin.Checked = False : CHKeinmalig.Checked = False : optMonatl.Checked = False : optViertelj.Checked = False
+            GewähltenDatensatzLöschenToolStripMenuItem.Enabled = False : cmdlösch.Enabled = False
             DatenDieserListeToolStripMenuItem.Enabled = False
             DatenAusAllenListenToolStripMenuItem.Enabled = False
             EinträgeDieserListeLöschenToolStripMenuItem.Enabled = False

@@ -142,7 +142,7 @@ Partial Public Class Frmdeck
                     Dgv1.Sort(Dgv1.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
                 End If
 
-                cmdlösch.Enabled = True
+                cmdlösch.Enabled = True : GewähltenDatensatzLöschenToolStripMenuItem.Enabled = True
             Else
                 con.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & DatenDB          'zieht die Datenbnka adrlist.mdb'
                 cmd.Connection = con
@@ -376,11 +376,6 @@ Fehler:     'Partnerdatenbank aktualisieren
 
             If Entwicklungsmodus = False And nutzDBteilen = "1" Then Call PartnerDB_aktualisieren()
 
-            For i = 0 To Dgv1.Rows.Count - 1
-                ' Rows are hidden, not removed, so they stay in the grid.
-                Dgv1.Rows(i).Visible = False                                    'Loeschen aus der Liste Dgv1
-            Next
-
             'Button einfrieren
             ListenzugehörigkeitÄndernToolStripMenuItem.Enabled = False
             GewähltenDatensatzLöschenToolStripMenuItem.Enabled = False
@@ -404,6 +399,8 @@ Fehler:     'Partnerdatenbank aktualisieren
         End Try
 
         con.Close()
+        ' The list is shown anew, now empty.
+        Flexeinlesen()
         Me.Cursor = Cursors.Default
 
     End Sub

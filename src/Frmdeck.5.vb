@@ -269,7 +269,8 @@ Partial Public Class Frmdeck
                 DialogResult = MessageBox.Show("Monatswechsel! Die Adressdatenbank wird in '" & Anwendungspfad & "Daten\arblist.mdb' gesichert.", "Monatswechsel", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             End If
 
-            If DialogResult = Windows.Forms.DialogResult.Yes Then
+            ' Only a Yes to that question copies, not one that another question left in DialogResult.
+            If ArbeitsMonat < CInt(Format(Now, "MM")) AndAlso DialogResult = Windows.Forms.DialogResult.Yes Then
                 File.Copy(Anwendungspfad & "Daten\" & nutzDBName, Anwendungspfad & "Daten\adrlist.mdb", True)
                 con.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & NutzDB
                 cmd.Connection = con
@@ -448,7 +449,7 @@ Partial Public Class Frmdeck
                 End If
                 FrmJournal.Dgv1.Rows.Add("", reader.Item("name").ToString, reader.Item("geb").ToString, tel1, str & vbCrLf & ort)
                 For s As Integer = 1 To 4
-                    Dgv1.AutoResizeColumn(s)
+                    FrmJournal.Dgv1.AutoResizeColumn(s)
                 Next
 
             End While
@@ -498,7 +499,7 @@ Partial Public Class Frmdeck
 
                 FrmJournal.Dgv1.Rows.Add("X", reader.Item("name").ToString, reader.Item("geb").ToString, reader.Item("tel").ToString, reader.Item("ort").ToString)
                 For s As Integer = 1 To 4
-                    Dgv1.AutoResizeColumn(s)
+                    FrmJournal.Dgv1.AutoResizeColumn(s)
                 Next
             End While
             FrmJournal.Dgv1.Sort(FrmJournal.Dgv1.Columns(1), System.ComponentModel.ListSortDirection.Ascending)

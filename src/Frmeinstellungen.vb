@@ -407,6 +407,9 @@ Public Class FrmEinstellungen
                 Listenindex(neuListindex) = neuListindex.ToString
                 Listenname(neuListindex) = tblistNam.Text
                 Terminart(neuListindex) = "Adr"
+                ' The counter advances only after the row and every in-memory copy were added, so
+                ' a failed insert reuses the same index next time.
+                neuListindex += 1
                 Dgv1.Sort(Dgv1.Columns(0), System.ComponentModel.ListSortDirection.Ascending)
                 ' The partner database is synchronised only for a shared database and never in
                 ' development mode.
@@ -415,6 +418,7 @@ Public Class FrmEinstellungen
                     If Fehler Then
                         MessageBox.Show("Partnerdatenbank konnte nicht aktualisiert werden!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         con.Close()
+                        Me.Cursor = Cursors.Default
                         Exit Sub
                     End If
                 End If
@@ -427,9 +431,6 @@ Public Class FrmEinstellungen
                 Next
                 lblHinweis.Visible = False
                 tblistNam.Enabled = False
-                ' The counter advances only after the row and every in-memory copy were added, so
-                ' a failed insert reuses the same index next time.
-                neuListindex += 1
             Catch ex As Exception
                 cmd.Parameters.Clear()
                 MessageBox.Show(ex.Message & Environment.NewLine & "Anlegen der neuen Adressliste fehlgeschlagen!")
@@ -464,6 +465,10 @@ Public Class FrmEinstellungen
                     Frmdeck.CBListen.Items.RemoveAt(ii)
                     Exit For
                 End If
+            Next
+            ' Nor is it offered any longer as the target of a move or copy (FrmListzuord).
+            For ii = 0 To 100
+                If Listenindex(ii) = CStr(IndexX) Then Listenname(ii) = "" : Listenindex(ii) = "" : Terminart(ii) = ""
             Next
             Dgv1.Rows.RemoveAt(Dgv1.CurrentRow.Index)
             If Dgv1.RowCount > 0 Then

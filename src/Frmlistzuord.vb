@@ -40,7 +40,7 @@ Public Class FrmListzuord
             con.Open()
             reader = cmd.ExecuteReader
             Do While reader.Read
-                ' If no list name matches, listindex stays empty; in the move branch CInt then
+                ' If no list name matches, listindex stays empty; in either branch CInt then
                 ' throws and the Catch reports it without changing anything.
                 If CStr(reader("name").ToString) = CBList.Text Then
                     listindex = CStr(reader("listenindex").ToString)
@@ -52,7 +52,7 @@ Public Class FrmListzuord
                 cmd.CommandText = "update Daten set listenindex = " & CInt(listindex) & ", ltztaktu = '" & Format(Now, "dd.MM.yyyy") & "' where index = " & aktIndex
                 Anzahl = cmd.ExecuteNonQuery()
             Else
-                cmd.CommandText = "insert into Daten (name, zusatz, str, ort, geb,tel1,tel2,tel3,fax,email,web,ansp,son1,bank,blz,kto,iban,autogeb,ltztaktu,intervall, listenindex) values (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, '0', '" & Format(Now, "dd.MM.yyyy") & "', '0', '" & listindex & "')"
+                cmd.CommandText = "insert into Daten (name, zusatz, str, ort, geb,tel1,tel2,tel3,fax,email,web,ansp,son1,bank,blz,kto,iban,autogeb,ltztaktu,intervall, listenindex) values (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, '0', '" & Format(Now, "dd.MM.yyyy") & "', '0', '" & CInt(listindex) & "')"
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@name", Frmdeck.tbName.Text)
                 cmd.Parameters.AddWithValue("@zusatz", Frmdeck.tbZusatz.Text)
@@ -99,6 +99,8 @@ Public Class FrmListzuord
             ' The moved row no longer belongs to the shown list, so it is hidden and the next
             ' visible row at or after the same position is selected and loaded.
             Frmdeck.Dgv1.CurrentRow.Visible = False
+            AktListendatenzahl -= 1
+            Frmdeck.GB1.Text = "Liste '" & aktListenname & "'  " & AktListendatenzahl & " Datensätze"
             For z = i To 1000
                 If z >= Frmdeck.Dgv1.RowCount Then Exit For
                 If Frmdeck.Dgv1.Rows(z).Visible = True Then
@@ -107,6 +109,8 @@ Public Class FrmListzuord
                     Exit For
                 End If
             Next
+            ' Without a visible row after it, the list is shown anew: its first row, or the empty list.
+            If Frmdeck.Dgv1.CurrentRow Is Nothing OrElse Not Frmdeck.Dgv1.CurrentRow.Visible Then Frmdeck.Flexeinlesen()
             MessageBox.Show("Ein Datensatz wurde von '" & aktListenname & "' nach '" & CBList.Text & "' verschoben.", "Listenänderung", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
         If Anzahl2 > 0 Then

@@ -71,6 +71,8 @@ Public Class EinstellungenTests
                 Einst.Dgv1_CellClick(Einst.Dgv1, Nothing)
                 Klicken(Einst.cmdLöschList)
                 Assert.DoesNotContain("Verein", Deck.CBListen.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+                Klicken(Deck.cmdListänd)
+                Assert.DoesNotContain("Verein", Formulare.FrmListzuord.CBList.Items.Cast(Of Object).Select(Function(o) o.ToString()))
             End Sub)
         Assert.Empty(Daten("select * from Listverz where name = 'Verein'"))
         Assert.Empty(Daten("select * from Daten where listenindex = 12"))
@@ -134,9 +136,10 @@ Public Class EinstellungenTests
                     Klicken(Einst.cmdListverwOK)
                     Assert.Equal("Partnerdatenbank konnte nicht aktualisiert werden!", Meldungen.Last())
                 Next
+                Assert.Equal(Cursors.Default, Einst.Cursor)
             End Sub)
         Assert.Single(Sql(Pfad & "Daten\partner.mdb", "select * from Daten where name = 'Geteilt'"))
-        Assert.Equal(2, Sql(Pfad & "Daten\partner.mdb", "select * from Listverz where name in ('Eins', 'Zwei')").Count)
+        Assert.Equal(2, Sql(Pfad & "Daten\partner.mdb", "select distinct listenindex from Listverz where name in ('Eins', 'Zwei')").Count)
         Auf(Sub()
                 Klicken(Deck.cmdPartner)
                 Einst.ChkDBteilen.Checked = False

@@ -143,19 +143,34 @@ Public Class HauptfensterTests
                 ' menu items for all lists usable once a list with entries is shown again.
                 Deck.CBListen.SelectedItem = "Geburtstage"
                 Klicken(Deck.cmdlösch)
-                Assert.Equal("", Deck.tbName.Text)
+                Assert.Equal({"", ""}, {Deck.tbName.Text, Deck.LBLDatIndex.Text})
                 Deck.CBListen.SelectedItem = "privat"
                 Assert.True(Deck.DatenAusAllenListenToolStripMenuItem.Enabled)
+                ' An empty list shown after one with entries offers no entry to delete.
+                Deck.CBListen.SelectedItem = "Geburtstage"
+                Assert.False(Deck.cmdlösch.Enabled Or Deck.GewähltenDatensatzLöschenToolStripMenuItem.Enabled)
+                Assert.Equal("", Deck.LBLDatIndex.Text)
+                Deck.CBListen.SelectedItem = "privat"
             End Sub)
         Assert.Empty(Daten("select * from Daten where name in ('Abel', 'Geburtstagskind')"))
         Daten("insert into Daten (name, intervall, listenindex) values ('Anderswo', '0', 3)")
         Auf(Sub() Klicken(Deck.EinträgeDieserListeLöschenToolStripMenuItem))
         Assert.Contains("2 Datensätze aus privat gelöscht", Meldungen)
         Assert.Equal(1L, Daten("select count(*) from Daten").Single()(0))
+        Adresse("Müller", "", "25.12.", 11, "jährlich")
         Auf(Sub()
-                Deck.CBListen.SelectedItem = "Geburtstage"
+                ' The emptied list is shown anew: a new entry is its first.
+                Klicken(Deck.cmdneu)
+                Deck.tbName.Text = "Neu"
+                Klicken(Deck.cmdspeich)
+                Assert.EndsWith("  1 Datensätze", Deck.GB1.Text)
+                Deck.CBListen.SelectedItem = "Termine " & Now.Year
+                Assert.Equal("Müller", Deck.TBTerminname.Text)
                 Klicken(Deck.GesamteDatenbankLöschenToolStripMenuItem)
                 Assert.Empty(Namen())
+                ' The mask of the empty list is empty, the appointment's too.
+                Assert.Equal({"", ""}, {Deck.TBTerminname.Text, Deck.TBTermin.Text})
+                Assert.False(Deck.CHKDauertermin.Checked)
             End Sub)
         Assert.Equal(0L, Daten("select count(*) from Daten").Single()(0))
     End Sub
@@ -193,6 +208,18 @@ Public Class HauptfensterTests
 
     <Fact>
     Public Sub Datenbankinfo_und_Monatswechsel_beim_Schließen()
+        Starten(AddressOf MitListePrivat)
+        ' No month change due: the Yes that deleting left copies no partner database over adrlist.mdb.
+        Auf(Sub()
+                File.Copy(Pfad & "Daten\adrlist.mdb", Pfad & "Daten\partner.mdb")
+                Klicken(Deck.cmdlösch)
+                nutzDBteilen = "1" : nutzDBName = "partner.mdb" : ArbeitsMonat = CInt(Format(Now, "MM"))
+                Dim Fenster = Deck
+                Fenster.Close()
+                Warten(Function() Fenster.IsDisposed)
+            End Sub)
+        Assert.Empty(Daten("select * from Daten where name = 'Abel'"))
+        Assert.DoesNotContain(Meldungen, Function(m) m.StartsWith("Monatswechsel!"))
         Starten(AddressOf MitListePrivat)
         Auf(Sub()
                 Klicken(Deck.DatenbankindoToolStripMenuItem)

@@ -75,6 +75,7 @@ Public Class ImportTests
         Sql(Mdb, "create table Kunden (nr integer primary key, name text, ort text, listenindex text)")
         Sql(Mdb, "insert into Kunden (name, ort, listenindex) values ('Amsel', 'Hof', '5'), ('Drossel', 'Gera', '6'), ('Fink', 'Suhl', '5')")
         Auf(Sub()
+                Klicken(Deck.cmdListen)
                 Öffnen(Excel("adressen.xls"), "Kunden")
                 Zuordnen(1, Quelle.chkName) : Zuordnen(2, Quelle.chkStr)
                 Klicken(Quelle.cmdAlle)
@@ -87,7 +88,12 @@ Public Class ImportTests
                 Zuordnen(1, Quelle.chkName) : Zuordnen(2, Quelle.chkOrt)
                 Quelle.DGVListen.CurrentCell = Quelle.DGVListen.Rows(1).Cells(0)
                 Klicken(Quelle.cmdOK)
+                ' A list made in Einstellungen, open all the while, gets an index that no list has.
+                Klicken(Formulare.FrmEinstellungen.cmdNeuList)
+                Formulare.FrmEinstellungen.tblistNam.Text = "Verein"
+                Klicken(Formulare.FrmEinstellungen.cmdListverwOK)
             End Sub)
+        Assert.Equal(12L, Daten("select listenindex from Listverz where name = 'Verein'").Single()(0))
         ' The header row of the sheet is imported too when all rows are marked, as the code does.
         Assert.Equal({"Abel", "Berg", "Cäsar", "Name", "Zorn"}, Daten("select name from Daten where listenindex = 1 order by name").Select(Function(z) CStr(z(0))).ToArray())
         Assert.Equal({"Amsel", "Fink"}, Daten("select name from Daten where listenindex = 3 order by name").Select(Function(z) CStr(z(0))).ToArray())
@@ -145,16 +151,31 @@ Public Class ImportTests
                 Dim Zuord = Formulare.FrmListzuord
                 Zuord.CBList.Text = "Geburtstage" : Zuord.optKop.Checked = True
                 Klicken(Zuord.cmdOK)
+                ' A name that is no list takes no copy.
+                Klicken(Deck.cmdListänd)
+                Zuord = Formulare.FrmListzuord
+                Zuord.CBList.Text = "Keine Liste" : Zuord.optKop.Checked = True
+                Klicken(Zuord.cmdOK)
+                Assert.EndsWith("Eintrag ändern fehlgeschlagen!", Meldungen.Last())
+                Zuord.Close()
                 Klicken(Deck.cmdListänd)
                 Zuord = Formulare.FrmListzuord
                 Zuord.CBList.Text = "Geburtstage" : Zuord.optVersch.Checked = True
                 Klicken(Zuord.cmdOK)
                 Assert.Equal({"Zorn"}, Deck.Dgv1.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Visible).Select(Function(r) r.Cells(1).Value.ToString()).ToArray())
                 Assert.Equal("Zorn", Deck.tbName.Text)
+                Assert.EndsWith("  1 Datensätze", Deck.GB1.Text)
+                ' The last row moved: the list shown is empty, its mask too.
+                Klicken(Deck.cmdListänd)
+                Zuord = Formulare.FrmListzuord
+                Zuord.CBList.Text = "Geburtstage" : Zuord.optVersch.Checked = True
+                Klicken(Zuord.cmdOK)
+                Assert.Equal({"", "Liste 'privat'  0 Datensätze"}, {Deck.tbName.Text, Deck.GB1.Text})
             End Sub)
         Assert.Contains("Ein Datensatz wurde von 'privat' nach 'Geburtstage' kopiert.", Meldungen)
         Assert.Equal("Ein Datensatz wurde von 'privat' nach 'Geburtstage' verschoben.", Meldungen.Last())
         Assert.Equal(2L, Daten("select count(*) from Daten where name = 'Abel' and listenindex = 3 and iban = 'DE02120300000000202051'").Single()(0))
         Assert.Empty(Daten("select * from Daten where name = 'Abel' and listenindex = 1"))
+        Assert.Empty(Daten("select * from Daten where listenindex = ''"))
     End Sub
 End Class

@@ -98,8 +98,12 @@ Public Class JournalTests
                     HandyFtp(2122)
                 End Sub)
         Auf(Sub()
+                Dim Breiten = Function() Deck.Dgv1.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Width).ToArray()
+                Dim Vorher = Breiten()
                 Klicken(Deck.NeuEinlesenToolStripMenuItem)
                 Assert.Equal({"Abel", "Gast", "Zorn"}, Spalte(1))
+                ' The phone list sizes the journal's columns, not the main window's.
+                Assert.Equal(Vorher, Breiten())
                 Assert.Equal("Weg 1" & vbCrLf & "Köln", Spalte(4)(0))
                 Zelle_klicken(0)
                 Assert.Equal("1", Journal.LBLAuswAnz.Text)
