@@ -204,6 +204,7 @@ Partial Public Class Frmdeck
             cmdlösch.Enabled = True
             cmdsuch.Enabled = True
             cmdspeich.Enabled = True
+            cmdListänd.Enabled = aktListenname <> "Termine"
             ' CurrentCell must be set first, because the click handler reads CurrentRow.
             Dgv1.CurrentCell = Dgv1.Rows(0).Cells(1)
             Dgv1_Click(sender, e)
@@ -231,6 +232,7 @@ Partial Public Class Frmdeck
             TBTermin.Text = "" : TBTerminname.Text = "" : UPDBis.Value = 1 : LBLbisMonat.Text = ""
             chkIntervall.Checked = False : CHKDauertermin.Checked = False : CHKeinmalig.Checked = False : optMonatl.Checked = False : optViertelj.Checked = False
             GewähltenDatensatzLöschenToolStripMenuItem.Enabled = False : cmdlösch.Enabled = False
+            ListenzugehörigkeitÄndernToolStripMenuItem.Enabled = False : cmdListänd.Enabled = False : cmdspeich.Enabled = False
             DatenDieserListeToolStripMenuItem.Enabled = False
             DatenAusAllenListenToolStripMenuItem.Enabled = False
             EinträgeDieserListeLöschenToolStripMenuItem.Enabled = False

@@ -290,7 +290,7 @@ Partial Public Class Frmdeck
                     Exit Sub
                 End If
 
-                File.Copy(Anwendungspfad & "Daten\" & nutzDBName, Anwendungspfad & "Daten\adrlist.mdb", True)
+                File.Copy(DatenDB, Anwendungspfad & "Daten\arblist.mdb", True)
                 con.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & NutzDB
                 cmd.Connection = con
                 con.Open()

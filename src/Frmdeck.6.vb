@@ -60,7 +60,7 @@ Partial Public Class Frmdeck
     ''' lands at 575.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-
+        Druckeinheit_Mono(PrintDocument1, e)
         Dim sf As New StringFormat
         Dim Drect As System.Drawing.Rectangle
         Using font As New Font("Arial", 12, FontStyle.Regular)

@@ -387,6 +387,7 @@ Public Class FrmEinstellungen
                     MessageBox.Show("Listenname schon vorhanden!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     tblistNam.Text = ""
                     tblistNam.Select()
+                    Me.Cursor = Cursors.Default
                     Exit Sub
                 End If
             Next

@@ -428,10 +428,12 @@ Module Module1
     ''' Mono's print preview and print dialog leave their print controller on the document, a
     ''' PrintControllerWithStatusDialog around the preview or around the earlier controller, where
     ''' .NET puts the earlier one back: a preview would go into that controller again. Before each
-    ''' preview the standard one is put back.
+    ''' preview the standard one is put back, and "Print to file" of an earlier print is taken off,
+    ''' as Mono's preview would ask for a file name for it.
     ''' </summary>
     Sub Drucksteuerung_zurücksetzen(ByVal Dokument As PrintDocument)
         If TypeOf Dokument.PrintController Is PrintControllerWithStatusDialog Then Dokument.PrintController = New StandardPrintController()
+        Dokument.PrinterSettings.PrintToFile = False
     End Sub
 
     ''' <summary>

@@ -8,10 +8,15 @@ Public Class DruckTests
 
     <Fact>
     Public Sub Gewählten_Datensatz_drucken()
-        Starten(AddressOf MitAbel)
+        Starten(Sub()
+                    MitAbel()
+                    Daten("update Daten set name = 'Abel und Sohn Gartenbau Landschaftsbau Baumschule Ende'")
+                End Sub)
         Dim Text = Gedruckt(Sub() Auf(Sub() Klicken(Deck.GewähltenDatensatzDruckenToolStripMenuItem)))
-        Assert.Contains("Abel", Text)
+        Assert.Contains("Baumschule Ende", Text)
         Assert.Contains("17.03.1985", Text)
+        ' From the margins: the label 40 past the left margin of 40, 0.8 inch.
+        Assert.Equal(57.6, Links("Name:").Single(), 1)
         ' "Print to file": into the file that the user names; a Cancel there ends the print only.
         Dim Datei = Path.Combine(Ordner, "eintrag.ps")
         Dateien.Enqueue(Datei)
@@ -119,5 +124,14 @@ Public Class DruckTests
         Assert.Contains("Seite 2 von 2", Text)
         ' A row without Bezeichnung keeps its cells under their headers.
         Assert.Equal(Links("02.02.").First(), Links("16.06.").Single(), 1)
+        ' After a print to file the preview shows the pages and asks for no file's name.
+        Dateien.Enqueue(Path.Combine(Ordner, "jahr.ps"))
+        InDatei = True
+        Auf(Sub()
+                Klicken(Formulare.FrmTermin.DruckenToolStripMenuItem1)
+                Klicken(Formulare.FrmTermin.DruckansichtToolStripMenuItem)
+            End Sub)
+        Assert.StartsWith("%!PS", File.ReadAllText(Path.Combine(Ordner, "jahr.ps")))
+        Assert.Equal("Vorschau: Adressenliste, 2 Seiten", Meldungen.Last())
     End Sub
 End Class

@@ -55,6 +55,7 @@ Public Class EinstellungenTests
                 Einst.tblistNam.Text = "privat"
                 Klicken(Einst.cmdListverwOK)
                 Assert.Equal("Listenname schon vorhanden!", Meldungen.Last())
+                Assert.Equal(Cursors.Default, Einst.Cursor)
                 Einst.tblistNam.Text = "Verein"
                 Klicken(Einst.cmdListverwOK)
                 Assert.Contains("Verein", Deck.CBListen.Items.Cast(Of Object).Select(Function(o) o.ToString()))

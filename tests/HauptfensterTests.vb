@@ -149,6 +149,8 @@ Public Class HauptfensterTests
                 ' An empty list shown after one with entries offers no entry to delete.
                 Deck.CBListen.SelectedItem = "Geburtstage"
                 Assert.False(Deck.cmdlösch.Enabled Or Deck.GewähltenDatensatzLöschenToolStripMenuItem.Enabled)
+                ' Nor an entry of another list to save or to move: "neu" makes "speichern" usable.
+                Assert.False(Deck.cmdspeich.Enabled Or Deck.ListenzugehörigkeitÄndernToolStripMenuItem.Enabled Or Deck.cmdListänd.Enabled)
                 Assert.Equal("", Deck.LBLDatIndex.Text)
                 Deck.CBListen.SelectedItem = "privat"
             End Sub)
@@ -164,6 +166,8 @@ Public Class HauptfensterTests
                 Deck.tbName.Text = "Neu"
                 Klicken(Deck.cmdspeich)
                 Assert.EndsWith("  1 Datensätze", Deck.GB1.Text)
+                ' With its first entry the list offers what a list with entries offers.
+                Assert.True(Deck.EinträgeDieserListeLöschenToolStripMenuItem.Enabled And Deck.DatenDieserListeToolStripMenuItem.Enabled And Deck.ListenzugehörigkeitÄndernToolStripMenuItem.Enabled And Deck.cmdListänd.Enabled)
                 Deck.CBListen.SelectedItem = "Termine " & Now.Year
                 Assert.Equal("Müller", Deck.TBTerminname.Text)
                 Klicken(Deck.GesamteDatenbankLöschenToolStripMenuItem)
