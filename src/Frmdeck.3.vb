@@ -195,16 +195,7 @@ Partial Public Class Frmdeck
 
 
         If Dgv1.RowCount > 0 Then
-            ListenzugehörigkeitÄndernToolStripMenuItem.Enabled = True
-            GewähltenDatensatzLöschenToolStripMenuItem.Enabled = True
-            EinträgeDieserListeLöschenToolStripMenuItem.Enabled = True
-            DatenDieserListeToolStripMenuItem.Enabled = True
-            DatenAusAllenListenToolStripMenuItem.Enabled = True
-            GesamteDatenbankLöschenToolStripMenuItem.Enabled = True
-            cmdlösch.Enabled = True
-            cmdsuch.Enabled = True
-            cmdspeich.Enabled = True
-            cmdListänd.Enabled = aktListenname <> "Termine"
+            Listeneinträge_anbieten()
             ' CurrentCell must be set first, because the click handler reads CurrentRow.
             Dgv1.CurrentCell = Dgv1.Rows(0).Cells(1)
             Dgv1_Click(sender, e)
@@ -273,6 +264,20 @@ Partial Public Class Frmdeck
                                      .ListSortDirection.Ascending)
         End If
 
+    End Sub
+
+    ''' <summary>What a list with entries offers; the toolbar's list change not in "Termine".</summary>
+    Private Sub Listeneinträge_anbieten()
+        ListenzugehörigkeitÄndernToolStripMenuItem.Enabled = True
+        GewähltenDatensatzLöschenToolStripMenuItem.Enabled = True
+        EinträgeDieserListeLöschenToolStripMenuItem.Enabled = True
+        DatenDieserListeToolStripMenuItem.Enabled = True
+        DatenAusAllenListenToolStripMenuItem.Enabled = True
+        GesamteDatenbankLöschenToolStripMenuItem.Enabled = True
+        cmdlösch.Enabled = True
+        cmdsuch.Enabled = True
+        cmdspeich.Enabled = True
+        cmdListänd.Enabled = aktListenname <> "Termine"
     End Sub
 
     ''' <summary>

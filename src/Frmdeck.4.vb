@@ -142,10 +142,8 @@ Partial Public Class Frmdeck
                     Dgv1.Sort(Dgv1.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
                 End If
 
-                cmdlösch.Enabled = True : GewähltenDatensatzLöschenToolStripMenuItem.Enabled = True
-                ' The list holds an entry now and offers what Flexeinlesen offers for such a list.
-                ListenzugehörigkeitÄndernToolStripMenuItem.Enabled = True : EinträgeDieserListeLöschenToolStripMenuItem.Enabled = True : DatenDieserListeToolStripMenuItem.Enabled = True
-                DatenAusAllenListenToolStripMenuItem.Enabled = True : GesamteDatenbankLöschenToolStripMenuItem.Enabled = True : cmdsuch.Enabled = True : cmdListänd.Enabled = aktListenname <> "Termine"
+                ' The list holds an entry now and offers what a list with entries offers.
+                Listeneinträge_anbieten()
             Else
                 con.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & DatenDB          'zieht die Datenbnka adrlist.mdb'
                 cmd.Connection = con
