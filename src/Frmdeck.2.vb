@@ -27,6 +27,11 @@ Partial Public Class Frmdeck
         NutzDB = Anwendungspfad & "Daten\adrnutz.mdb"
 
 
+        If Not File.Exists(NutzDB) Then
+            MessageBox.Show("Datenbank 'adrnutz.mdb' existiert nicht!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+
         ' Adds each missing column to "benutzer" once; on later starts the checks find them and
         ' skip.
         aktDB = NutzDB
@@ -52,11 +57,6 @@ Partial Public Class Frmdeck
             NeueSpalte()
         End If
 
-
-        If Not File.Exists(NutzDB) Then
-            MessageBox.Show("Datenbank 'adrnutz.mdb' existiert nicht!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Exit Sub
-        End If
         Nutzerladen()
 
         If nutzDBteilen = "1" Then
@@ -172,7 +172,8 @@ Partial Public Class Frmdeck
 
     Private Sub CBListen_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBListen.SelectedIndexChanged
         ' Funktion Listenauswahl geändert
-        If CBListen.SelectedItem.ToString.Contains("Termine") Then
+        ' The appointments are offered as "Termine" and the year; a list of its own name is that list.
+        If CBListen.SelectedItem.ToString.Contains("Termine") AndAlso Array.IndexOf(Listenname, CBListen.SelectedItem.ToString) < 0 Then
             aktListenname = "Termine"
         Else
             aktListenname = CBListen.SelectedItem.ToString

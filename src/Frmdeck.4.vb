@@ -197,11 +197,10 @@ Partial Public Class Frmdeck
         'Partnerdatenbank aktualisieren
         If Entwicklungsmodus = False And nutzDBteilen = "1" Then
             Call PartnerDB_aktualisieren()
-            ' This early return skips the reset below, so neu keeps its value and cmdneu stays
-            ' disabled.
+            ' The entry is saved in any case: the failed upload is reported and the saved row is
+            ' shown below, so the next save does not insert it again.
             If Fehler Then
                 MessageBox.Show("Partnerdatenbank konnte nicht aktualisiert werden!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                Exit Sub
             End If
         End If
 
@@ -514,9 +513,9 @@ Fehler:     'Partnerdatenbank aktualisieren
 
     Private Sub KopierenToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles KopierenToolStripMenuItem.Click
         Clipboard.Clear()
-        ' Clipboard.SetText throws on an empty string, so the active control must hold text.
+        ' Clipboard.SetText throws on an empty string, so an empty control leaves the clipboard empty.
         Meldung = Me.ActiveControl.Text
-        Clipboard.SetText(Meldung)
+        If Meldung <> "" Then Clipboard.SetText(Meldung)
     End Sub
 
 #End Region
@@ -576,8 +575,8 @@ Fehler:     'Partnerdatenbank aktualisieren
     Private Sub Cmdkop_Click(sender As Object, e As EventArgs) Handles cmdkop.Click
 
         Clipboard.Clear()
-        ' ClpbText must not be empty for the same reason.
-        Clipboard.SetText(ClpbText)
+        ' An empty ClpbText is not copied, for the same reason.
+        If ClpbText <> "" Then Clipboard.SetText(ClpbText)
 
     End Sub
 

@@ -195,6 +195,7 @@ Partial Public Class Frmdeck
             End With
             FtpResp = DirectCast(FtpReq.GetResponse, System.Net.FtpWebResponse)
             Serverdatum = FtpResp.LastModified.ToString("dd.MM.yyyy HH:mm")
+            FtpResp.Close()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message & Environment.NewLine & "Aktualisierung der automatischen Anzeige fehlgeschlagen! Möglicherweise ist keine gültige FTP-Verbindung angelegt (Einstellungen/Nutzer).")
@@ -228,8 +229,8 @@ Partial Public Class Frmdeck
                     Processes = System.Diagnostics.Process.GetProcessesByName("geb")
 
                     For Each proc As System.Diagnostics.Process In Processes
-                        Dim processName As String = proc.ProcessName
-                        File.Delete(processName)
+                        proc.Kill()
+                        proc.WaitForExit()
                     Next
 
                     If File.Exists(Anwendungspfad & "geb.exe") Then
@@ -265,12 +266,13 @@ Partial Public Class Frmdeck
         End If
 
         If Entwicklungsmodus = False And nutzDBteilen = "1" Then
-            If ArbeitsMonat < CInt(Format(Now, "MM")) Then 'ArchivDB aktualisieren
+            ' Any other month is a change, also from December to January.
+            If ArbeitsMonat <> CInt(Format(Now, "MM")) Then 'ArchivDB aktualisieren
                 DialogResult = MessageBox.Show("Monatswechsel! Die Adressdatenbank wird in '" & Anwendungspfad & "Daten\arblist.mdb' gesichert.", "Monatswechsel", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             End If
 
             ' Only a Yes to that question copies, not one that another question left in DialogResult.
-            If ArbeitsMonat < CInt(Format(Now, "MM")) AndAlso DialogResult = Windows.Forms.DialogResult.Yes Then
+            If ArbeitsMonat <> CInt(Format(Now, "MM")) AndAlso DialogResult = Windows.Forms.DialogResult.Yes Then
                 File.Copy(Anwendungspfad & "Daten\" & nutzDBName, Anwendungspfad & "Daten\adrlist.mdb", True)
                 con.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & NutzDB
                 cmd.Connection = con
@@ -284,7 +286,7 @@ Partial Public Class Frmdeck
                 con.Close()
             End If
         Else
-            If ArbeitsMonat = 12 And CInt(Format(Now, "MM")) = 1 Then 'ArchivDB aktualisieren
+            If ArbeitsMonat <> CInt(Format(Now, "MM")) Then 'ArchivDB aktualisieren
                 DialogResult = MessageBox.Show("Monatswechsel! Die Adressdatenbank wird in '" & Anwendungspfad & "Daten\arblist.mdb' gesichert.", "Monatswechsel", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 If DialogResult = Windows.Forms.DialogResult.No Then
                     Exit Sub
@@ -315,8 +317,10 @@ Partial Public Class Frmdeck
 
     Private Sub TBTermin_TextChanged(sender As Object, e As EventArgs) Handles TBTermin.TextChanged
         If neueListe = False Then
-            If TBTermin.Text.Length > 1 Then
-                UPDBis.Value = CDec(TBTermin.Text.Substring(0, 2))
+            ' Only a day that the end-day box can show is taken over.
+            Dim Tag As Integer
+            If TBTermin.Text.Length > 1 AndAlso Integer.TryParse(TBTermin.Text.Substring(0, 2), Tag) AndAlso Tag >= UPDBis.Minimum AndAlso Tag <= UPDBis.Maximum Then
+                UPDBis.Value = Tag
             End If
         End If
     End Sub
@@ -346,7 +350,10 @@ Partial Public Class Frmdeck
     End Sub
 
     Private Sub TBUhrz_TextChanged(sender As Object, e As EventArgs) Handles tbuhrz.TextChanged
+        ' The caret stays where it was, so the digits typed after a dot follow the colon.
+        Dim Stelle As Integer = tbuhrz.SelectionStart
         tbuhrz.Text = tbuhrz.Text.Replace(".", ":")
+        tbuhrz.SelectionStart = Stelle
     End Sub
 
     Private Sub TimerOK_Tick(sender As Object, e As EventArgs) Handles TimerOK.Tick
@@ -493,8 +500,8 @@ Partial Public Class Frmdeck
         cmd.Connection = con
         con.Open()
         cmd.CommandText = "select * from Handyliste"
-        reader = cmd.ExecuteReader()
         Try
+            reader = cmd.ExecuteReader()
             While reader.Read()
 
                 FrmJournal.Dgv1.Rows.Add("X", reader.Item("name").ToString, reader.Item("geb").ToString, reader.Item("tel").ToString, reader.Item("ort").ToString)

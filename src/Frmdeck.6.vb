@@ -159,6 +159,7 @@ Partial Public Class Frmdeck
 
             End Using
         End Using
+        sf.Dispose()
 
     End Sub
 End Class

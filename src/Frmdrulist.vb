@@ -127,6 +127,7 @@ Public Class FrmDruList
     End Sub
 
     Private Sub ChkList_ItemCheck(sender As Object, e As ItemCheckEventArgs) Handles ChkList.ItemCheck
-        cmdOK.Enabled = True
+        ' While a new column is being entered, OK stays off until it is added.
+        cmdOK.Enabled = Not tbSpTitel.Enabled
     End Sub
 End Class

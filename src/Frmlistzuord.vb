@@ -75,10 +75,11 @@ Public Class FrmListzuord
                 cmd.Parameters.Clear()
                 cmd.CommandText = "select * from Daten"
                 reader = cmd.ExecuteReader()
+                indexmerker = 0
                 Do While reader.Read
-                    ' indexmerker ends as the index of the last row the reader returns, and that
+                    ' indexmerker ends as the highest index, the one the insert just gave, and that
                     ' value becomes the id of the new grid row.
-                    indexmerker = CInt(reader("index").ToString)
+                    If CInt(reader("index").ToString) > indexmerker Then indexmerker = CInt(reader("index").ToString)
                 Loop
                 reader.Close()
             End If

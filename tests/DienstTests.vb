@@ -92,8 +92,12 @@ Public Class DienstTests
                 Klicken(Deck.cmdneu)
                 Deck.tbName.Text = "Neu"
                 Klicken(Deck.cmdspeich)
+                ' Saved all the same: the entry is shown, and saving again changes it.
+                Assert.Equal({"Neu", Cursors.Default}, {Deck.Dgv1.CurrentRow.Cells(1).Value, Deck.Cursor})
+                Klicken(Deck.cmdspeich)
             End Sub)
         Assert.Equal("Partnerdatenbank konnte nicht aktualisiert werden!", Meldungen.Last())
+        Assert.Single(Sql(Pfad & "Daten\partner.mdb", "select * from Daten where name = 'Neu'"))
     End Sub
 
     <Fact>
@@ -108,7 +112,14 @@ Public Class DienstTests
                               File.WriteAllText(Pfad & "geb.exe", "alte Anzeige")
                               File.SetLastWriteTimeUtc(Pfad & "geb.exe", Lokal)
                           End Sub
-        Starten(Sub() Vorbereiten(New Date(2020, 1, 1)))
+        ' The display program is running: it is ended before its file is replaced.
+        Dim Anzeige As Process = Nothing
+        Starten(Sub()
+                    Vorbereiten(New Date(2020, 1, 1))
+                    File.Copy("/bin/sleep", Path.Combine(Ordner, "geb"))
+                    Anzeige = Process.Start(Path.Combine(Ordner, "geb"), "300")
+                End Sub)
+        Assert.True(Anzeige.WaitForExit(10000))
         Assert.Equal("neue Anzeige", File.ReadAllText(Pfad & "geb.exe"))
         Assert.Contains("Die neueste Version der automatischen Anzeige wurde erfolgreich installiert!", Meldungen)
         Starten(Sub() Vorbereiten(Date.UtcNow.AddDays(1)))

@@ -106,12 +106,23 @@ Public Class HauptfensterTests
                 Assert.Equal(Erwartet, Namen())
                 Assert.Equal("Termin", Deck.Dgv1.Columns(16).HeaderText)
                 Assert.True(Deck.tbuhrz.ForeColor.GetBrightness() < 0.5 And Deck.lblUhrz.ForeColor.GetBrightness() < 0.5)
+                ' An appointment changed in the mask keeps its row, under its new name and date; a
+                ' time typed with a dot goes on after the colon.
+                Deck.Dgv1.CurrentCell = Deck.Dgv1.Rows(Array.IndexOf(Namen(), "Heiligabend")).Cells(1)
+                Klicken(Deck.Dgv1)
+                Deck.TBTerminname.Text = "Weihnachten" : Deck.TBTermin.Text = "25.12."
+                Deck.tbuhrz.Text = "" : Deck.tbuhrz.SelectedText = "9." : Deck.tbuhrz.SelectedText = "15"
+                Klicken(Deck.cmdspeich)
+                Assert.Equal({"Weihnachten", "25.12.", "9:15"}, {Deck.Dgv1.CurrentRow.Cells(1).Value, Deck.Dgv1.CurrentRow.Cells(16).Value, Deck.Dgv1.CurrentRow.Cells(21).Value})
+                ' A text that starts with no day of a month leaves the end day as it is.
+                Deck.TBTermin.Text = "xx.03." : Deck.TBTermin.Text = "45.03."
+                Assert.Equal(25D, Deck.UPDBis.Value)
                 Deck.TBTermin.Text = ""
                 Klicken(Deck.cmdspeich)
                 Assert.Equal("Kein Datum eingegeben!", Meldungen.Last())
             End Sub)
         Assert.Equal({CObj(CStr(Now.Year)), "16", "10:30"}, Daten("select intervall, endtag, uhrzeit from Daten where name = 'Zahnarzt'").Single())
-        Assert.Equal({"monatlich", "vierteljährlich", "jährlich"}, {"Miete", "Steuer", "Heiligabend"}.Select(Function(n) CStr(Daten("select intervall from Daten where name = @0", n).Single()(0))).ToArray())
+        Assert.Equal({"monatlich", "vierteljährlich", "jährlich"}, {"Miete", "Steuer", "Weihnachten"}.Select(Function(n) CStr(Daten("select intervall from Daten where name = @0", n).Single()(0))).ToArray())
     End Sub
 
     <Fact>
@@ -191,6 +202,12 @@ Public Class HauptfensterTests
                 Assert.Equal("Weg 1", Clipboard.GetText())
                 Klicken(Deck.GewählteAdresseToolStripMenuItem)
                 Assert.Equal("Abel" & Environment.NewLine & "Weg 1" & Environment.NewLine & "Bonn", Clipboard.GetText())
+                ' An empty field copies nothing, by either way.
+                Deck.ActiveControl = Deck.tbZusatz
+                Klicken(Deck.KopierenToolStripMenuItem)
+                Klicken(Deck.tbZusatz)
+                Klicken(Deck.cmdkop)
+                Assert.Equal("", Clipboard.GetText())
             End Sub)
     End Sub
 
@@ -236,6 +253,16 @@ Public Class HauptfensterTests
             End Sub)
         Assert.StartsWith("Monatswechsel!", Meldungen.Last())
         Assert.Equal(Format(Now, "MM"), Nutzer("select arbmonat from benutzer").Single()(0))
+        ' Without sharing, any change of month keeps a copy of the database in arblist.mdb.
+        Starten(AddressOf MitListePrivat)
+        Auf(Sub()
+                ArbeitsMonat = If(Now.Month = 1, 11, Now.Month - 1)
+                Dim Fenster = Deck
+                Fenster.Close()
+                Warten(Function() Fenster.IsDisposed)
+            End Sub)
+        Assert.StartsWith("Monatswechsel!", Meldungen.Last())
+        Assert.Single(Sql(Pfad & "Daten\arblist.mdb", "select * from Daten where name = 'Abel'"))
     End Sub
 
     <Fact>

@@ -157,5 +157,12 @@ Public Class JournalTests
             End Sub)
         Assert.DoesNotContain("Die Kontaktliste wurde hochgeladen!", Meldungen)
         Assert.Contains(Meldungen, Function(m) m.Contains("Unable to connect") OrElse m.Contains("refused") OrElse m.Contains("Verbindung"))
+        ' Without the table of the last list its reading is reported, and the database is let go.
+        Daten("drop table Handyliste")
+        Auf(Sub()
+                Klicken(Deck.BearbeitenToolStripMenuItem1)
+                Assert.EndsWith("Einlesen der Datenbank fehlgeschlagen!", Meldungen.Last())
+                Assert.Equal({ConnectionState.Closed, Cursors.Default}, {Module1.con.State, Deck.Cursor})
+            End Sub)
     End Sub
 End Class
