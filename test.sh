@@ -18,6 +18,8 @@ fi
 trap 'kill ${XVFB:-} ${FTP:-} ${SMTP:-} 2>/dev/null' EXIT
 bash stubs/printer/drucker.sh || exit 1
 export ADR_FTP=/tmp/adr-test-ftp ADR_MAIL=/tmp/adr-test-mail
+# The program runs as on a German machine: its local time is German time.
+export TZ=Europe/Berlin
 rm -rf $ADR_FTP $ADR_MAIL
 FTP=$(bash stubs/ftp/ftp.sh $ADR_FTP 2122 adr geheim) && SMTP=$(bash stubs/mail/smtp.sh $ADR_MAIL 2526 adr geheim) || exit 1
 dotnet test tests 2>&1 | tee /tmp/adr-test.log

@@ -3,10 +3,12 @@ Imports System.IO
 Public Class FRMGoogleKalender
     Dim GoogleGesText As String
     Dim FileDat As String
+    ' The calendar file is saved as basic.ics in the Downloads folder of the user who runs the program.
+    ReadOnly Kalenderdatei As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads", "basic.ics")
     Private Sub FRMGoogleKalender_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If File.Exists("C:\Users\benutzer\Downloads\basic.ics") Then
+        If File.Exists(Kalenderdatei) Then
             Dim dat As Date
-            dat = FileDateTime("C:\Users\benutzer\Downloads\basic.ics")
+            dat = FileDateTime(Kalenderdatei)
             FileDat = Format(dat, "dd.MM.yyyy  HH:mm")
             LBLLtztDownload.Text = "letzter Download: " & FileDat
             LBLVorhanden.Text = "Die Kalenderdatei ist vorhanden."
@@ -31,7 +33,7 @@ Public Class FRMGoogleKalender
     End Sub
 
     Private Sub CMDKalHolen_Click(sender As Object, e As EventArgs) Handles CMDKalHolen.Click
-        ' CMDOK reads only the fixed Downloads path, so the file must be saved there as basic.ics.
+        ' CMDOK reads only the user's Downloads folder, so the file must be saved there as basic.ics.
         WebBrowser1.Navigate(nutzGoogleAdr)
 
     End Sub
@@ -53,7 +55,7 @@ Public Class FRMGoogleKalender
         Dim listenindex As String
         Dim ende As Integer
         'lesen
-        GoogleGesText = File.ReadAllText("C:\Users\benutzer\Downloads\basic.ics")
+        GoogleGesText = File.ReadAllText(Kalenderdatei)
         ProgressBar1.Minimum = 0
         ' The 12-character margin keeps Substring(geno, 12) inside the text, and the same bound
         ' as the loop keeps Value = geno within Maximum.
@@ -78,20 +80,23 @@ Public Class FRMGoogleKalender
                 endetag(anz) = ""
                 'Termindaten eintragen
                 For z = 2 To spl.Length - 1
-                    If spl(z).Contains("SUMMARY") Then
-                        If spl(z).Contains("FREQ=MONTHLY;") Then
-                            zgebjahr(anz) = "monatlich"
-                            monat = spl(z).LastIndexOf("=")
-                            ' Takes one or two digits after the last "=": "=5" gives "05", "=15"
-                            ' gives "15".
-                            endetag(anz) = spl(z).Substring(monat + 1, 1)
-                            If IsNumeric(spl(z).Substring(monat + 2, 1)) Then
+                    ' The recurrence rule stands on a line of its own, as the yearly one below.
+                    If spl(z).Contains("FREQ=MONTHLY;") Then
+                        zgebjahr(anz) = "monatlich"
+                        ' Kept as day and month like a yearly event, so it is not skipped as past.
+                        SchutzDatum(anz) = True
+                        monat = spl(z).LastIndexOf("=")
+                        ' Takes one or two digits after the last "=": "=5" gives "05", "=15"
+                        ' gives "15".
+                        endetag(anz) = spl(z).Substring(monat + 1, 1)
+                        If IsNumeric(spl(z).Substring(monat + 2, 1)) Then
 
-                                endetag(anz) &= spl(z).Substring(monat + 2, 1)
-                            Else
-                                endetag(anz) = ("0" & endetag(anz))
-                            End If
+                            endetag(anz) &= spl(z).Substring(monat + 2, 1)
+                        Else
+                            endetag(anz) = ("0" & endetag(anz))
                         End If
+                    End If
+                    If spl(z).Contains("SUMMARY") Then
                         ' The name is the title without "Geburtstag" and "SUMMARY:":
                         ' "SUMMARY:Geburtstag Muster" gives "Muster".
                         If spl(z).Contains("Geburtstag") Then
@@ -119,6 +124,11 @@ Public Class FRMGoogleKalender
                 datum = spl2(1).Substring(0, 8)
                 If spl2(1).Length > 12 Then
                     zeit = spl2(1).Substring(spl2(1).IndexOf("T") + 1, 4)
+                    ' A time in UTC ("...Z") is turned into local time, its date with it.
+                    If spl2(1).Trim.EndsWith("Z") Then
+                        Dim Ortszeit As Date = Date.ParseExact(spl2(1).Trim, "yyyyMMdd'T'HHmmss'Z'", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.AssumeUniversal)
+                        datum = Format(Ortszeit, "yyyyMMdd") : zeit = Format(Ortszeit, "HHmm")
+                    End If
                 Else
                     zeit = ""
                 End If
@@ -131,19 +141,17 @@ Public Class FRMGoogleKalender
                 'Termine aus der Vergangenheit nicht eintragen
                 'Geburtstag auch mit Jahr?
                 If geb(anz) Or SchutzDatum(anz) Then
-                    ' Birthdays and yearly events are stored as "dd.MM." without a year and are
-                    ' never skipped as past; lookups match this exact text in geb.
+                    ' Birthdays, yearly and monthly events are stored as "dd.MM." without a year and
+                    ' are never skipped as past; lookups match this exact text in geb.
                     zgebtag(anz) = schutztag & "." & schutzmonat & "."
                 Else
                     If gebjahr < aktJahr Then
                         GoTo zaehler
                     End If
                     zgebtag(anz) = schutztag & "." & schutzmonat & "." & schutzjahr
-                    ' Adds a fixed 2 hours without zero padding: "0830" becomes "10:30", "0130"
-                    ' becomes "3:30".
+                    ' The time as read, or as local time above: "0830" becomes "08:30".
                     If zeit.Length = 4 Then
-                        'Uhrzeit in MEZ umrechnen
-                        Uhrzeit(anz) = CInt(zeit.Substring(0, 2)) + 2 & ":" & zeit.Substring(2, 2)
+                        Uhrzeit(anz) = zeit.Substring(0, 2) & ":" & zeit.Substring(2, 2)
                     Else
                         Uhrzeit(anz) = ""
                     End If
@@ -299,6 +307,8 @@ zaehler:
                             Exit While
                         End If
                     End While
+                    ' A row that matched only without regard to case leaves the reader open.
+                    If Not reader.IsClosed Then reader.Close()
                 End If
                 ' Value ends at anz - 1; the two later +5 steps reach at most anz + 9, within
                 ' Maximum anz + 10.

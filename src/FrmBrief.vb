@@ -19,6 +19,7 @@ Public Class FrmBrief
                     Dim Bild As Image = Image.FromFile(nutzLogo)
                     Dim bildBreite As Integer = Bild.Width
                     Dim bildHöhe As Integer = Bild.Height
+                    Bild.Dispose()
 
                     ' Wide or square logos get height 100. For example, 600x200 has ratio 3 and
                     ' becomes 300x100. Tall logos get width 300, so 200x400 becomes 300x600.
@@ -141,7 +142,8 @@ ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.Pr
                             SF.FormatFlags = StringFormatFlags.NoClip
                             If Startzeile = 0 Then
                                 If Formular = 1 Then
-                                    If Not nutzLogo.Length = 0 Then
+                                    ' A logo file that no longer exists left the box without an image.
+                                    If Not nutzLogo.Length = 0 AndAlso PBLogo.Image IsNot Nothing Then
                                         ' The logo prints at the size Load gave the PictureBox.
                                         rect = New Rectangle(StartX, StartY, PBLogo.Width, PBLogo.Height)
                                         e.Graphics.DrawImage(PBLogo.Image, rect)
@@ -206,9 +208,9 @@ ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.Pr
                                 e.Graphics.DrawString(RTBText.Lines(i), Font1, Brushes.Black, rect, SF)
 
                                 ' The line that crosses the limit is already drawn before the
-                                ' break, so no line is lost. The footer goes 25 units above the
-                                ' printable height.
-                                If StartY > maxHeight - 80 Then
+                                ' break, so no line is lost; after the last line no page follows.
+                                ' The footer goes 25 units above the printable height.
+                                If StartY > maxHeight - 80 And i < RTBText.Lines.Count - 1 Then
                                     StartY = maxHeight - 25
                                     rect = New Rectangle(20, StartY, 200, 15)
                                     e.Graphics.DrawString("zendedor-Adressbuch", FontKlein, Brushes.Black, rect, SF)
@@ -336,9 +338,10 @@ ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.Pr
     End Sub
 
     ''' <summary>
-    ''' The PictureBox's reference to the logo image is dropped on close.
+    ''' The logo image is released on close, and with it its file.
     ''' </summary>
     Private Sub FrmBrief_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
+        If PBLogo.Image IsNot Nothing Then PBLogo.Image.Dispose()
         PBLogo.Image = Nothing
     End Sub
 

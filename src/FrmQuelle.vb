@@ -240,7 +240,7 @@ ohneAdd:
         ' The scan stops at the first cell whose value differs from "". If no cell does, the sheet
         ' counts as empty and Excel is closed without filling the grid.
         For Each ColMetadata As Excel.Range In xlWorkSheet.UsedRange.Cells
-            If ColMetadata.Value(Missing.Value) <> "" Then
+            If CStr(ColMetadata.Value(Missing.Value)) <> "" Then
                 GoTo weiter
             End If
         Next
@@ -445,9 +445,9 @@ weiter:
 
     Private Sub ChkName_Click(sender As Object, e As EventArgs) Handles chkName.Click
         ' CheckBox.Click fires after Checked has already toggled, so Checked below holds the new
-        ' state. The guard keeps row 0 and the mark column from being mapped, but an early exit
-        ' leaves the box toggled.
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        ' state. The guard keeps row 0 and the mark column from being mapped, and its early exit
+        ' takes the toggle back.
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkName.Checked = Not chkName.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
 
             If chkName.Checked = True Then
@@ -472,7 +472,7 @@ weiter:
     End Sub
 
     Private Sub ChkStr_Click(sender As Object, e As EventArgs) Handles chkStr.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkStr.Checked = Not chkStr.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
 
             If chkStr.Checked = True Then
@@ -490,7 +490,7 @@ weiter:
     End Sub
 
     Private Sub ChkOrt_Click(sender As Object, e As EventArgs) Handles chkOrt.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkOrt.Checked = Not chkOrt.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
 
             If chkOrt.Checked = True Then
@@ -508,7 +508,7 @@ weiter:
     End Sub
 
     Private Sub ChkGebu_Click(sender As Object, e As EventArgs) Handles chkGebu.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkGebu.Checked = Not chkGebu.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
 
             If chkGebu.Checked = True Then
@@ -526,7 +526,7 @@ weiter:
     End Sub
 
     Private Sub ChkZusatz_Click(sender As Object, e As EventArgs) Handles chkZusatz.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkZusatz.Checked = Not chkZusatz.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
 
             If chkZusatz.Checked = True Then
@@ -544,7 +544,7 @@ weiter:
     End Sub
 
     Private Sub ChkTel1_Click(sender As Object, e As EventArgs) Handles chkTel1.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkTel1.Checked = Not chkTel1.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
             If chkTel1.Checked = True Then
                 Tel1spalte = dgv1.CurrentCell.ColumnIndex
@@ -561,7 +561,7 @@ weiter:
     End Sub
 
     Private Sub ChkTel2_Click(sender As Object, e As EventArgs) Handles chkTel2.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkTel2.Checked = Not chkTel2.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
             If chkTel2.Checked = True Then
                 Tel2spalte = dgv1.CurrentCell.ColumnIndex
@@ -594,7 +594,7 @@ weiter:
     End Sub
 
     Private Sub ChkTel3_Click(sender As Object, e As EventArgs) Handles chkTel3.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkTel3.Checked = Not chkTel3.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
 
             If chkTel3.Checked = True Then
@@ -612,7 +612,7 @@ weiter:
     End Sub
 
     Private Sub Chkfax_Click(sender As Object, e As EventArgs) Handles chkFax.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkFax.Checked = Not chkFax.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
 
             If chkFax.Checked = True Then
@@ -630,7 +630,7 @@ weiter:
     End Sub
 
     Private Sub Chkemail_Click(sender As Object, e As EventArgs) Handles chkEmail.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkEmail.Checked = Not chkEmail.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
 
             If chkEmail.Checked = True Then
@@ -648,7 +648,7 @@ weiter:
     End Sub
 
     Private Sub ChkWeb_Click(sender As Object, e As EventArgs) Handles chkWeb.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkWeb.Checked = Not chkWeb.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
 
             If chkWeb.Checked = True Then
@@ -666,7 +666,7 @@ weiter:
     End Sub
 
     Private Sub Chkbank_Click(sender As Object, e As EventArgs) Handles chkBank.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkBank.Checked = Not chkBank.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
 
             If chkBank.Checked = True Then
@@ -685,7 +685,7 @@ weiter:
     End Sub
 
     Private Sub Chkblz_Click(sender As Object, e As EventArgs) Handles chkBLZ.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkBLZ.Checked = Not chkBLZ.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
 
             If chkBLZ.Checked = True Then
@@ -704,7 +704,7 @@ weiter:
     End Sub
 
     Private Sub Chkkto_Click(sender As Object, e As EventArgs) Handles chkKto.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkKto.Checked = Not chkKto.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
             If chkKto.Checked = True Then
                 Ktospalte = dgv1.CurrentCell.ColumnIndex
@@ -722,7 +722,7 @@ weiter:
     End Sub
 
     Private Sub ChkAnsp_Click(sender As Object, e As EventArgs) Handles chkAnsp.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkAnsp.Checked = Not chkAnsp.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
 
             If chkAnsp.Checked = True Then
@@ -741,7 +741,7 @@ weiter:
     End Sub
 
     Private Sub Chksonst1_Click(sender As Object, e As EventArgs) Handles chkSonst1.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkSonst1.Checked = Not chkSonst1.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
 
             If chkSonst1.Checked = True Then
@@ -760,7 +760,7 @@ weiter:
     End Sub
 
     Private Sub Chksonst2_Click(sender As Object, e As EventArgs) Handles chkSonst2.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkSonst2.Checked = Not chkSonst2.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
 
             If chkSonst2.Checked = True Then
@@ -779,7 +779,7 @@ weiter:
     End Sub
 
     Private Sub Chksonst3_Click(sender As Object, e As EventArgs) Handles chkSonst3.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkSonst3.Checked = Not chkSonst3.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
 
             If chkSonst3.Checked = True Then
@@ -798,7 +798,7 @@ weiter:
     End Sub
 
     Private Sub Chksonst4_Click(sender As Object, e As EventArgs) Handles chkSonst4.Click
-        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then Exit Sub
+        If dgv1.CurrentRow.Index = 0 Or dgv1.CurrentCell.ColumnIndex = 0 Then chkSonst4.Checked = Not chkSonst4.Checked : Exit Sub
         If dgv1.RowCount > 0 Then
 
             If chkSonst4.Checked = True Then
@@ -949,6 +949,10 @@ weiter:
         End If
 
         If optvorh.Checked = True Then
+            If DGVListen.CurrentRow Is Nothing Then
+                MessageBox.Show("Keine Liste ausgewählt!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
+            End If
             ' Column 1 of DGVListen holds the listenindex loaded in FrmQuelle_Load.
             neuListindex = CInt(DGVListen.Item(1, DGVListen.CurrentRow.Index).Value.ToString)
         End If

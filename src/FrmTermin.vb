@@ -81,6 +81,8 @@ Public Class FrmTermin
                     ' "17.03.1985" becomes 17.03.2000. Because 2000 is a leap year, a 29 February
                     ' date still converts.
                     geb = reader("geb").ToString.Substring(0, 6) & "2000"
+                    ' A list index that no list has gives no group name.
+                    sGrp = ""
                     For i As Integer = 1 To 100
                         ' Listenindex is searched from 1 to 100; the first matching entry gives
                         ' the group name.
@@ -174,6 +176,11 @@ Public Class FrmTermin
         pageCounter = 0
         ' Page 0 always exists, so an empty grid still yields one page with no rows.
         pages.Add(pageCounter, New PageDetails)
+        ' The selection chosen in the print dialog is the marked row, alone on its page.
+        If PrintDocument1.PrinterSettings.PrintRange = PrintRange.Selection AndAlso Dgv1.CurrentRow IsNot Nothing Then
+            pages(0) = New PageDetails With {.columns = 5, .rows = 1, .startRow = Dgv1.CurrentRow.Index}
+            Exit Sub
+        End If
 
         RowSum = 0
         Dim RowZahl As Integer = 0 'Anzahl der Zeilen pro Seite
@@ -258,7 +265,13 @@ Public Class FrmTermin
                         ' one page and leaves with HasMorePages set, so this loop body runs once
                         ' per call.
                         Static FirstPageNumber As Integer
-                        For m = FirstPageNumber To pages.Count - 1
+                        ' A range of pages chosen in the print dialog prints from its first page to its last.
+                        Dim LetzteSeite As Integer = pages.Count - 1
+                        If PrintDocument1.PrinterSettings.PrintRange = PrintRange.SomePages Then
+                            LetzteSeite = Math.Max(Math.Min(PrintDocument1.PrinterSettings.ToPage, pages.Count) - 1, 0)
+                            FirstPageNumber = Math.Min(Math.Max(FirstPageNumber, PrintDocument1.PrinterSettings.FromPage - 1), LetzteSeite)
+                        End If
+                        For m = FirstPageNumber To LetzteSeite
                             formatstring.Alignment = StringAlignment.Center
                             'Kopf schreiben
                             For zei As Integer = 0 To 5
@@ -273,11 +286,11 @@ Public Class FrmTermin
 
                                     rect = New Rectangle(total, yOffset, zellenBreite, normRowHöhe)
                                     DGVHeaderZelle = Dgv1.Columns(zei).HeaderCell
-                                    e.Graphics.FillRectangle(New SolidBrush(Color.LightGray), rect)
+                                    e.Graphics.FillRectangle(Brushes.LightGray, rect)
                                     e.Graphics.DrawRectangle(Pens.Black, rect)
 
                                     If DGVHeaderZelle.Value IsNot Nothing Then
-                                        rect = New Rectangle(total, yOffset + 3, Dgv1.Columns(zei).Width, 18)
+                                        rect = New Rectangle(total, yOffset + 3, zellenBreite, 18)
 
                                         e.Graphics.DrawString(DGVHeaderZelle.Value.ToString, FontVerdana8, Brushes.Black, rect, formatstring)
 
@@ -351,7 +364,7 @@ Public Class FrmTermin
                             formatstring.Alignment = StringAlignment.Near
                             e.Graphics.DrawString("Ausdruck am " & Format(Now, "dd.MM.yyyy"), Fontseite, Brushes.Black, rect, formatstring)
 
-                            If m <> pages.Count - 1 Then
+                            If m <> LetzteSeite Then
                                 FirstPageNumber = m + 1
                                 e.HasMorePages = True
                                 Exit Sub

@@ -429,11 +429,13 @@ Module Module1
     ''' PrintControllerWithStatusDialog around the preview or around the earlier controller, where
     ''' .NET puts the earlier one back: a preview would go into that controller again. Before each
     ''' preview the standard one is put back, and "Print to file" of an earlier print is taken off,
-    ''' as Mono's preview would ask for a file name for it.
+    ''' as Mono's preview would ask for a file name for it; the preview shows all pages, whatever
+    ''' range an earlier print chose.
     ''' </summary>
     Sub Drucksteuerung_zurücksetzen(ByVal Dokument As PrintDocument)
         If TypeOf Dokument.PrintController Is PrintControllerWithStatusDialog Then Dokument.PrintController = New StandardPrintController()
         Dokument.PrinterSettings.PrintToFile = False
+        Dokument.PrinterSettings.PrintRange = PrintRange.AllPages
     End Sub
 
     ''' <summary>

@@ -31,7 +31,11 @@ Public Class DruckTests
 
     <Fact>
     Public Sub Brief_umbrochen_mehrseitig_gedruckt_und_als_Kopie_gespeichert()
-        Starten(AddressOf MitAbel)
+        ' The logo file that the settings name is gone: the letter prints without it.
+        Starten(Sub()
+                    MitAbel()
+                    Nutzer("update benutzer set logo = @0", Pfad & "weg.png")
+                End Sub)
         Dim Lang = String.Join(" ", Enumerable.Repeat("Wort", 40))
         Dim Text = Gedruckt(Sub() Auf(Sub()
                                            Klicken(Deck.StandardformularToolStripMenuItem)
@@ -124,6 +128,18 @@ Public Class DruckTests
         Assert.Contains("Seite 2 von 2", Text)
         ' A row without Bezeichnung keeps its cells under their headers.
         Assert.Equal(Links("02.02.").First(), Links("16.06.").Single(), 1)
+        ' The pages chosen in the print dialog, or the marked row alone.
+        Druckbereich = "2-2"
+        Text = Gedruckt(Sub() Auf(Sub() Klicken(Formulare.FrmTermin.DruckenToolStripMenuItem1)))
+        Assert.Contains("Seite 2 von 2", Text)
+        Assert.DoesNotContain("Seite 1 von 2", Text)
+        Auf(Sub() Klicken(Formulare.FrmTermin.DruckansichtToolStripMenuItem))
+        Assert.Equal("Vorschau: Adressenliste, 2 Seiten", Meldungen.Last())
+        Druckbereich = "Auswahl"
+        Text = Gedruckt(Sub() Auf(Sub() Klicken(Formulare.FrmTermin.DruckenToolStripMenuItem1)))
+        Assert.Contains("Miete", Text)
+        Assert.DoesNotContain("Termin 1", Text)
+        Druckbereich = Nothing
         ' After a print to file the preview shows the pages and asks for no file's name.
         Dateien.Enqueue(Path.Combine(Ordner, "jahr.ps"))
         InDatei = True

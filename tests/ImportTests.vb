@@ -40,6 +40,9 @@ Public Class ImportTests
                 Assert.Equal({"Kunden", "Lieferanten"}, Quelle.lstTab.Items.Cast(Of Object).Select(Function(o) o.ToString()).ToArray())
                 Assert.Equal("Abel", Quelle.dgv1.Item(1, 2).Value)
                 Quelle.optNeu.Checked = True
+                ' A box clicked while the mark column is current maps nothing and stays unchecked.
+                Zuordnen(0, Quelle.chkStr)
+                Assert.False(Quelle.chkStr.Checked)
                 Zuordnen(3, Quelle.chkOrt)
                 Klicken(Quelle.cmdOK)
                 Assert.Equal("Namensfeld wurde nicht ausgewählt!", Meldungen.Last())
@@ -74,11 +77,16 @@ Public Class ImportTests
         Dim Mdb = Path.Combine(Ordner, "fremd.mdb")
         Sql(Mdb, "create table Kunden (nr integer primary key, name text, ort text, listenindex text)")
         Sql(Mdb, "insert into Kunden (name, ort, listenindex) values ('Amsel', 'Hof', '5'), ('Drossel', 'Gera', '6'), ('Fink', 'Suhl', '5')")
+        Sql(Mdb, "create table Alt (name text)")
         Auf(Sub()
                 Klicken(Deck.cmdListen)
                 Öffnen(Excel("adressen.xls"), "Kunden")
                 Zuordnen(1, Quelle.chkName) : Zuordnen(2, Quelle.chkStr)
                 Klicken(Quelle.cmdAlle)
+                ' Without a list chosen the import asks for one.
+                Quelle.DGVListen.CurrentCell = Nothing
+                Klicken(Quelle.cmdOK)
+                Assert.Equal("Keine Liste ausgewählt!", Meldungen.Last())
                 Quelle.DGVListen.CurrentCell = Quelle.DGVListen.Rows(0).Cells(0)
                 Klicken(Quelle.cmdOK)
                 Assert.Contains("Abel", Deck.Dgv1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value.ToString()))
@@ -88,6 +96,14 @@ Public Class ImportTests
                 Zuordnen(1, Quelle.chkName) : Zuordnen(2, Quelle.chkOrt)
                 Quelle.DGVListen.CurrentCell = Quelle.DGVListen.Rows(1).Cells(0)
                 Klicken(Quelle.cmdOK)
+                ' A table gone since the file was chosen is reported, and the program goes on.
+                Dateien.Enqueue(Mdb)
+                Klicken(Deck.DatenbankImportierenToolStripMenuItem)
+                Sql(Mdb, "drop table Alt")
+                Quelle.lstTab.SelectedItem = "Alt"
+                Klicken(Quelle.lstTab)
+                Assert.EndsWith("Accesstabelle einlesen fehlgeschlagen!", Meldungen.Last())
+                Quelle.Close()
                 ' A list made in Einstellungen, open all the while, gets an index that no list has.
                 Klicken(Formulare.FrmEinstellungen.cmdNeuList)
                 Formulare.FrmEinstellungen.tblistNam.Text = "Verein"
@@ -109,7 +125,8 @@ Public Class ImportTests
         "BEGIN:VEVENT" & vbCrLf & "DTSTART;VALUE=DATE:19800317" & vbCrLf & "RRULE:FREQ=YEARLY;INTERVAL=1" & vbCrLf & "SUMMARY:Geburtstag Anna" & vbCrLf & "END:VEVENT" & vbCrLf &
         "BEGIN:VEVENT" & vbCrLf & "DTSTART;VALUE=DATE:20100612" & vbCrLf & "RRULE:FREQ=YEARLY;INTERVAL=1" & vbCrLf & "SUMMARY:Hochzeitstag" & vbCrLf & "END:VEVENT" & vbCrLf &
         "BEGIN:VEVENT" & vbCrLf & "DTSTART:20200101T100000Z" & vbCrLf & "SUMMARY:Vorbei" & vbCrLf & "END:VEVENT" & vbCrLf &
-        "BEGIN:VEVENT" & vbCrLf & "DTSTART:20991224T083000Z" & vbCrLf & "SUMMARY:Konzert" & vbCrLf & "END:VEVENT" & vbCrLf &
+        "BEGIN:VEVENT" & vbCrLf & "DTSTART:20991224T233000Z" & vbCrLf & "SUMMARY:Konzert" & vbCrLf & "END:VEVENT" & vbCrLf &
+        "BEGIN:VEVENT" & vbCrLf & "DTSTART;VALUE=DATE:20200115" & vbCrLf & "RRULE:FREQ=MONTHLY;BYMONTHDAY=15" & vbCrLf & "SUMMARY:Miete" & vbCrLf & "END:VEVENT" & vbCrLf &
         "END:VCALENDAR" & vbCrLf
 
     <Fact>
@@ -123,8 +140,12 @@ Public Class ImportTests
                 Assert.False(Formulare.FRMGoogleKalender.CMDOK.Enabled)
             End Sub)
         Starten(AddressOf MitListePrivat)
-        File.WriteAllText("C:\Users\benutzer\Downloads\basic.ics", Kalender)
-        Daten("insert into Daten (name, geb, uhrzeit, intervall, listenindex, endtag) values ('Konzert', '24.12.2099', '09:00', '2099', 11, '')")
+        ' The file in the Downloads folder of the user who runs the program.
+        Dim Datei = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Downloads", "basic.ics")
+        Directory.CreateDirectory(Path.GetDirectoryName(Datei))
+        File.WriteAllText(Datei, Kalender)
+        ' 23:30 UTC on 24 December is half past midnight the next day in German winter time.
+        Daten("insert into Daten (name, geb, uhrzeit, intervall, listenindex, endtag) values ('Konzert', '25.12.2099', '09:00', '2099', 11, '')")
         Auf(Sub()
                 Klicken(Deck.TermineAusGoogleKalenderEinlesenToolStripMenuItem)
                 Dim Kal = Formulare.FRMGoogleKalender
@@ -133,10 +154,13 @@ Public Class ImportTests
                 Assert.Equal("http://localhost/kalender", Kal.TBGoogleAdr.Text)
                 Klicken(Kal.CMDOK)
             End Sub)
-        Assert.Contains(Meldungen, Function(m) m.StartsWith("In der Datenbank vorhanden: 24.12.2099  Konzert"))
+        File.Delete(Datei)
+        Assert.Contains(Meldungen, Function(m) m.StartsWith("In der Datenbank vorhanden: 25.12.2099  Konzert"))
         Assert.Equal({"17.03.", "jährlich", 3L}, Daten("select geb, intervall, listenindex from Daten where name = 'Anna'").Single())
         Assert.Equal({"12.06.", "jährlich", 11L}, Daten("select geb, intervall, listenindex from Daten where name = 'Hochzeitstag'").Single())
-        Assert.Equal({"10:30", "2099", 11L}, Daten("select uhrzeit, intervall, listenindex from Daten where name = 'Konzert'").Single())
+        Assert.Equal({"00:30", "2099", 11L}, Daten("select uhrzeit, intervall, listenindex from Daten where name = 'Konzert'").Single())
+        ' A monthly appointment begun years ago still runs; its rule stands on a line of its own.
+        Assert.Equal({"15.01.", "monatlich", "15", 11L}, Daten("select geb, intervall, endtag, listenindex from Daten where name = 'Miete'").Single())
         Assert.Empty(Daten("select * from Daten where name = 'Vorbei'"))
     End Sub
 

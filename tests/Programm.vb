@@ -17,6 +17,8 @@ Public Module Programm
     Public ReadOnly Eingaben As New Queue(Of String)
     ''' <summary>"Print to file" is ticked in the next print dialogs.</summary>
     Public InDatei As Boolean
+    ''' <summary>The print range of the next print dialogs: pages such as "2-2", "Auswahl" (the selection), or all.</summary>
+    Public Druckbereich As String
     ''' <summary>The first page of the last preview, as the user sees it.</summary>
     Public Vorschauseite As Bitmap
     ''' <summary>The words of the last Gedruckt with their places in points (pdftotext -bbox).</summary>
@@ -120,6 +122,13 @@ Public Module Programm
                 Dim Liste = Steuerelemente(f).OfType(Of ComboBox).First()
                 If Liste.Items.Contains(Dialog.PrinterSettings.PrinterName) Then Liste.SelectedItem = Dialog.PrinterSettings.PrinterName
                 Steuerelemente(f).OfType(Of CheckBox).First(Function(c) c.Text.StartsWith("Print to fil")).Checked = InDatei
+                Dim Bereich = Steuerelemente(f).Where(Function(c) c.Parent IsNot Nothing AndAlso c.Parent.Text = "Print range").ToList()
+                Dim Seiten = If(Druckbereich, "").Split("-"c)
+                Bereich.OfType(Of RadioButton).First(Function(r) r.Text = If(Seiten.Length = 2, "Pa&ges", If(Druckbereich = "Auswahl", "&Selection", "&All"))).Checked = True
+                If Seiten.Length = 2 Then
+                    Dim Felder = Bereich.OfType(Of TextBox).OrderBy(Function(t) t.Left).ToList()
+                    Felder(0).Text = Seiten(0) : Felder(1).Text = Seiten(1)
+                End If
                 Meldungen.Add("Drucker: " & Liste.Text)
                 Steuerelemente(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
             ElseIf TypeOf f Is PrintPreviewDialog AndAlso f.Visible AndAlso f.Tag Is Nothing AndAlso Feld(CType(f, PrintPreviewDialog).PrintPreviewControl, "page_infos") IsNot Nothing Then
@@ -224,7 +233,7 @@ Public Module Programm
                 Next
                 File.Copy(GetType(Frmdeck).Assembly.Location, Pfad & "Adressenverwaltung.exe")
                 Meldungen.Clear()
-                Antworten.Clear() : Dateien.Clear() : Eingaben.Clear() : InDatei = False
+                Antworten.Clear() : Dateien.Clear() : Eingaben.Clear() : InDatei = False : Druckbereich = Nothing
                 If Vorbereiten IsNot Nothing Then Vorbereiten()
                 MyProject.Forms.Frmdeck.Show()
             End Sub)
