@@ -57,16 +57,17 @@ Public Class FrmEmail
             .Password = lblKW.Text
         }
         msgData.IsBodyHtml = False
-        'Eine Mail wird mit Absenderdaten und SMTP-Daten erstellt
-        Dim smtp As New SmtpClient With {
-            .Host = lblSMTP.Text,
-            .Port = CType(lblPort.Text, Integer),
-            .UseDefaultCredentials = False,
-            .Credentials = credentials,
-            .EnableSsl = (nutzSSL = "1")
-        }
-
         Try
+            'Eine Mail wird mit Absenderdaten und SMTP-Daten erstellt
+            ' A port that is no number fails here, inside the Try.
+            Dim smtp As New SmtpClient With {
+                .Host = lblSMTP.Text,
+                .Port = CType(lblPort.Text, Integer),
+                .UseDefaultCredentials = False,
+                .Credentials = credentials,
+                .EnableSsl = (nutzSSL = "1")
+            }
+
             'Betrifft wird gesetzt
             'Absender, Empfänger und Inhalt der Mail wird gesetzt
             msgData.From = New MailAddress(lblName.Text)
@@ -85,10 +86,13 @@ Public Class FrmEmail
 
             'Die Mail wird abgeschickt
             smtp.Send(msgData)
+            smtp.Dispose()
             MessageBox.Show("E-Mail gesendet.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             MessageBox.Show(ex.Message & Environment.NewLine & "Email an '" & tbEmpf.Text & "' fehlgeschlagen!")
         End Try
+        ' Releases the attached files.
+        msgData.Dispose()
         Me.Cursor = Cursors.Default
         ' The form closes after success and after failure alike.
         Me.Close()

@@ -55,6 +55,7 @@ Public Class FrmEinstellungen
                     Dim img As Image = Image.FromFile(nutzLogo)
                     Dim w As Integer = img.Width
                     Dim h As Integer = img.Height
+                    img.Dispose()
                     Dim faktor As Double
                     faktor = w / h
                     If w >= h Then
@@ -325,6 +326,7 @@ Public Class FrmEinstellungen
             Dim img As Image = Image.FromFile(üLogo)
             Dim w As Integer = img.Width
             Dim h As Integer = img.Height
+            img.Dispose()
             Dim faktor As Double
             faktor = w / h
             If w >= h Then
@@ -435,6 +437,9 @@ Public Class FrmEinstellungen
             Catch ex As Exception
                 cmd.Parameters.Clear()
                 MessageBox.Show(ex.Message & Environment.NewLine & "Anlegen der neuen Adressliste fehlgeschlagen!")
+                con.Close()
+                Me.Cursor = Cursors.Default
+                Exit Sub
             End Try
             con.Close()
             MessageBox.Show("Die neue Adressliste '" & tblistNam.Text & "' wurde angelegt!")

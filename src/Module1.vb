@@ -418,6 +418,8 @@ Module Module1
         ' with Module1. Afterwards i holds the number of printers found, and Printer is set to the
         ' last one enumerated.
         For Each Drucker As Object In PrinterSettings.InstalledPrinters
+            ' More printers than slots get more slots.
+            If i > Module1.Drucker.GetUpperBound(0) Then ReDim Preserve Module1.Drucker(i)
             Module1.Drucker(i) = CStr(Drucker)
             i = i + 1
             Printer.PrinterName = Drucker
@@ -570,7 +572,8 @@ Err_Handler:
             ' With no local file, any server copy counts as newer and is downloaded.
             iClienttime = "01.01.1900"
         End If
-        If nutzDBName.Length = 0 Then
+        ' A blank dbname is loaded as ".mdb" alone.
+        If nutzDBName.Length = 0 Or nutzDBName = ".mdb" Then
             MessageBox.Show("Sie haben angegeben, dass Sie Ihre Datenbank mit jemand teilen wollen. Es ist aber kein Datenbankname 
                                      gespeichert (Einstellungen/Datenbank teilen).", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
@@ -594,6 +597,7 @@ Err_Handler:
             FtpResp = FtpReq.GetResponse
 
             iservertime = FtpResp.LastModified
+            FtpResp.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message & Environment.NewLine & "Partnerdatenbank auf dem Server fehlt!")
             If FtpReq IsNot Nothing Then FtpReq.Abort()
@@ -687,6 +691,7 @@ Err_Handler:
         ' Input whichever way the dialog closes.
         Inputbox.ShowDialog()
         Input = Textbox.Text
+        Inputbox.Dispose()
         Return Input
     End Function
 

@@ -294,10 +294,11 @@ Module modDB
         Try
             oRs.Open(Sql, oConn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         Catch ex As Exception
-            ' If the table cannot be opened, for example because it does not exist, End stops the
-            ' whole application.
+            ' A table that cannot be opened, for example because it does not exist, is reported;
+            ' the caller goes on without its column names.
             MessageBox.Show(ex.Message)
-            End
+            oConn.Close()
+            Exit Sub
         End Try
 
         For i = 0 To oRs.Fields.Count - 1

@@ -55,6 +55,14 @@ Public Class DienstTests
                 Klicken(Formulare.FrmEmail.cmdOK)
             End Sub)
         Assert.StartsWith("Kein SMTP - Server angegeben!", Meldungen.Last())
+        ' A port that is no number fails like any other send.
+        nutzSMTP = "localhost" : nutzPort = "abc"
+        Auf(Sub()
+                Formulare.FrmEmail.Close()
+                Klicken(Deck.EmailSendenToolStripMenuItem)
+                Klicken(Formulare.FrmEmail.cmdOK)
+            End Sub)
+        Assert.EndsWith("Email an 'abel@localhost' fehlgeschlagen!", Meldungen.Last())
         Assert.DoesNotContain(Mails(), Function(m) m.Contains("ohne SSL"))
     End Sub
 
