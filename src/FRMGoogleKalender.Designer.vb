@@ -33,7 +33,6 @@ Partial Class FRMGoogleKalender
         Me.ProgressBar1 = New System.Windows.Forms.ProgressBar()
         Me.LBLMeldung = New System.Windows.Forms.Label()
         Me.CMDOK = New System.Windows.Forms.Button()
-        Me.Label2 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.GBGoogle.SuspendLayout()
         Me.SuspendLayout()
@@ -144,17 +143,6 @@ Partial Class FRMGoogleKalender
         Me.CMDOK.Text = "Starten"
         Me.CMDOK.UseVisualStyleBackColor = True
         '
-        'Label2
-        '
-        Me.Label2.AutoSize = True
-        Me.Label2.ForeColor = System.Drawing.Color.Red
-        Me.Label2.Location = New System.Drawing.Point(9, 68)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(506, 15)
-        Me.Label2.TabIndex = 22
-        Me.Label2.Text = "Achtung: Uhrzeiten können aufgrund Sommer-/Winterzeit um eine Stunde verschoben s" &
-    "ein!!"
-        '
         'Label1
         '
         Me.Label1.AutoSize = True
@@ -172,7 +160,6 @@ Partial Class FRMGoogleKalender
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(682, 427)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.GBGoogle)
         Me.Controls.Add(Me.TextBox2)
         Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -198,7 +185,6 @@ Partial Class FRMGoogleKalender
     Friend WithEvents ProgressBar1 As ProgressBar
     Friend WithEvents LBLMeldung As Label
     Friend WithEvents CMDOK As Button
-    Friend WithEvents Label2 As Label
     Friend WithEvents TBGoogleAdr As TextBox
     Friend WithEvents Label1 As Label
 End Class
