@@ -4,70 +4,70 @@ Partial Public Class Frmdeck
     Inherits Form
 
     Private Sub TbName_Click(sender As Object, e As EventArgs) Handles tbName.Click
-        Clpbtext = tbName.Text
+        ClpbText = tbName.Text
     End Sub
 
     Private Sub Tbstr_Click(sender As Object, e As EventArgs) Handles tbStr.Click
-        Clpbtext = tbStr.Text
+        ClpbText = tbStr.Text
     End Sub
 
     Private Sub Tbzusatz_Click(sender As Object, e As EventArgs) Handles tbZusatz.Click
-        Clpbtext = tbZusatz.Text
+        ClpbText = tbZusatz.Text
     End Sub
 
     Private Sub Tbort_Click(sender As Object, e As EventArgs) Handles tbOrt.Click
-        Clpbtext = tbOrt.Text
+        ClpbText = tbOrt.Text
     End Sub
 
     Private Sub Tbtel1_Click(sender As Object, e As EventArgs) Handles tbTel1.Click
-        Clpbtext = tbTel1.Text
+        ClpbText = tbTel1.Text
     End Sub
 
     Private Sub Tbtel2_Click(sender As Object, e As EventArgs) Handles tbTel2.Click
-        Clpbtext = tbTel2.Text
+        ClpbText = tbTel2.Text
     End Sub
 
     Private Sub Tbtel3_Click(sender As Object, e As EventArgs) Handles tbTel3.Click
-        Clpbtext = tbTel3.Text
+        ClpbText = tbTel3.Text
     End Sub
 
     Private Sub Tbfax_Click(sender As Object, e As EventArgs) Handles tbFax.Click
-        Clpbtext = tbFax.Text
+        ClpbText = tbFax.Text
     End Sub
 
     Private Sub Tbanspr_Click(sender As Object, e As EventArgs) Handles tbAnspr.Click
-        Clpbtext = tbAnspr.Text
+        ClpbText = tbAnspr.Text
     End Sub
 
     Private Sub Tbbank_Click(sender As Object, e As EventArgs) Handles tbBank.Click
-        Clpbtext = tbBank.Text
+        ClpbText = tbBank.Text
     End Sub
 
     Private Sub Tbblz_Click(sender As Object, e As EventArgs) Handles tbBLZ.Click
-        Clpbtext = tbBLZ.Text
+        ClpbText = tbBLZ.Text
     End Sub
 
     Private Sub Tbkto_Click(sender As Object, e As EventArgs) Handles tbKto.Click
-        Clpbtext = tbKto.Text
+        ClpbText = tbKto.Text
     End Sub
 
     Private Sub Tbemail_Click(sender As Object, e As EventArgs) Handles tbEmail.Click
-        Clpbtext = tbEmail.Text
+        ClpbText = tbEmail.Text
     End Sub
 
     Private Sub Tbweb_Click(sender As Object, e As EventArgs) Handles tbWeb.Click
-        Clpbtext = tbWeb.Text
+        ClpbText = tbWeb.Text
     End Sub
 
     Private Sub Tbgeb_Click(sender As Object, e As EventArgs) Handles tbGeb.Click
-        Clpbtext = tbGeb.Text
+        ClpbText = tbGeb.Text
     End Sub
 
     Private Sub RTBSonst_click(sender As Object, e As EventArgs) Handles RTBSonst.Click
-        Clpbtext = RTBSonst.Text
+        ClpbText = RTBSonst.Text
     End Sub
 
-    Private Sub TbSonst1_TextChanged(sender As Object, e As EventArgs) Handles RTBSonst.TextChanged
+    Private Sub RTBSonst_TextChanged(sender As Object, e As EventArgs) Handles RTBSonst.TextChanged
         If RTBSonst.Text.Length > 255 Then
             MessageBox.Show("Der Text ist zu lang (max. 255 Zeichen)!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             RTBSonst.Text = RTBSonst.Text.Substring(0, 255)
@@ -80,11 +80,11 @@ Partial Public Class Frmdeck
             If tbGeb.Text.Length <> 6 And tbGeb.Text.Length <> 10 Then
                 MessageBox.Show("Falsches Datumsformat!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
-            Dim a As String = tbGeb.Text
-            If a.Length = 6 Then
-                a = a + "2000"
+            Dim ergDatum As String = tbGeb.Text
+            If ergDatum.Length = 6 Then
+                ergDatum = ergDatum + "2000"
             End If
-            If IsDate(a) = False Then
+            If IsDate(ergDatum) = False Then
                 MessageBox.Show("Falsches Datumsformat!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 tbGeb.Select()
             Else
@@ -122,7 +122,7 @@ Partial Public Class Frmdeck
         End If
     End Sub
 
-    Private Sub CHKeinmaligCheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CHKeinmalig.CheckedChanged
+    Private Sub CHKeinmalig_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CHKeinmalig.CheckedChanged
         If CHKeinmalig.Checked = True Then
             optMonatl.Enabled = False
             optViertelj.Enabled = False
@@ -212,11 +212,10 @@ Partial Public Class Frmdeck
                 Try
                     Dim myWebClient As New System.Net.WebClient
                     myWebClient.Credentials = New System.Net.NetworkCredential(aktFTPUpdNutzer, aktFTPUpdKW)
-                    Dim myWebclient1 As Net.WebClient = myWebClient
 
-                    File.WriteAllBytes(Anwendungspfad & "geb.$xe", myWebclient1.DownloadData(FTPPfad))
+                    File.WriteAllBytes(Anwendungspfad & "geb.$xe", myWebClient.DownloadData(FTPPfad))
 
-                    myWebclient1.Dispose()
+                    myWebClient.Dispose()
                     FtpReq.Abort()
                 Catch ex As Exception
                     MessageBox.Show(ex.Message & Environment.NewLine & "Aktualisierung der automatischen Anzeige fehlgeschlagen!")
@@ -471,11 +470,11 @@ Partial Public Class Frmdeck
             FrmJournal.LBLAnz.Text = FrmJournal.Dgv1.Rows.Count & " Datensätze"
             FrmJournal.BTNAlle.Enabled = True
             FrmJournal.BTNKeine.Enabled = False
-            Dim z As DataGridViewCell
-            For Z1 As Integer = 0 To FrmJournal.Dgv1.Rows.Count - 1
-                z = FrmJournal.Dgv1.Rows(Z1).Cells(0)
-                z.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-                z.Style.BackColor = Color.White
+            Dim Zelle As DataGridViewCell
+            For Zeile As Integer = 0 To FrmJournal.Dgv1.Rows.Count - 1
+                Zelle = FrmJournal.Dgv1.Rows(Zeile).Cells(0)
+                Zelle.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+                Zelle.Style.BackColor = Color.White
             Next
         Else
             FrmJournal.LBLAnz.Text = "0 Datensätze"

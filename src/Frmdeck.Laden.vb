@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.IO.Ports
 Partial Public Class Frmdeck
     Inherits System.Windows.Forms.Form
 
@@ -10,7 +9,7 @@ Partial Public Class Frmdeck
         Entwicklungsmodus = False
         Me.Cursor = Cursors.WaitCursor
         Start = True
-        Dim execpfad As String = (System.Windows.Forms.Application.ExecutablePath)
+        Dim execpfad As String = System.Windows.Forms.Application.ExecutablePath
         If execpfad.Contains("Debug") Then
             ' Scans backwards for the last backslash and keeps the folder with its trailing
             ' backslash, e.g. "X:\proj\bin\Debug\Adressenverwaltung.exe" gives
@@ -60,7 +59,7 @@ Partial Public Class Frmdeck
         Nutzerladen()
 
         If nutzDBteilen = "1" Then
-            Dim ZumServerhoch As Boolean = True
+            Dim VomServerholen As Boolean = True
             ' With sharing on, the partner file replaces adrlist.mdb, so the table check and list
             ' loading below use it.
             DatenDB = Anwendungspfad & "Daten\" & nutzDBName
@@ -68,10 +67,10 @@ Partial Public Class Frmdeck
             If Entwicklungsmodus = True Then
                 DialogResult = MessageBox.Show("Soll die Partnerdatenbank vom Server geladen werden?", "Partnerdatenbank", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 If DialogResult = DialogResult.No Then
-                    ZumServerhoch = False
+                    VomServerholen = False
                 End If
             End If
-            If ZumServerhoch = True Then
+            If VomServerholen = True Then
                 PartnerDBHolen()
             End If
         End If

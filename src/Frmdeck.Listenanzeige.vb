@@ -1,5 +1,3 @@
-Imports Adressenverwaltung.Module1
-Imports System.String
 Partial Public Class Frmdeck
     Inherits System.Windows.Forms.Form
 
@@ -48,7 +46,7 @@ Partial Public Class Frmdeck
         reader = cmd.ExecuteReader()
         Zähler = 0
         AktListendatenzahl = 0
-        Dim Bool As Boolean
+        Dim Aufnehmen As Boolean
         ' This first pass reads only the column names. Spaltenbez and Spaltentext must hold at
         ' least FieldCount entries. A name that matches no case leaves Spaltentext(i) unchanged.
         For i = 0 To reader.FieldCount - 1
@@ -129,7 +127,7 @@ Partial Public Class Frmdeck
                             sortDatum = "01.01." & aktJahr
                         End Try
                     End If
-                    Bool = True
+                    Aufnehmen = True
                 End If
 
                 ' In the "Termine" list, one-time appointments (interval = their year) are added
@@ -147,7 +145,7 @@ Partial Public Class Frmdeck
                             sortDatum = "01.01." & aktJahr
                         End Try
 
-                        If Interv = CStr(aktJahr) Or Not IsZiffer(Interv) Then Bool = True
+                        If Interv = CStr(aktJahr) Or Not IsZiffer(Interv) Then Aufnehmen = True
                     End If
 
                     If Interv = "vierteljährlich" Then
@@ -167,7 +165,7 @@ Partial Public Class Frmdeck
                     End If
                 End If
 
-                If Bool Then
+                If Aufnehmen Then
                     ' Dgv1_Click, the header change and the sort read these cells by position.
                     ' Column 16 is Geb and 17 stays empty. Column 19 is the interval, 20 the list
                     ' index, 23 Endtag and 24 sortDatum. Changing this order breaks those places.
@@ -177,7 +175,7 @@ Partial Public Class Frmdeck
                               sortDatum)
 
                     AktListendatenzahl = AktListendatenzahl + 1
-                    Bool = False
+                    Aufnehmen = False
                 End If
 
             Loop
