@@ -432,7 +432,7 @@ weiter:
                 z = 0
                 For i = 1 To dgv1.RowCount - 1
                     If dgv1.Item(0, i).Value IsNot Nothing Then
-                        If CStr(dgv1.Item(0, i).Value.ToString) = "X" Then z += 1
+                        If dgv1.Item(0, i).Value.ToString = "X" Then z += 1
                     End If
                 Next
                 lblAnz.Text = dgv1.RowCount & " Datensätze" & " - " & z & " Zeilen ausgewählt"
@@ -824,8 +824,8 @@ weiter:
             Exit Sub
         End If
         ' These allow checks must stay before the range checks below, because OemMinus, Oemtilde,
-        ' OemSemicolon, OemOpenBrackets and OemQuotes lie inside 106 to 222 and would otherwise be
-        ' suppressed.
+        ' OemSemicolon, OemOpenBrackets and OemQuotes lie inside Multiply to OemQuotes and would
+        ' otherwise be suppressed.
         If e.KeyCode = Keys.Space Then Exit Sub
         If e.KeyCode = Keys.OemMinus Then Exit Sub
         If e.KeyCode = Keys.OemOpenBrackets Then Exit Sub
@@ -841,22 +841,21 @@ weiter:
 
         ' Letters A to Z pass. Digits 48 to 57 and numpad keys 96 to 105 fall into no range below
         ' and pass as well.
-        If e.KeyCode >= 65 And e.KeyCode <= 90 Then Exit Sub
+        If e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z Then Exit Sub
 
         ' This range covers the control, alt, pause, caps lock, escape, page, arrow, insert and
         ' delete keys; Space was already let through above.
-        If e.KeyCode >= 17 And e.KeyCode <= 46 Then
+        If e.KeyCode >= Keys.ControlKey And e.KeyCode <= Keys.Delete Then
             e.SuppressKeyPress = True
             Exit Sub
         End If
 
-        If e.KeyCode >= 106 And e.KeyCode <= 222 Then
+        If e.KeyCode >= Keys.Multiply And e.KeyCode <= Keys.OemQuotes Then
             e.SuppressKeyPress = True
             Exit Sub
         End If
 
-        'Punkt
-        If e.KeyCode = 190 Then
+        If e.KeyCode = Keys.OemPeriod Then
             e.SuppressKeyPress = True
             Exit Sub
         End If
@@ -876,7 +875,7 @@ weiter:
         gefunden = False
         For i = 1 To dgv1.RowCount - 1
             If dgv1.Item(0, i).Value IsNot Nothing Then
-                If CStr(dgv1.Item(0, i).Value.ToString) = "X" Then
+                If dgv1.Item(0, i).Value.ToString = "X" Then
                     gefunden = True
                     Exit For
                 End If

@@ -121,8 +121,8 @@ Public Class FrmEinstellungen
         Dgv1.Columns(0).SortMode = DataGridViewColumnSortMode.NotSortable
         lblHinweis.Visible = False
         con.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & DatenDB
-        cmd.Connection() = con
-        cmd.CommandText() = "select * from Listverz order by listenindex asc"
+        cmd.Connection = con
+        cmd.CommandText = "select * from Listverz order by listenindex asc"
         Try
             con.Open()
             reader = cmd.ExecuteReader()
@@ -394,12 +394,12 @@ Public Class FrmEinstellungen
                 End If
             Next
             con.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & DatenDB
-            cmd.Connection() = con
+            cmd.Connection = con
             Try
                 con.Open()
                 ' Only the name is passed as a parameter. The new index is written into the SQL
                 ' text, and every list created here gets the kind 'Adr'.
-                cmd.CommandText() = "insert into Listverz (name, termin, listenindex) values (?, 'Adr', '" & neuListindex & "')"
+                cmd.CommandText = "insert into Listverz (name, termin, listenindex) values (?, 'Adr', '" & neuListindex & "')"
                 SQLParameter_setzen(tblistNam.Text)
                 cmd.ExecuteNonQuery()
                 cmd.Parameters.Clear()
@@ -457,10 +457,10 @@ Public Class FrmEinstellungen
         Dim IndexX As Integer = CInt(Dgv1.Item(2, Dgv1.CurrentRow.Index).Value)
         Dim Name As String = Dgv1.Item(0, Dgv1.CurrentRow.Index).Value.ToString
         con.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & DatenDB
-        cmd.Connection() = con
+        cmd.Connection = con
         Try
             con.Open()
-            cmd.CommandText() = "delete from Listverz where listenindex = " & IndexX
+            cmd.CommandText = "delete from Listverz where listenindex = " & IndexX
             cmd.ExecuteNonQuery()
             ' Deleting a list also deletes every Daten row with the same listenindex, that is, all
             ' of its entries.
@@ -504,15 +504,15 @@ Public Class FrmEinstellungen
             MessageBox.Show("Länge des Listennamens max. 25 Zeichen!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
             ' The explicit allow list has to be tested before the range checks below, because
-            ' OemMinus, Oemtilde, OemSemicolon, OemQuotes and OemOpenBrackets lie inside 106–222
-            ' and would otherwise be suppressed. Digits 48–57 match no branch and pass through.
+            ' OemMinus, Oemtilde, OemSemicolon, OemQuotes and OemOpenBrackets lie inside Multiply to
+            ' OemQuotes and would otherwise be suppressed. Digits 48–57 match no branch and pass through.
             If e.KeyCode = Keys.Space Or e.KeyCode = Keys.OemMinus Or e.KeyCode = Keys.OemOpenBrackets Or e.KeyCode = Keys.Back Or e.KeyCode = Keys.ShiftKey Or e.KeyCode = Keys.Oemtilde Or e.KeyCode = Keys.OemSemicolon Or e.KeyCode = Keys.OemQuotes Or e.KeyCode = 154 Or e.KeyCode = 153 Or e.KeyCode = 142 Then
                 Exit Sub
             ElseIf e.KeyCode >= Keys.A And e.KeyCode <= Keys.Z Then
                 Exit Sub
-            ElseIf e.KeyCode >= 17 And e.KeyCode <= 46 Then
+            ElseIf e.KeyCode >= Keys.ControlKey And e.KeyCode <= Keys.Delete Then
                 e.SuppressKeyPress = True
-            ElseIf e.KeyCode >= 106 And e.KeyCode <= 222 Then
+            ElseIf e.KeyCode >= Keys.Multiply And e.KeyCode <= Keys.OemQuotes Then
                 e.SuppressKeyPress = True
             ElseIf e.KeyCode = Keys.OemPeriod Then
                 e.SuppressKeyPress = True
@@ -869,7 +869,7 @@ Public Class FrmEinstellungen
 
             Return IO.File.Exists(NewFilename)
         Catch exp As Exception
-            MessageBox.Show(exp.Message.ToString(), "Info")
+            MessageBox.Show(exp.Message, "Info")
             Return False
         End Try
     End Function

@@ -42,8 +42,8 @@ Public Class FrmListzuord
             Do While reader.Read
                 ' If no list name matches, listindex stays empty; in either branch CInt then
                 ' throws and the Catch reports it without changing anything.
-                If CStr(reader("name").ToString) = CBList.Text Then
-                    listindex = CStr(reader("listenindex").ToString)
+                If reader("name").ToString = CBList.Text Then
+                    listindex = reader("listenindex").ToString
                     Exit Do
                 End If
             Loop
