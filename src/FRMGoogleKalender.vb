@@ -41,12 +41,12 @@ Public Class FRMGoogleKalender
     Private Sub CMDOK_Click(sender As Object, e As EventArgs) Handles CMDOK.Click
         CMDOK.Enabled = False
         ' Never re-enabled here; the form closes at the end of a successful run.
-        Dim datumindex, geno, z, monat As Integer
-        Dim SumTrue As Boolean
+        Dim datumindex, geno, z, gleichindex As Integer
+        Dim TerminOffen As Boolean
         Dim anz As Integer
         Dim sch As String
         ' Each array has 1001 slots indexed by anz, so at most 1001 counted events fit.
-        Dim GeburtsTag(1000), zgebtag(1000), Uhrzeit(1000), endetag(1000) As String
+        Dim Bezeichnung(1000), zgebtag(1000), Uhrzeit(1000), endetag(1000) As String
         Dim zgebjahr(1000), spl(), datum, zeit As String
         Dim geb(1000) As Boolean
         Dim SchutzDatum(1000) As Boolean
@@ -67,10 +67,10 @@ Public Class FRMGoogleKalender
         For geno = 0 To GoogleGesText.Length - 12
             If GoogleGesText.Substring(geno, 12) = "BEGIN:VEVENT" Then
                 datumindex = geno
-                SumTrue = True
+                TerminOffen = True
             End If
 
-            If SumTrue And GoogleGesText.Substring(geno, 10) = "END:VEVENT" Then
+            If TerminOffen And GoogleGesText.Substring(geno, 10) = "END:VEVENT" Then
                 ende = geno + 10 'bis Ende eintragen
                 Dim lae As Integer
                 lae = ende - datumindex 'Eintrag entnehmen
@@ -85,13 +85,13 @@ Public Class FRMGoogleKalender
                         zgebjahr(anz) = "monatlich"
                         ' Kept as day and month like a yearly event, so it is not skipped as past.
                         SchutzDatum(anz) = True
-                        monat = spl(z).LastIndexOf("=")
+                        gleichindex = spl(z).LastIndexOf("=")
                         ' Takes one or two digits after the last "=": "=5" gives "05", "=15"
                         ' gives "15".
-                        endetag(anz) = spl(z).Substring(monat + 1, 1)
-                        If IsNumeric(spl(z).Substring(monat + 2, 1)) Then
+                        endetag(anz) = spl(z).Substring(gleichindex + 1, 1)
+                        If IsNumeric(spl(z).Substring(gleichindex + 2, 1)) Then
 
-                            endetag(anz) &= spl(z).Substring(monat + 2, 1)
+                            endetag(anz) &= spl(z).Substring(gleichindex + 2, 1)
                         Else
                             endetag(anz) = ("0" & endetag(anz))
                         End If
@@ -100,14 +100,14 @@ Public Class FRMGoogleKalender
                         ' The name is the title without "Geburtstag" and "SUMMARY:":
                         ' "SUMMARY:Geburtstag Muster" gives "Muster".
                         If spl(z).Contains("Geburtstag") Then
-                            GeburtsTag(anz) = spl(z).Replace("Geburtstag", "")
-                            GeburtsTag(anz) = GeburtsTag(anz).Replace("SUMMARY:", "").Trim
+                            Bezeichnung(anz) = spl(z).Replace("Geburtstag", "")
+                            Bezeichnung(anz) = Bezeichnung(anz).Replace("SUMMARY:", "").Trim
                             geb(anz) = True
                             Uhrzeit(anz) = ""
                             zgebjahr(anz) = "jährlich"
                         Else
                             'Termintitel
-                            GeburtsTag(anz) = spl(z).Replace("SUMMARY:", "").Trim
+                            Bezeichnung(anz) = spl(z).Replace("SUMMARY:", "").Trim
                         End If
                     End If
                     'Wiederholung jährlich erkennen
@@ -159,10 +159,10 @@ Public Class FRMGoogleKalender
 
                 End If
                 anz += 1
-                SumTrue = False
+                TerminOffen = False
             End If
 ' A past appointment jumps here before anz is incremented, so its slot is reused by the next event
-' and SumTrue stays set until the next BEGIN:VEVENT moves datumindex.
+' and TerminOffen stays set until the next BEGIN:VEVENT moves datumindex.
 zaehler:
             Me.ProgressBar1.Value = geno
             Me.ProgressBar1.Refresh()
@@ -198,7 +198,7 @@ zaehler:
                 cmd.Parameters.Clear()
                 cmd.CommandText = "Select * from Daten where name = ? and geb = ?"
                 ' Slots of events without a SUMMARY line stay Nothing and are stored as "".
-                cmd.Parameters.AddWithValue("@name", If(GeburtsTag(selDat), ""))
+                cmd.Parameters.AddWithValue("@name", If(Bezeichnung(selDat), ""))
                 cmd.Parameters.AddWithValue("@geb", zgebtag(selDat))
                 ' The same cmd is reused for insert and update, so the reader is closed before
                 ' each of them runs.
@@ -215,7 +215,7 @@ zaehler:
                         cmd.CommandText = "insert into Daten" &
                                     " (name, geb, autogeb, ltztaktu, listenindex, uhrzeit, intervall, endtag)" &
                                     " values (?, ?, '1', ?, ?, ?, ?, ?)"
-                        cmd.Parameters.AddWithValue("@name", If(GeburtsTag(selDat), ""))
+                        cmd.Parameters.AddWithValue("@name", If(Bezeichnung(selDat), ""))
                         cmd.Parameters.AddWithValue("@geb", zgebtag(selDat))
                         cmd.Parameters.AddWithValue("@ltztaktu", Format(Now(), "dd.MM.yyyy"))
                         cmd.Parameters.AddWithValue("@listenindex", listenindex)
@@ -225,7 +225,7 @@ zaehler:
                         cmd.ExecuteNonQuery()
                     Catch ex As Exception
                         'Datenbankeintrag fehlgeschlagen!!!
-                        MessageBox.Show(ex.Message & Environment.NewLine & "Termin '(" & GeburtsTag(selDat) & ")'eintragen fehlgeschlagen!")
+                        MessageBox.Show(ex.Message & Environment.NewLine & "Termin '(" & Bezeichnung(selDat) & ")'eintragen fehlgeschlagen!")
                         cmd.Parameters.Clear()
                         con.Close()
                         ' Aborts the remaining entries; CMDOK stays disabled and the form stays
@@ -237,7 +237,7 @@ zaehler:
                     While reader.Read
                         ' Only a row whose name and geb are string-equal to the read values is
                         ' compared; other returned rows are passed over.
-                        If reader("name").ToString = GeburtsTag(selDat) And reader("geb").ToString = zgebtag(selDat) Then
+                        If reader("name").ToString = Bezeichnung(selDat) And reader("geb").ToString = zgebtag(selDat) Then
 
                             'Uhrzeit, intervall, listenindex vergleichen, in ALT anzeigen
                             'wenn neu, fragen, ob ändern
@@ -246,20 +246,20 @@ zaehler:
                                     Not reader("intervall").ToString = zgebjahr(selDat) Or
                                     Not reader("endtag").ToString = endetag(selDat) Then
 
-                                Dim d As String = reader("listenindex").ToString
+                                Dim dbind As String = reader("listenindex").ToString
                                 ' Dots become colons so a stored "10.30" equals the read "10:30".
-                                Dim s As String = reader("uhrzeit").ToString.Replace(".", ":")
-                                Dim i As String = reader("intervall").ToString
-                                Dim en As String = reader("endtag").ToString
+                                Dim dbuh As String = reader("uhrzeit").ToString.Replace(".", ":")
+                                Dim dbint As String = reader("intervall").ToString
+                                Dim dbend As String = reader("endtag").ToString
                                 Dim leind As String = listenindex
                                 Dim leuh As String = Uhrzeit(selDat)
                                 Dim leint As String = zgebjahr(selDat)
                                 Dim leend As String = endetag(selDat)
 
                                 ' Textaufbereitung
-                                If Not d = "" Then d = "Listenindex: " & d & " / "
-                                If Not s = "" Then s = "Uhrzeit: " & s & " / "
-                                If Not i = "" Then i = "Intervall: " & i & "/ "
+                                If Not dbind = "" Then dbind = "Listenindex: " & dbind & " / "
+                                If Not dbuh = "" Then dbuh = "Uhrzeit: " & dbuh & " / "
+                                If Not dbint = "" Then dbint = "Intervall: " & dbint & "/ "
 
                                 If Not leind = "" Then leind = "Listenindex: " & leind & " / "
                                 If Not leuh = "" Then leuh = "Uhrzeit: " & leuh & " / "
@@ -269,8 +269,8 @@ zaehler:
                                 ' ShowDialog, a value other than None closes it once the handler
                                 ' returns.
                                 DialogResult = MessageBox.Show("In der Datenbank vorhanden: " & reader("geb").ToString & "  " & reader("name").ToString & vbCrLf &
-                                                        d & s & i & en & vbCrLf & vbCrLf & "Eingelesene Werte: '" & zgebtag(selDat) &
-                                                         "'  '" & GeburtsTag(selDat) & vbCrLf & leind & leuh & leint & leend, "Termin ändern?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                                                        dbind & dbuh & dbint & dbend & vbCrLf & vbCrLf & "Eingelesene Werte: '" & zgebtag(selDat) &
+                                                         "'  '" & Bezeichnung(selDat) & vbCrLf & leind & leuh & leint & leend, "Termin ändern?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                                 If DialogResult = DialogResult.No Then reader.Close() : Exit While
                                 If DialogResult = DialogResult.Yes Then
                                     'Aktualisieren: ltztaktu und listenindex
@@ -288,14 +288,14 @@ zaehler:
                                         cmd.Parameters.AddWithValue("@uhrzeit", If(Uhrzeit(selDat), ""))
                                         cmd.Parameters.AddWithValue("@intervall", If(zgebjahr(selDat), ""))
                                         cmd.Parameters.AddWithValue("@endtag", endetag(selDat))
-                                        cmd.Parameters.AddWithValue("@name", If(GeburtsTag(selDat), ""))
+                                        cmd.Parameters.AddWithValue("@name", If(Bezeichnung(selDat), ""))
                                         cmd.Parameters.AddWithValue("@geb", zgebtag(selDat))
 
                                         cmd.ExecuteNonQuery()
 
                                     Catch ex As Exception
                                         'Datenbankänderung fehlgeschlagen!!!
-                                        MessageBox.Show(ex.Message & Environment.NewLine & "Termin '(" & GeburtsTag(selDat) & ")'ändern fehlgeschlagen!")
+                                        MessageBox.Show(ex.Message & Environment.NewLine & "Termin '(" & Bezeichnung(selDat) & ")'ändern fehlgeschlagen!")
                                         cmd.Parameters.Clear()
                                         con.Close()
                                         Exit Sub
