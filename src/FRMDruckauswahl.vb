@@ -19,19 +19,18 @@ Public Class FRMDruckauswahl
             With CHBox(i)
                 .AutoSize = True
                 .Checked = False
-                .Location = New Point(y, x)
+                .Location = New Point(x, y)
                 .Name = "CHBox" & i
                 .Size = New Size(160, 20)
                 .Text = Spaltentext(i)
             End With
 
-            ' y steps 20, 180, 340, 500, 660, so each row holds five boxes before wrapping; y is
-            ' the horizontal coordinate.
-            If y Mod 660 = 0 Then
-                y = 20
-                x = x + 30
+            ' x steps 20, 180, 340, 500, 660, so each row holds five boxes before wrapping.
+            If x Mod 660 = 0 Then
+                x = 20
+                y = y + 30
             Else
-                y = y + 160
+                x = x + 160
             End If
         Next
 

@@ -23,13 +23,13 @@ Public Class FrmBrief
 
                     ' Wide or square logos get height 100. For example, 600x200 has ratio 3 and
                     ' becomes 300x100. Tall logos get width 300, so 200x400 becomes 300x600.
-                    Dim verhältnis_bildXbild As Double = bildBreite / bildHöhe
+                    Dim Seitenverhältnis As Double = bildBreite / bildHöhe
                     If bildBreite >= bildHöhe Then
                         PBLogo.Height = 100
-                        PBLogo.Width = 100 * verhältnis_bildXbild
+                        PBLogo.Width = 100 * Seitenverhältnis
                     Else
                         PBLogo.Width = 300
-                        PBLogo.Height = 300 / verhältnis_bildXbild
+                        PBLogo.Height = 300 / Seitenverhältnis
                     End If
                     With PBLogo
                         .Image = Image.FromFile(nutzLogo)
@@ -158,11 +158,7 @@ ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.Pr
                                     rect = New Rectangle(StartX, 200, 400, 20)
                                     e.Graphics.DrawString(nutzNam & "  " & nutzStr & "  " & nutzOrt, FontKlein, Brushes.Black, rect, SF)
 
-                                    Dim x1 As Integer = StartX
-                                    Dim y1 As Integer = 218
-                                    Dim x2 As Integer = 400
-                                    Dim y2 As Integer = 218
-                                    e.Graphics.DrawLine(Pen1, x1, y1, x2, y2)
+                                    e.Graphics.DrawLine(Pen1, StartX, 218, 400, 218)
                                 End If
 
                                 StartY = 230
@@ -191,11 +187,7 @@ ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.Pr
                                 ' date, above a rule.
                                 rect = New Rectangle(StartX, StartY, 700, 20)
                                 e.Graphics.DrawString(Frmdeck.tbName.Text & "  " & Frmdeck.tbStr.Text & "  " & Frmdeck.tbOrt.Text & "              " & Format(Now, "dd.MM.yyyy"), FontKlein, Brushes.Black, rect, SF)
-                                Dim x1 As Integer = StartX
-                                Dim y1 As Integer = 50
-                                Dim x2 As Integer = 700
-                                Dim y2 As Integer = 50
-                                e.Graphics.DrawLine(Pen1, x1, y1, x2, y2)
+                                e.Graphics.DrawLine(Pen1, StartX, 50, 700, 50)
                                 StartY = 100
                             End If
 

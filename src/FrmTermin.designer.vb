@@ -33,7 +33,7 @@ Partial Class FrmTermin
         Me.Label1 = New System.Windows.Forms.Label()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.DateiToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.AbrechenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AbbrechenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ProgrammBeendenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DruckenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DruckansichtToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -112,16 +112,16 @@ Partial Class FrmTermin
         '
         'DateiToolStripMenuItem
         '
-        Me.DateiToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AbrechenToolStripMenuItem, Me.ProgrammBeendenToolStripMenuItem})
+        Me.DateiToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AbbrechenToolStripMenuItem, Me.ProgrammBeendenToolStripMenuItem})
         Me.DateiToolStripMenuItem.Name = "DateiToolStripMenuItem"
         Me.DateiToolStripMenuItem.Size = New System.Drawing.Size(46, 20)
         Me.DateiToolStripMenuItem.Text = "Datei"
         '
-        'AbrechenToolStripMenuItem
+        'AbbrechenToolStripMenuItem
         '
-        Me.AbrechenToolStripMenuItem.Name = "AbrechenToolStripMenuItem"
-        Me.AbrechenToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
-        Me.AbrechenToolStripMenuItem.Text = "abbrechen"
+        Me.AbbrechenToolStripMenuItem.Name = "AbbrechenToolStripMenuItem"
+        Me.AbbrechenToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
+        Me.AbbrechenToolStripMenuItem.Text = "abbrechen"
         '
         'ProgrammBeendenToolStripMenuItem
         '
@@ -342,7 +342,7 @@ Partial Class FrmTermin
     Friend WithEvents Label1 As Label
     Friend WithEvents MenuStrip1 As MenuStrip
     Friend WithEvents DateiToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents AbrechenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AbbrechenToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ProgrammBeendenToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents DruckenToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents PrintDialog1 As PrintDialog

@@ -11,7 +11,7 @@ Public Class FrmTermin
     Dim Überschrift As String
     Dim AuswAnzeigeliste, AuswIntervall, AuswName, AuswGeb, AuswIndex As String
     Dim Starten As Boolean
-    Dim GEbu, TErm, allGEbu, GEbuTErm As Boolean
+    Dim Gebu, Term, allGebu, GebuTerm As Boolean
 
     Private pages As Dictionary(Of Integer, PageDetails)
     Private Structure PageDetails
@@ -54,18 +54,18 @@ Public Class FrmTermin
         cmd.Connection = con
         ' The radio handlers set exactly one of the four flags, so only one of these command texts
         ' takes effect.
-        If GEbu Then
+        If Gebu Then
             cmd.CommandText = "select * from Daten where intervall = 'Geb' order by name asc"
         End If
-        If TErm Then
+        If Term Then
             ' The year is matched as text against intervall; the recurring intervals are read for
             ' every year.
             cmd.CommandText = "select * from Daten where intervall = '" & UPDJahr.Value.ToString & "' or intervall ='monatlich' or intervall = 'vierteljährlich' or intervall = 'jährlich' order by name asc"
         End If
-        If allGEbu Then
+        If allGebu Then
             cmd.CommandText = "select * from Daten where intervall = 'Geb' or intervall = '0' and geb <> '' order by name asc"
         End If
-        If GEbuTErm Then
+        If GebuTerm Then
             cmd.CommandText = "select * from Daten where intervall = 'Geb' or intervall = '" & UPDJahr.Value.ToString & "' or intervall ='monatlich' or intervall = 'vierteljährlich' or intervall = 'jährlich' order by name asc"
         End If
         con.Open()
@@ -121,10 +121,10 @@ Public Class FrmTermin
         If Dgv1.RowCount > 0 Then
             ' Birthday-only lists are sorted by name, lists with appointments by day and month in
             ' column 4. The radio handlers enable the sort menu items to match.
-            If GEbu Then Dgv1.Sort(Dgv1.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
-            If GEbuTErm Then Dgv1.Sort(Dgv1.Columns(4), System.ComponentModel.ListSortDirection.Ascending)
-            If TErm Then Dgv1.Sort(Dgv1.Columns(4), System.ComponentModel.ListSortDirection.Ascending)
-            If allGEbu Then Dgv1.Sort(Dgv1.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
+            If Gebu Then Dgv1.Sort(Dgv1.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
+            If GebuTerm Then Dgv1.Sort(Dgv1.Columns(4), System.ComponentModel.ListSortDirection.Ascending)
+            If Term Then Dgv1.Sort(Dgv1.Columns(4), System.ComponentModel.ListSortDirection.Ascending)
+            If allGebu Then Dgv1.Sort(Dgv1.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
             DruckenToolStripMenuItem.Enabled = True
             ' Selecting the first row and raising CellClick updates the text and state of the
             ' Extras menu item for that row.
@@ -233,7 +233,7 @@ Public Class FrmTermin
 
         Using Überschriftfont As Font = New Font("Arial", 12, FontStyle.Bold)
             Using nutzNamFont As Font = New Font("Arial", 9, FontStyle.Regular)
-                Using FontVerdana8 As Font = New Font("Arial", 9, FontStyle.Bold)
+                Using Kopffont As Font = New Font("Arial", 9, FontStyle.Bold)
                     Using Fontseite As Font = New Font("Arial", 8, FontStyle.Regular)
                         Dim rect As Rectangle
                         Const normRowHöhe As Integer = 25
@@ -292,7 +292,7 @@ Public Class FrmTermin
                                     If DGVHeaderZelle.Value IsNot Nothing Then
                                         rect = New Rectangle(total, yOffset + 3, zellenBreite, 18)
 
-                                        e.Graphics.DrawString(DGVHeaderZelle.Value.ToString, FontVerdana8, Brushes.Black, rect, formatstring)
+                                        e.Graphics.DrawString(DGVHeaderZelle.Value.ToString, Kopffont, Brushes.Black, rect, formatstring)
 
                                     End If
                                     total += zellenBreite
@@ -384,10 +384,10 @@ Public Class FrmTermin
     End Sub
     Private Sub OptGeb_CheckedChanged(sender As Object, e As EventArgs) Handles optGeb.CheckedChanged
         If optGeb.Checked = True Then
-            GEbu = True
-            allGEbu = False
-            TErm = False
-            GEbuTErm = False
+            Gebu = True
+            allGebu = False
+            Term = False
+            GebuTerm = False
             Überschrift = "Adressbuch - Geburtstage (autom. Anzeige)"
             NachBezeichnungToolStripMenuItem.Enabled = False
             NachTermindatumToolStripMenuItem.Enabled = True
@@ -397,10 +397,10 @@ Public Class FrmTermin
 
     Private Sub OptTerm_CheckedChanged(sender As Object, e As EventArgs) Handles optTerm.CheckedChanged
         If optTerm.Checked = True Then
-            GEbu = False
-            allGEbu = False
-            TErm = True
-            GEbuTErm = False
+            Gebu = False
+            allGebu = False
+            Term = True
+            GebuTerm = False
             Überschrift = "Adressbuch - Termine " & UPDJahr.Value.ToString
             NachBezeichnungToolStripMenuItem.Enabled = True
             NachTermindatumToolStripMenuItem.Enabled = False
@@ -410,10 +410,10 @@ Public Class FrmTermin
 
     Private Sub OptBeides_CheckedChanged(sender As Object, e As EventArgs) Handles optBeides.CheckedChanged
         If optBeides.Checked = True Then
-            GEbu = False
-            allGEbu = False
-            TErm = False
-            GEbuTErm = True
+            Gebu = False
+            allGebu = False
+            Term = False
+            GebuTerm = True
             Überschrift = "Adressbuch - Geburtstage (autom. Anzeige) und Termine " & UPDJahr.Value.ToString
             NachBezeichnungToolStripMenuItem.Enabled = True
             NachTermindatumToolStripMenuItem.Enabled = True
@@ -423,10 +423,10 @@ Public Class FrmTermin
 
     Private Sub OptAlle_CheckedChanged(sender As Object, e As EventArgs) Handles optAlle.CheckedChanged
         If optAlle.Checked = True Then
-            GEbu = False
-            allGEbu = True
-            TErm = False
-            GEbuTErm = False
+            Gebu = False
+            allGebu = True
+            Term = False
+            GebuTerm = False
             Überschrift = "Adressbuch - Geburtstage (alle)"
             NachBezeichnungToolStripMenuItem.Enabled = False
             NachTermindatumToolStripMenuItem.Enabled = True
@@ -434,7 +434,7 @@ Public Class FrmTermin
         End If
     End Sub
 
-    Private Sub AbrechenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbrechenToolStripMenuItem.Click
+    Private Sub AbbrechenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbbrechenToolStripMenuItem.Click
         Me.Close()
     End Sub
 
@@ -479,14 +479,14 @@ Public Class FrmTermin
     ''' for printing.
     ''' </summary>
     Private Sub DruckansichtToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DruckansichtToolStripMenuItem.Click
-        Dim printDialog As New PrintPreviewDialog()
-        With printDialog
+        Dim printPreviewDialog As New PrintPreviewDialog()
+        With printPreviewDialog
             .Document = PrintDocument1
             .WindowState = FormWindowState.Maximized
         End With
         Drucksteuerung_zurücksetzen(PrintDocument1)
-        printDialog.ShowDialog()
-        printDialog.Dispose()
+        printPreviewDialog.ShowDialog()
+        printPreviewDialog.Dispose()
 
     End Sub
 
