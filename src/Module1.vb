@@ -133,7 +133,6 @@ Module Module1
     Public Listenname(100) As String
     Public Listenindex(100) As String
     Public updatesuche As String
-    Public oTablelist As Object
     Public aktListenname As String
     Public uhrzeit As String
     Public aktDB As String
@@ -151,7 +150,6 @@ Module Module1
     Public IBAN As String
     Public nutzGoogleKto As String
     Public nutzGoogleAdr As String
-    Public bSkipSystemTables As Boolean
     Public Entwicklungsmodus As Boolean
     Public Termin As String
     Public DateiAttribute As String

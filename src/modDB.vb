@@ -3,7 +3,6 @@ Module modDB
     Dim idx As ADOX.Index
     Dim oConn As ADODB.Connection
     Dim oTable As ADOX.Table
-    Dim oCat As ADOX.Catalog
     Dim sConn As String
     Public bSkipSystemTables As Boolean
     Public oTablelist
@@ -214,7 +213,6 @@ Module modDB
         ' Because the flag is forced to True, only rows whose TABLE_TYPE is exactly "TABLE" are
         ' kept, which excludes system tables and views.
         bSkipSystemTables = True
-        Dim al As ArrayList = New ArrayList
         Dim cn As System.Data.OleDb.OleDbConnection = Nothing
         Dim sConn As String
         Dim dt As System.Data.DataTable
@@ -233,9 +231,6 @@ Module modDB
             sConn = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & aktDB
             cn = New System.Data.OleDb.OleDbConnection(sConn)
             cn.Open()
-
-            ' Create the datatable
-            dt = New System.Data.DataTable
 
             ' Populate dt with the Access schema
             dt = cn.GetSchema("Tables")
@@ -365,20 +360,18 @@ Module modDB
         ' Create catalog and map the Connection object
         oCatalog = New ADOX.Catalog
         oCatalog.ActiveConnection = oConn
-        ' oCat refers to the same catalog object. It is cleared again at the end of this method.
-        oCat = oCatalog
 
         ' New table
         oTable = New ADOX.Table
         With oTable
             .Name = aktTab
-            .ParentCatalog = oCat
+            .ParentCatalog = oCatalog
         End With
 
         ' Field 1, Autoincrement, PrimaryKey
         column = New ADOX.Column
         With column
-            .ParentCatalog = oCat
+            .ParentCatalog = oCatalog
             .Name = "fAutoWert"
             .Type = ADOX.DataTypeEnum.adInteger
             ' All Autonumber fields are autoincrement fields
@@ -407,7 +400,7 @@ Module modDB
         ' Field 2, ... name
         column = New ADOX.Column
         With column
-            .ParentCatalog = oCat
+            .ParentCatalog = oCatalog
             .Name = "name"
             .Type = ADOX.DataTypeEnum.adVarWChar
             .DefinedSize = 255
@@ -418,7 +411,7 @@ Module modDB
         ' Field 3, ... geb
         column = New ADOX.Column
         With column
-            .ParentCatalog = oCat
+            .ParentCatalog = oCatalog
             .Name = "geb"
             .Type = ADOX.DataTypeEnum.adVarWChar
             .DefinedSize = 255
@@ -429,7 +422,7 @@ Module modDB
         ' Field 4, ... tel
         column = New ADOX.Column
         With column
-            .ParentCatalog = oCat
+            .ParentCatalog = oCatalog
             .Name = "tel"
             .Type = ADOX.DataTypeEnum.adVarWChar
             .DefinedSize = 255
@@ -440,7 +433,7 @@ Module modDB
         ' Field 5, ... ort
         column = New ADOX.Column
         With column
-            .ParentCatalog = oCat
+            .ParentCatalog = oCatalog
             .Name = "ort"
             .Type = ADOX.DataTypeEnum.adVarWChar
             .DefinedSize = 255
@@ -450,11 +443,11 @@ Module modDB
 
         'Add the new table to the Tables collection of the Catalog
 
-        oCat.Tables.Append(oTable)
+        oCatalog.Tables.Append(oTable)
 
         oConn.Close()
 
         oTable = Nothing
-        oCat = Nothing
+        oCatalog = Nothing
     End Sub
 End Module
