@@ -93,7 +93,7 @@ Public Class FRMGoogleKalender
 
                             endetag(anz) &= spl(z).Substring(gleichindex + 2, 1)
                         Else
-                            endetag(anz) = ("0" & endetag(anz))
+                            endetag(anz) = "0" & endetag(anz)
                         End If
                     End If
                     If spl(z).Contains("SUMMARY") Then

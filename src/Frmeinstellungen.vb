@@ -78,12 +78,12 @@ Public Class FrmEinstellungen
             Else
                 MessageBox.Show("Die Logodatei '" & nutzLogo & "' ist nicht vorhanden!", "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 PbLogo.Image = Nothing
-                lblLogo.Text = ("Kein Logo ausgewählt!")
+                lblLogo.Text = "Kein Logo ausgewählt!"
                 nutzLogo = ""
             End If
         Else
             PbLogo.Image = Nothing
-            lblLogo.Text = ("Kein Logo ausgewählt!")
+            lblLogo.Text = "Kein Logo ausgewählt!"
         End If
 
         For i = 0 To Frmdeck.CBListen.Items.Count - 1

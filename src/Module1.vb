@@ -640,7 +640,7 @@ Err_Handler:
         Inputbox = New System.Windows.Forms.Form()
         Inputbox.FormBorderStyle = FormBorderStyle.Fixed3D
         Inputbox.ClientSize = size
-        Inputbox.Text = ("zendedor-Adressbuch")
+        Inputbox.Text = "zendedor-Adressbuch"
         Inputbox.StartPosition = FormStartPosition.CenterParent
         Inputbox.MinimizeBox = False
         Inputbox.MaximizeBox = False
