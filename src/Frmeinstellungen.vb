@@ -3,10 +3,7 @@ Imports System.ComponentModel
 Public Class FrmEinstellungen
     Dim üLogo As String
     Dim CurVerwName As String
-    Dim SourceFilename As String
-    Dim NewFilename As String
     Dim Automerker As Boolean
-    Dim bDeleteSource As Boolean
     Dim NeuLogo As Boolean
 
     Private Sub FrmEinstellungen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -825,12 +822,9 @@ Public Class FrmEinstellungen
 
     Private Sub Cmdkomp_Click(sender As Object, e As EventArgs) Handles cmdkomp.Click
         Dim fi As FileInfo
-        SourceFilename = DatenDB
         ' The database is compacted in place: source and target are the same file, so
         ' bDeleteSource has to be True for the final move to succeed.
-        NewFilename = DatenDB
-        bDeleteSource = True
-        CompressAccessDataBase(SourceFilename, NewFilename, bDeleteSource)
+        CompressAccessDataBase(DatenDB, DatenDB, True)
         fi = New FileInfo(DatenDB)
         lblkomprimiert.Text = "komprimierte Größe: " & fi.Length & " bytes"
     End Sub
